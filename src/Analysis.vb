@@ -1182,7 +1182,7 @@ Public Class Analysis
         Try
             Dim _Query As String
             _Query = LoadQuery.GetQuery(QUERY.GET_CHECKIN_SLIP)
-            _Query = _Query.Replace("varBillingInstructionIDPromptSeparator", Promptsep.BillingInstructionPromptSep)
+            _Query = _Query.Replace("varBillingInstructionIDPromptSeparator", PromptSeparator.BILLING_INSTRUCTION)
             _Query = _Query.Replace("varReservationMAutoID", ReservationMAutoID)
             _Query = _Query.Replace("varPropertyID", CurrentUser.LocationID)
             Dim _FirstBooking As DataTable
@@ -1382,7 +1382,7 @@ Public Class Analysis
         Dim _Query As String
         Try
             _Query = LoadQuery.GetQuery(QUERY.GET_RESERVATION_HISTORY)
-            _Query = _Query.Replace("varPromptSaperator", Promptsep.ReservationHistoryPromptSep)
+            _Query = _Query.Replace("varPromptSaperator", PromptSeparator.RESERVATION_TYPE)
             _Query = _Query.Replace("varDate", " AND ArrivalDateTime BETWEEN '" & FromDate & "' AND '" & ToDate & " 23:59:59' ")
             _Query = _Query.Replace("varRoomCategoryID", "")
             _Query = _Query.Replace("varSearch", "")

@@ -41,6 +41,8 @@ Public Class AppENUMS
         RESERVATION_MERGE_RESERVATION = 33
         RESERVATION_EDIT_AFTER_CHECKOUT = 34
         BILLING_DETAILS_POST_BILL_UPDATE = 35
+        CONFIGURATION_ACCESS = 18
+        CHANGE_RESERVATION_STATUS = 36
     End Enum
 
     Enum AgeTypeID As Integer
@@ -54,6 +56,8 @@ Public Class AppENUMS
         BTC_ROOM_RENT = 2
         PACKAGE = 3
         COMPLEMENTARY = 4
+        COMPLIMENTARY = 4
+        NO_CHARGES = 5
     End Enum
 
     ''' <summary>
@@ -164,6 +168,35 @@ Public Class AppENUMS
         BILLING_REPORT__BILLING_DETAILS_ROOM_CATEGORY_WISE = 62
         VOUCHER_TRANSFER_ACCOUNT_DETAILS = 63
         GUEST_REGISTRATION_CARD_ROOM_DETAILS = 64
+        GET_INVOICE_NUMBER = 13
+        GET_ROOM_TARIFF = 14
+        BILLING_DETAILS_PRINT = 15
+        GET_ALL_SERVICES_DETAILS = 17
+        OCCUPANCY_SUMMARY = 18
+        PAYMENT_DETAILS_PRINT_ROOMWISE = 19
+        BILLING_DETAILS_GROUPED = 20
+        RESERVATION_CHART = 4
+        GET_OCCUPENCY_DETAILS = 28
+        GET_ALL_ROOM_TITLES = 29
+        GET_RESERVATION_CANCEL = 30
+        COLLECTION_REPORT_RESERVATIONS = 31
+        COLLECTION_REPORT_PAYMENTS = 32
+        ROOM_SERVICES_DETAILS = 34
+        SERVICES = 36
+        GET_RESERVATION_HISTORY = 39
+        GET_CHEK_IN_REPORT = 40
+        GET_CHECK_OUT_REPORT = 42
+        CANCELLED_CHECK_OUT_REPORT = 50
+        SALE_SUMMARY = 51
+        AGING_REPORT = 54
+        GET_GUEST_REGISTRATION_RECORD_PRINT = 55
+        GET_CHECKIN_SLIP = 56
+        GET_CHECKIN_SLIP_BILLING_DETAILS = 57
+        ROOM_SERVICES_SUMMARY = 58
+        ROOM_CATEGORY_ALL_SERVICES_DETAILS = 60
+        BILLING_DETAILS_PRINT_GROUPED = 61
+        ROOM_CATEGORY_BILLING_DETAILS_GROUPED = 62
+        BILLING_DETAILS_PRINT_GROUPED_NEW = 64
 
     End Enum
 
@@ -180,6 +213,10 @@ Public Class AppENUMS
         GUEST_REGISTRATION_CARD = 106
         TODAYS_NEW_ARRIVAL = 107
         GUEST_REGISTRATION_CARD_GROUPED = 108
+        ROOM_BILLING_INVOICE = 102
+        CHECKIN_SLIP = 105
+        GUEST_REGISTRATION = 106
+        GUEST_REGISTRATION_GROUPED = 108
     End Enum
 
     Enum ReservationReferenceType As Integer
@@ -203,6 +240,57 @@ Public Class AppENUMS
         ''' 9 is unassigned, and CANCELED_AGAINST_ROOM_UPGRADE keeps 10.
         ''' </summary>
         CANCELED_AGAINST_ROOM_UPGRADE = 10
+        ''' <summary>
+        ''' Other names the screens use: 9 means no particular type (None, ALL), 11 and up are
+        ''' types no stored row takes from the prompts.
+        ''' </summary>
+        None = 9
+        ALL = 9
+        ReservationType_All = 9
+        PENDING_RESERVATION = 0
+        CONFIRM_RESERVATION = 1
+        RESERVATION = 1
+        ADVANCE_DEPOSIT_RESERVATION = 1
+        ReservationType_Reservation = 1
+        PRE_RESERVATION = 1
+        BOOKING = 1
+        CONFIRMED_WAITING_RESERVATION = 2
+        WAIT_LIST = 2
+        ADVANCEBOOKING = 2
+        CHECK_IN = 3
+        CHECKED_IN = 3
+        CheckedIn = 3
+        Stay = 3
+        ReservationType_InHouse = 3
+        PRE_CHECKIN = 3
+        STAY_OVER = 4
+        FROZEN_CHECK_IN = 4
+        EXTENDED_STAY = 4
+        Restaurant = 4
+        ReservationType_Departure = 4
+        PRE_CHECKOUT = 4
+        CANCELLED = 6
+        CANCEL_RESERVATION = 6
+        CHECK_OUT_AUTO = 8
+        CANCEL_FOTCAST_RESERVATION = 10
+        CHECK_OUT = 11
+        CHECKED_OUT = 11
+        CheckedOut = 11
+        CHECK_OUT_IN_TIME = 11
+        COMPLETED_RESERVATION = 11
+        DAY_USE = 12
+        COMPLIMENTARY = 13
+        COMPLIMENTARY_CHECK_INN = 13
+        HouseUse = 14
+        BillTransfered = 15
+        MERGED = 16
+        SHIFTED = 17
+        ROOM_IN_HOUSE = 18
+        ROOM_UNDER_SERVICE = 19
+        HOLD_SAME_24HRS_RELEASE = 20
+        HOLD_RELEASE_ON_RELEASE_DATE = 21
+        TRAVEL_AGENT = 22
+        CORPORATE = 23
     End Enum
 
     Enum RoomStatusID As Integer
@@ -212,6 +300,12 @@ Public Class AppENUMS
         BLOCKED = 3
         UPGRADE = 4
         CHECKOUT = 5
+        CHECKED_IN = 1
+        OUT_OF_ORDER = 3
+        CHECK_OUTED = 5
+        CLOSED = 5
+        CANCELED = 6
+        NOT_OPEN = 6
     End Enum
 
     ''' <summary>
@@ -229,6 +323,72 @@ Public Class AppENUMS
         SC = 2
         DT = 3
         LT = 4
+    End Enum
+
+    ''' <summary>
+    ''' The ReservationTypeID numbers under the names the reservation screen's transactions use.
+    ''' </summary>
+    Enum ReservationTypeTransaction As Integer
+        TENTATIVE_RESERVATION = 0
+        ADVANCE_RESERVATION = 1
+        CONFIRMEDWAITING = 2
+        CHECKED_IN = 3
+        CHECKED_OUT = 4
+        NO_SHOW = 5
+        CANCELLED = 6
+        DAY_USE_RESERVATION = 12
+        COMPLIMENTRY = 13
+        HOUSE_USE = 14
+    End Enum
+
+    ''' <summary>
+    ''' ReservationTypeID numbers grouped by the state of the booking: open (0-2), in house
+    ''' (3-4), and closed (5-8, 10).
+    ''' </summary>
+    Enum ReservationStatus As Integer
+        Tentative = 0
+        Booked = 1
+        Guaranteed = 2
+        RESERVED = 3
+        TentativeRoomBlocked = 4
+        Waiting = 5
+        ReservationCancel = 6
+        CheckOut = 7
+        ResrvationExpired = 8
+        ReservationDeclined = 10
+        PENDING = 1
+        ARRIVAL = 1
+    End Enum
+
+    ''' <summary>
+    ''' RoomStatusID numbers under the names the room screens use.
+    ''' </summary>
+    Enum RoomStatus As Integer
+        Status_Vacant = 0
+        HOLD = 1
+        Checked_In = 1
+        EXPECTED_CHECK_OUT = 1
+        Dirty = 2
+        OutOfOrder = 3
+        TemporaryLocked = 3
+        CHECKED_OUT = 5
+        Status_DirtyForDayCheckOut = 5
+        ADVANCE_CHECK_OUT = 7
+    End Enum
+
+    Enum RoomStatusGroup As Integer
+        Occupied = 1
+    End Enum
+
+    Enum MemberTypes As Integer
+        GUEST = 1
+    End Enum
+
+    ''' <summary>
+    ''' Kinds passed to SerialNos20.GetNumber, in the 9001 range of SerialNumber.
+    ''' </summary>
+    Enum SerialType As Integer
+        CheckIn = 9002
     End Enum
 
 End Class

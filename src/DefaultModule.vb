@@ -19,7 +19,7 @@ Module DefaultModule
     Public MyRed As Color = System.Drawing.Color.FromArgb(255, 255, 200, 200)
     Public MyYellow As Color = System.Drawing.Color.FromArgb(255, 255, 255, 200)
     Public MyWhite As Color = System.Drawing.Color.FromArgb(255, 255, 255, 255)
-    Public _MyPath As String = Application.StartupPath + "\Environment\"
+    Public _MyPath As String = Path.Combine(Application.StartupPath, "Environment") & Path.DirectorySeparatorChar
     Public _Enivornment As DravoNixEnvironment
     Public TotalWidth As Integer = 0
     Public MyTotalWidth As Integer = 0

@@ -1,6 +1,6 @@
-Imports RalbeVelD20
-Imports RalbeVelD20.DLLObjects
-Imports RalbeVelD20.RalbeVel20Functions
+Imports LiveLineD20
+Imports LiveLineD20.DLLObjects
+Imports LiveLineD20.LiveLine20Functions
 
 Public Class ManagePriceList
 
@@ -16,14 +16,14 @@ Public Class ManagePriceList
     End Sub
     Private Sub ApplySkin()
         Try
-            RalbeVelD20.DLLObjects.Skin.SkinForm(Me)
-            RalbeVelD20.DLLObjects.Skin.SkinLogo(picLogo)
-            RalbeVelD20.DLLObjects.Skin.SkinPanel(pnlRight)
-            RalbeVelD20.DLLObjects.Skin.SkinPanel(pnlLeft)
-            RalbeVelD20.DLLObjects.Skin.SkinTitle(lblTitle)
-            RalbeVelD20.DLLObjects.Skin.SkinGrid(dgvSearchResult)
-            RalbeVelD20.DLLObjects.Skin.SkinCellHeader(lblSearchTitle)
-            RalbeVelD20.DLLObjects.Skin.SkinCellHeader(lblSearchType)
+            LiveLineD20.DLLObjects.Skin.SkinForm(Me)
+            LiveLineD20.DLLObjects.Skin.SkinLogo(picLogo)
+            LiveLineD20.DLLObjects.Skin.SkinPanel(pnlRight)
+            LiveLineD20.DLLObjects.Skin.SkinPanel(pnlLeft)
+            LiveLineD20.DLLObjects.Skin.SkinTitle(lblTitle)
+            LiveLineD20.DLLObjects.Skin.SkinGrid(dgvSearchResult)
+            LiveLineD20.DLLObjects.Skin.SkinCellHeader(lblSearchTitle)
+            LiveLineD20.DLLObjects.Skin.SkinCellHeader(lblSearchType)
 
         Catch ex As Exception
             ShowError(Err)
@@ -234,10 +234,10 @@ Public Class ManagePriceList
             objPriceList.IsDefault = chkIsDefault.Checked
             objPriceList.IsForce = chkIsForce.Checked
             objPriceList.IsPause = chkIsPause.Checked
-            objPriceList.CompanyAutoID = RalbeVelD20.DLLObjects.CurrentUser.OrganizationID
-            objPriceList.LocationAutoID = RalbeVelD20.DLLObjects.CurrentUser.LocationID
+            objPriceList.CompanyAutoID = LiveLineD20.DLLObjects.CurrentUser.OrganizationID
+            objPriceList.LocationAutoID = LiveLineD20.DLLObjects.CurrentUser.LocationID
             objPriceList.Update()
-            UpdateAccessLog(objPriceList.PriceListAutoID, RalbeVelD20.DLLObjects.CurrentUser.UserInfoAutoID, RalbeVelD20.DLLObjects.CurrentUser.LoginInfo.AuthenticationSignature)
+            UpdateAccessLog(objPriceList.PriceListAutoID, LiveLineD20.DLLObjects.CurrentUser.UserInfoAutoID, LiveLineD20.DLLObjects.CurrentUser.LoginInfo.AuthenticationSignature)
         Catch ex As Exception
             ShowError(Err)
         End Try
@@ -323,11 +323,11 @@ Public Class ManagePriceList
     End Sub
 
     Private Sub LostFocusForTextBox(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPriceListTitle.LostFocus, txtSearch.LostFocus
-        RalbeVelD20.DLLObjects.Skin.SetHoverColor(sender, Skin20.FocusType.LostFocus)
+        LiveLineD20.DLLObjects.Skin.SetHoverColor(sender, Skin20.FocusType.LostFocus)
     End Sub
 
     Private Sub GotFocusForTextBox(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPriceListTitle.GotFocus, txtSearch.GotFocus
-        RalbeVelD20.DLLObjects.Skin.SetHoverColor(sender, Skin20.FocusType.GotFocus)
+        LiveLineD20.DLLObjects.Skin.SetHoverColor(sender, Skin20.FocusType.GotFocus)
     End Sub
     ''' <summary>
     ''' Builds a 7-character flag string from Sunday to Saturday. For example, only Sunday and

@@ -12,6 +12,17 @@ Public Class Services
         Credit = 4
     End Enum
 
+    ''' <summary>
+    ''' The ReservationTypeID numbers whose rooms can be charged for services.
+    ''' </summary>
+    Public Enum ChargableReservationTypeID
+        UNCONFIRMED = 0
+        CHECKIN = 3
+        INHOUSE = 4
+        NOSHOW = 5
+        CHECKOUT = 11
+    End Enum
+
 
 #Region "Property Definations"
 

@@ -33,7 +33,7 @@ Public Class frmBillingDetails
             ' The placeholder becomes a comma-separated list of the chargeable reservation type
             ' IDs.
             sCommand = sCommand.Replace("varReservationTypeID", "" & Services.ChargableReservationTypeID.CHECKIN & "," & Services.ChargableReservationTypeID.NOSHOW & "," & Services.ChargableReservationTypeID.CHECKOUT & "," & Services.ChargableReservationTypeID.INHOUSE & "," & Services.ChargableReservationTypeID.UNCONFIRMED & "")
-            sCommand = sCommand.Replace("varRoomStatusID", "" & ApplicationEssential.objReservationStatus.RESERVED & "," & ApplicationEssential.objReservationStatus.ARRIVAL & "")
+            sCommand = sCommand.Replace("varRoomStatusID", "" & AppENUMS.ReservationStatus.RESERVED & "," & AppENUMS.ReservationStatus.ARRIVAL & "")
             _RoomTitle = LiveLineD20.DLLObjects.DB.ExecuteQuery(sCommand, True)
             _RoomTitle.Columns.Add("IsDeleted", Type.GetType("System.Boolean"))
             ' With no rooms returned, nothing can be charged, so all input is disabled.

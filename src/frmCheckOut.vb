@@ -365,7 +365,7 @@ Public Class frmCheckOut
     ''' </summary>
     Private Sub SplitReservation(ByVal RoomTitle As String, ByVal RoomCategoryID As Short)
         Try
-            Dim objReservationM As New ReservationM(Nothing)
+            Dim objReservationM As New ReservationM()
             Dim _MySQL As String = Nothing
 
             objReservationM.ReservationMAutoID = System.Guid.NewGuid.ToString

@@ -304,7 +304,7 @@ Public Class frmCheckOutLookup
                 objMessage.ShowDialog()
                 Exit Sub
             End If
-            Dim objreservationD As ReservationD = New ReservationD(Nothing)
+            Dim objreservationD As ReservationD = New ReservationD()
             objreservationD.ReservationDAutoID = System.Guid.NewGuid.ToString
             objreservationD.ReservationMAutoID = CStr(dRow("ReservationMAutoID"))
             objreservationD.ReservationTypeID = CInt(dRow("ReservationTypeID"))

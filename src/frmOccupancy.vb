@@ -447,7 +447,7 @@ Public Class frmOccupancy
 
     Private Sub LoadReservations()
         Try
-            Dim MyQuery As String = LoadQuery.GetQuery(AppENUMS.Queries.CheckInLookup)
+            Dim MyQuery As String = LoadQuery.GetQuery(AppENUMS.Query.TODAYS_RESERVATION_LIST)
             MyQuery = MyQuery.Replace("varDate", LiveLine20Functions.FormatText(DB.GetDateTime, FormatType.Date, 0))
             _Reservations = DB.ExecuteQuery(MyQuery, True)
 

@@ -151,7 +151,7 @@ Partial Public Class frmReservation
             ShowPromptsChoice(lblBillingInstructionDisplay, "Billing Instruction", _dtBillingInstruction, Nothing)
             ' A complimentary stay needs its own access right. With that right, every money column
             ' of every detail row is set to zero, and the grid is then refreshed.
-            If CInt(lblBillingInstructionDisplay.Tag) = AppENUMS.BillingInstructions.COMPLIMENTARY Then
+            If CInt(lblBillingInstructionDisplay.Tag) = AppENUMS.BillingInstruction.COMPLIMENTARY Then
                 If Not CheckAccessRight(AppENUMS.AccessRights.RESERVATION_COMPLIMENTARY, False, False) Then
                     Exit Try
                 Else
@@ -222,10 +222,10 @@ Partial Public Class frmReservation
 
 
                     lblReservationTypeDisplay.Tag = .Item("ReservationTypeID")
-                    lblReservationTypeDisplay.Text = Prompts.GetTag(.Item("ReservationTypeID"), AppENUMS.Prompttype.ReservationType)
+                    lblReservationTypeDisplay.Text = Prompts.GetTag(.Item("ReservationTypeID"), AppENUMS.PromptSeparator.RESERVATION_TYPE)
 
                     lblBillingInstructionDisplay.Tag = .Item("BillingInstructionID")
-                    lblBillingInstructionDisplay.Text = Prompts.GetTag(.Item("BillingInstructionID"), AppENUMS.Prompttype.BillingInstruction)
+                    lblBillingInstructionDisplay.Text = Prompts.GetTag(.Item("BillingInstructionID"), AppENUMS.PromptSeparator.BILLING_INSTRUCTION)
 
                     ' An empty or "0" ContactManagerAutoID means no reference. RemoveReference
                     ' writes "0" for the same state.

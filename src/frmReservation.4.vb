@@ -341,7 +341,7 @@ Partial Public Class frmReservation
             End Select
             If lblReservationTypeDisplay.Tag = 9 Then lblReservationTypeDisplay.Tag = AppENUMS.ReservationType.TENTATIVE_RESERVATION
 
-            lblReservationTypeDisplay.Text = DLLObjects.Prompts.GetTag(CLng(lblReservationTypeDisplay.Tag), AppENUMS.MainPrompts.ReservationType)
+            lblReservationTypeDisplay.Text = DLLObjects.Prompts.GetTag(CLng(lblReservationTypeDisplay.Tag), AppENUMS.PromptSeparator.RESERVATION_TYPE)
 
             nudStay.Focus()
             nudStay.Value = _DefaultStay
@@ -365,10 +365,10 @@ Partial Public Class frmReservation
         Dim strQuery As String = Nothing
         Try
             'Load reservation types
-            strQuery = "SELECT PromptValue,PromptTag FROM dbo.ST_Prompts WHERE PromptSeparator=" & AppENUMS.MainPrompts.ReservationType & " AND PromptValue IN (" & (AppENUMS.ReservationType.TENTATIVE_RESERVATION) & "," & (AppENUMS.ReservationType.DIRECT_CHECK_INN) & "," & (AppENUMS.ReservationType.CONFIRMED_RESERVATION) & ") AND IsDeleted=0 ORDER BY PromptPriority"
+            strQuery = "SELECT PromptValue,PromptTag FROM dbo.ST_Prompts WHERE PromptSeparator=" & AppENUMS.PromptSeparator.RESERVATION_TYPE & " AND PromptValue IN (" & (AppENUMS.ReservationType.TENTATIVE_RESERVATION) & "," & (AppENUMS.ReservationType.DIRECT_CHECK_INN) & "," & (AppENUMS.ReservationType.CONFIRMED_RESERVATION) & ") AND IsDeleted=0 ORDER BY PromptPriority"
             _dtReservationType = DLLObjects.DB.LoadDataTable(strQuery)
             'Load billing instruction
-            strQuery = "SELECT PromptValue,PromptTag FROM dbo.ST_Prompts WHERE PromptSeparator=" & AppENUMS.MainPrompts.BillingInstructionType & " AND IsDeleted=0 ORDER BY PromptPriority"
+            strQuery = "SELECT PromptValue,PromptTag FROM dbo.ST_Prompts WHERE PromptSeparator=" & AppENUMS.PromptSeparator.BILLING_INSTRUCTION & " AND IsDeleted=0 ORDER BY PromptPriority"
             _dtBillingInstruction = DLLObjects.DB.LoadDataTable(strQuery)
             'Room Category
             DLLObjects.DB.PopulateCombo(cmbRoomCategory, objBuffer.GetRoomCategory, "CategoryTitle", "RoomCategoryID", Nothing, Nothing)

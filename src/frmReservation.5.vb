@@ -44,11 +44,11 @@ Partial Public Class frmReservation
             ' Every new booking starts tentative. Tentative bookings skip the availability
             ' checks in UpdateData.
             lblReservationTypeDisplay.Tag = AppENUMS.ReservationType.TENTATIVE_RESERVATION
-            lblReservationTypeDisplay.Text = DLLObjects.Prompts.GetTag(CLng(lblReservationTypeDisplay.Tag), AppENUMS.PromptCategory.RESERVATION)
+            lblReservationTypeDisplay.Text = DLLObjects.Prompts.GetTag(CLng(lblReservationTypeDisplay.Tag), AppENUMS.PromptSeparator.RESERVATION_TYPE)
 
 
             lblBillingInstructionDisplay.Tag = AppENUMS.BillingInstruction.STANDARD
-            lblBillingInstructionDisplay.Text = DLLObjects.Prompts.GetTag(AppENUMS.BillingInstruction.STANDARD, AppENUMS.PromptCategory.BILLING_INSTRUCTION)
+            lblBillingInstructionDisplay.Text = DLLObjects.Prompts.GetTag(AppENUMS.BillingInstruction.STANDARD, AppENUMS.PromptSeparator.BILLING_INSTRUCTION)
             lblReferenceDisplay.Text = "Select Reference [F7]"
             ' "0" in the Tag means no reference is chosen. UpdateData compares against this
             ' exact string.
@@ -265,7 +265,7 @@ Partial Public Class frmReservation
                     Exit Sub
                 Else
                     lblReservationTypeDisplay.Tag = AppENUMS.ReservationType.CANCELED
-                    lblReservationTypeDisplay.Text = DLLObjects.Prompts.GetTag(CLng(lblReservationTypeDisplay.Tag), AppENUMS.PromptCategory.RESERVATION)
+                    lblReservationTypeDisplay.Text = DLLObjects.Prompts.GetTag(CLng(lblReservationTypeDisplay.Tag), AppENUMS.PromptSeparator.RESERVATION_TYPE)
                 End If
             End If
 
@@ -280,7 +280,7 @@ Partial Public Class frmReservation
                     Exit Sub
                 Else
                     lblReservationTypeDisplay.Tag = AppENUMS.ReservationType.NO_SHOW
-                    lblReservationTypeDisplay.Text = DLLObjects.Prompts.GetTag(CLng(lblReservationTypeDisplay.Tag), AppENUMS.PromptCategory.RESERVATION)
+                    lblReservationTypeDisplay.Text = DLLObjects.Prompts.GetTag(CLng(lblReservationTypeDisplay.Tag), AppENUMS.PromptSeparator.RESERVATION_TYPE)
                 End If
             End If
 
@@ -299,7 +299,7 @@ Partial Public Class frmReservation
                             Exit Sub
                         Else
                             lblReservationTypeDisplay.Tag = AppENUMS.ReservationType.CANCELED
-                            lblReservationTypeDisplay.Text = DLLObjects.Prompts.GetTag(CLng(lblReservationTypeDisplay.Tag), AppENUMS.PromptCategory.RESERVATION)
+                            lblReservationTypeDisplay.Text = DLLObjects.Prompts.GetTag(CLng(lblReservationTypeDisplay.Tag), AppENUMS.PromptSeparator.RESERVATION_TYPE)
                         End If
                     End If
             End Select

@@ -195,7 +195,7 @@ Partial Public Class frmReservation
         If _Busy Then Exit Sub
         ShowWait(objWaiting, True, "Please Wait ...")
         Try
-            Dim varQry As String = LoadQuery.GetQuery(AppENUMS.SQL_Statement.GET_RESERVATION_M_SQL_ID)
+            Dim varQry As String = LoadQuery.GetQuery(AppENUMS.Query.FIND_RESERVATION)
             varQry = varQry.Replace("varLocationID", CurrentUser.LocationID)
             Dim dt As DataTable = DB.ExecuteQuery(varQry, True)
             If dt.Rows.Count = 0 Then

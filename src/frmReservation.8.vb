@@ -201,7 +201,7 @@ Partial Public Class frmReservation
             ReturnValue = fCancelReserv.GetResults
 
             Select Case ReturnValue._ReturnOperationValue
-                Case frmCancelReservation.ReservationOperation.CancelReservation
+                Case frmCancelReservation.ReservationOperation.CANCEL
 
                     ' If any affected night has live billing rows, the action stops here before
                     ' any row is changed.
@@ -221,7 +221,7 @@ Partial Public Class frmReservation
                     Next
 
 
-                Case frmCancelReservation.ReservationOperation.NoShow
+                Case frmCancelReservation.ReservationOperation.NO_SHOW
 
                     If DB.GetRowCount("SL_BillingDetails", "IsDeleted=0 AND ReferenceDAutoID IN (" & RDates & ")") > 0 Then
                         Dim msg As New MessageBox2("Billing Details Found," & vbNewLine & "Room Cannot be Canceled", "Reservation", MessageBox2.MessageIcons.Warning, _BEEP, 10, Nothing, False)
@@ -249,13 +249,13 @@ Partial Public Class frmReservation
                         row("RoomStatusID") = RoomStatusID.OPEN
                         row("Narration") = fCancelReserv.GetResults._ReturnNarration
                     Next
-                Case frmCancelReservation.ReservationOperation.RoomUpgrade
+                Case frmCancelReservation.ReservationOperation.ROOM_UPDRADE
                     For Each row As DataRow In dr
                         row("ReservationTypeID") = ReservationType.CANCELED_AGAINST_ROOM_UPGRADE
                         row("RoomStatusID") = RoomStatusID.OPEN
                         row("Narration") = fCancelReserv.GetResults._ReturnNarration
                     Next
-                Case frmCancelReservation.ReservationOperation.Reschedule
+                Case frmCancelReservation.ReservationOperation.RESCHEDULED
 
 
                     If DB.GetRowCount("SL_BillingDetails", "IsDeleted=0 AND ReferenceDAutoID IN (" & RDates & ")") > 0 Then

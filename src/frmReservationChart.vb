@@ -185,7 +185,7 @@ Public Class frmReservationChart
 
             'load the reservation data for reservation only into memory 
             Call ShowWait(objWaiting, True, "Please Wait ...")
-            MyFilter = LoadQuery.GetQuery(EnumDravoNix.RESERVATIONCHART)
+            MyFilter = LoadQuery.GetQuery(AppENUMS.Query.RESERVATION_GET_RESERVATION_CHART)
             MyFilter = MyFilter.Replace("varFromDate", lblFromDate.Text)
             ' Adds the end of the day so bookings on the last date are included.
             MyFilter = MyFilter.Replace("varToDate", lblToDate.Text & " 23:59:59")

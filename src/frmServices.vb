@@ -8,7 +8,7 @@ Public Class frmServices
     ''' This holds the service currently in the editor. Update writes to it, and Delete is called
     ''' through it.
     ''' </summary>
-    Private _Services As New Services(Nothing)
+    Private _Services As New Services()
 
     Public Sub New()
         InitializeComponent()
@@ -57,7 +57,7 @@ Public Class frmServices
 
             ' The stored TransactionModeID is the Services.TransactionMode value, and the text is
             ' display only.
-            Row = objDT.NewRow : Row("TransactionModeID") = Services.TransactionMode.DebitCredit : Row("TransactionMode") = "Debit / Credit" : objDT.Rows.Add(Row)
+            Row = objDT.NewRow : Row("TransactionModeID") = Services.TransactionMode.Debit_Credit : Row("TransactionMode") = "Debit / Credit" : objDT.Rows.Add(Row)
             Row = objDT.NewRow : Row("TransactionModeID") = Services.TransactionMode.Debit : Row("TransactionMode") = "Debit" : objDT.Rows.Add(Row)
             Row = objDT.NewRow : Row("TransactionModeID") = Services.TransactionMode.Credit : Row("TransactionMode") = "Credit" : objDT.Rows.Add(Row)
 
@@ -178,7 +178,7 @@ Public Class frmServices
         Try
             lblStatus.Text = Nothing
             ' A fresh object with no ServiceAutoID makes the next Update create a new service.
-            _Services = New Services(Nothing)
+            _Services = New Services()
 
             txtServiceTitle.Text = Nothing
             txtServicePrintTitle.Text = Nothing
@@ -188,7 +188,7 @@ Public Class frmServices
             txtServiceCharge.Text = 0
             txtLuxaryTaxPercentage.Text = 0
             ' New services default to Debit / Credit.
-            cmbTransactionMode.SelectedValue = Services.TransactionMode.DebitCredit
+            cmbTransactionMode.SelectedValue = Services.TransactionMode.Debit_Credit
             chkNarrationRequired.Checked = False
             chkBlocked.Checked = False
             chkIsAccommodation.Checked = False

@@ -1,0 +1,78 @@
+Imports System.Diagnostics
+Imports System.IO
+Imports System.Net.Sockets
+
+''' <summary>Starts the SQL Server stand-in on a new database made from the shipped script and signs in the administrator.</summary>
+Public Class ServerFixture
+    Implements IDisposable
+    Public Shared ReadOnly Root As String = FindRoot()
+    Private _Server As Process
+
+    Private Shared Function FindRoot() As String
+        Dim Folder As String = AppDomain.CurrentDomain.BaseDirectory
+        Do Until Directory.Exists(Path.Combine(Folder, "stubs"))
+            Folder = Path.GetDirectoryName(Folder.TrimEnd(Path.DirectorySeparatorChar))
+        Loop
+        Return Folder
+    End Function
+
+    Public Sub New()
+        Dim Database As String = Path.Combine(Path.GetTempPath(), "dravonix-test-" & Guid.NewGuid.ToString & ".db")
+        _Server = Process.Start(New ProcessStartInfo("mono", String.Join(" ", Path.Combine(Root, "stubs/SqlServer/bin/Debug/net48/SqlServer.exe"), "14339", Database, Path.Combine(Root, "src/Database/DravoNix.sql"))) With {.UseShellExecute = False})
+        For Attempt As Integer = 1 To 100
+            Try
+                Using Client As New TcpClient("127.0.0.1", 14339)
+                End Using
+                Exit For
+            Catch ex As SocketException
+                Threading.Thread.Sleep(200)
+            End Try
+        Next
+        CurrentUser.SignIn(DLLObjects.UserInfo.Find("admin", "admin"))
+        ApplicationEssential.MyTodaysDate = DB.GetDateTime(0)
+        DefaultModule.objSetting = New Settings
+        DefaultModule.objBuffer = New Buffer
+        DefaultModule.objTax = New ST_Tax
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If Not _Server.HasExited Then _Server.Kill()
+    End Sub
+End Class
+
+<CollectionDefinition("Server")>
+Public Class ServerCollection
+    Implements ICollectionFixture(Of ServerFixture)
+End Class
+
+''' <summary>Answers the dialogs a call opens: each modal form is handed to Answer (by default closed) and its texts noted.</summary>
+Public Module Dialogs
+    Public Function WhileShowing(ByVal Body As Action, Optional ByVal Answer As Action(Of Form) = Nothing) As List(Of String)
+        Dim Seen As New List(Of String)
+        Dim Ticker As New Timer With {.Interval = 150}
+        AddHandler Ticker.Tick, Sub()
+                                    Dim Dialog As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(F) F.Modal AndAlso F.Visible)
+                                    If Dialog Is Nothing Then Exit Sub
+                                    Ticker.Stop()
+                                    Seen.Add(Dialog.Text & ": " & String.Join(" ", AllControls(Dialog).OfType(Of Label).Select(Function(L) L.Text)))
+                                    If Answer Is Nothing Then Dialog.Close() Else Answer(Dialog)
+                                    Ticker.Start()
+                                End Sub
+        Ticker.Start()
+        Try
+            Body()
+        Finally
+            Ticker.Dispose()
+        End Try
+        Return Seen
+    End Function
+
+    Public Function AllControls(ByVal Parent As Control) As IEnumerable(Of Control)
+        Return Parent.Controls.Cast(Of Control).SelectMany(Function(C) {C}.Concat(AllControls(C)))
+    End Function
+
+    ''' <summary>Clicks the first button of the dialog whose text starts with Caption.</summary>
+    Public Sub Click(ByVal Dialog As Form, ByVal Caption As String)
+        AllControls(Dialog).OfType(Of Button).First(Function(B) B.Text.StartsWith(Caption)).PerformClick()
+    End Sub
+End Module
