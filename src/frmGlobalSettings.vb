@@ -68,8 +68,6 @@ Public Class frmGlobalSettings
     Private Sub UpdateData(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblUpdate.Click
         Try
             lblStatus.Text = Nothing
-            If ApplicationEssential.CheckAccessRight(AccessRights.CONFIGURATION_MANAGE_GLOBAL, False, False) = False Then Exit Sub
-
             With _Settings
                 ' On the first run the defaults carry no PropertyID; the row must carry the
                 ' location that New Settings looks for.
