@@ -30,12 +30,8 @@ Public Class BoardTests
         Return MAutoID
     End Function
 
-    ''' <summary>The board as StartApplication opens it (with the tile size and environment InitilizationObjects sets), shown modeless.</summary>
+    ''' <summary>The board as StartApplication opens it, shown modeless.</summary>
     Private Shared Function OpenBoard() As frmOccupancy
-        DefaultModule.OccupancyLebalFont = New Font("Tahoma", 8, FontStyle.Bold)
-        DefaultModule.OccupancyLabalWidht = 185
-        DefaultModule.OccupancyLabalHeight = 130
-        If DefaultModule._Enivornment Is Nothing Then DefaultModule._Enivornment = New DravoNixEnvironment
         Dim Board As New frmOccupancy
         Assert.DoesNotContain(WhileShowing(Sub() Board.Show()), Function(S) S.StartsWith("Error"))
         Return Board
@@ -216,28 +212,22 @@ Public Class BoardTests
         Dim MAutoID = AddStay("Overdue Guest", "104 STD", 1, Arrival, Now.AddHours(-3))
         Dim Visits As Integer = 0
         Dim Offered As Boolean
-        DefaultModule.objWaiting = New LiveLineD20.Waiting
-        Try
-            Dim Seen = WhileShowing(Sub() ShowRoomExtend(),
-                                    Sub(F)
-                                        If TypeOf F Is frmExtendStay Then Visits += 1
-                                        If Not TypeOf F Is frmExtendStay OrElse Visits > 1 Then F.Close() : Exit Sub
-                                        Dim Extend = CType(F, frmExtendStay)
-                                        For Each R As DataRow In CType(Extend.dgvAvailableRooms.DataSource, DataTable).Rows
-                                            R("RoomStatus") = (R("ReservationMAutoID").ToString = MAutoID)
-                                            Offered = Offered OrElse R("ReservationMAutoID").ToString = MAutoID
-                                        Next
-                                        F.BeginInvoke(Sub() ClickOn(Extend.lblSelect))
-                                    End Sub)
-            Assert.True(Offered)
-            Assert.Contains(Seen, Function(S) S.StartsWith("Room Extend"))
-            Dim Nights = DB.Run("SELECT ArrivalDateTime, RoomTitle FROM tblReservationD WHERE ReservationMAutoID=@p0 AND IsDeleted=0 ORDER BY ArrivalDateTime", MAutoID)
-            Assert.Equal(2, Nights.Rows.Count)
-            Assert.Equal(Arrival.Date.AddDays(1), CDate(Nights.Rows(1)("ArrivalDateTime")).Date)
-            Assert.Equal("104 STD", Nights.Rows(1)("RoomTitle"))
-        Finally
-            DefaultModule.objWaiting.Close()
-            DefaultModule.objWaiting = Nothing
-        End Try
+        Dim Seen = WhileShowing(Sub() ShowRoomExtend(),
+                                Sub(F)
+                                    If TypeOf F Is frmExtendStay Then Visits += 1
+                                    If Not TypeOf F Is frmExtendStay OrElse Visits > 1 Then F.Close() : Exit Sub
+                                    Dim Extend = CType(F, frmExtendStay)
+                                    For Each R As DataRow In CType(Extend.dgvAvailableRooms.DataSource, DataTable).Rows
+                                        R("RoomStatus") = (R("ReservationMAutoID").ToString = MAutoID)
+                                        Offered = Offered OrElse R("ReservationMAutoID").ToString = MAutoID
+                                    Next
+                                    F.BeginInvoke(Sub() ClickOn(Extend.lblSelect))
+                                End Sub)
+        Assert.True(Offered)
+        Assert.Contains(Seen, Function(S) S.StartsWith("Room Extend"))
+        Dim Nights = DB.Run("SELECT ArrivalDateTime, RoomTitle FROM tblReservationD WHERE ReservationMAutoID=@p0 AND IsDeleted=0 ORDER BY ArrivalDateTime", MAutoID)
+        Assert.Equal(2, Nights.Rows.Count)
+        Assert.Equal(Arrival.Date.AddDays(1), CDate(Nights.Rows(1)("ArrivalDateTime")).Date)
+        Assert.Equal("104 STD", Nights.Rows(1)("RoomTitle"))
     End Sub
 End Class

@@ -7,6 +7,7 @@ Public Class ServerFixture
     Implements IDisposable
     Public Shared ReadOnly Root As String = FindRoot()
     Private _Server As Process
+    Private _Database As String = Path.Combine(Path.GetTempPath(), "dravonix-test-" & Guid.NewGuid.ToString & ".db")
 
     Private Shared Function FindRoot() As String
         Dim Folder As String = AppDomain.CurrentDomain.BaseDirectory
@@ -17,8 +18,7 @@ Public Class ServerFixture
     End Function
 
     Public Sub New()
-        Dim Database As String = Path.Combine(Path.GetTempPath(), "dravonix-test-" & Guid.NewGuid.ToString & ".db")
-        _Server = Process.Start(New ProcessStartInfo("mono", String.Join(" ", Path.Combine(Root, "stubs/SqlServer/bin/Debug/net48/SqlServer.exe"), "14339", Database, Path.Combine(Root, "src/Database/DravoNix.sql"))) With {.UseShellExecute = False})
+        _Server = Process.Start(New ProcessStartInfo("mono", String.Join(" ", Path.Combine(Root, "stubs/SqlServer/bin/Debug/net48/SqlServer.exe"), "14339", _Database, Path.Combine(Root, "src/Database/DravoNix.sql"))) With {.UseShellExecute = False})
         For Attempt As Integer = 1 To 100
             Try
                 Using Client As New TcpClient("127.0.0.1", 14339)
@@ -30,13 +30,14 @@ Public Class ServerFixture
         Next
         CurrentUser.SignIn(DLLObjects.UserInfo.Find("admin", "admin"))
         ApplicationEssential.MyTodaysDate = DB.GetDateTime(0)
-        DefaultModule.objSetting = New Settings
-        DefaultModule.objBuffer = New Buffer
-        DefaultModule.objTax = New ST_Tax
+        ' The objects StartApplication makes before the board opens.
+        GetType(DefaultModule).GetMethod("InitilizationObjects", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).Invoke(Nothing, Nothing)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
         If Not _Server.HasExited Then _Server.Kill()
+        _Server.WaitForExit()
+        File.Delete(_Database)
     End Sub
 End Class
 
