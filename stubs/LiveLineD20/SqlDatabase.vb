@@ -6,11 +6,7 @@ Imports System.Data.SqlClient
 Imports System.IO
 
 Public Class SqlDatabase
-    Public ReadOnly Property ConnectionString As String
-        Get
-            Return ConfigurationManager.AppSettings("ConnectionString")
-        End Get
-    End Property
+    Public ConnectionString As String = ConfigurationManager.AppSettings("ConnectionString")
 
     ''' <summary>A new, closed connection to the program's database.</summary>
     Public ReadOnly Property SqlConnection As SqlConnection

@@ -2,7 +2,7 @@ Imports System.Diagnostics
 Imports System.IO
 Imports System.Net.Sockets
 
-''' <summary>Starts the SQL Server stand-in on a new database made from the shipped script and signs in the administrator.</summary>
+''' <summary>Starts the SQL Server stand-in on a free port and a new database made from the shipped script and signs in the administrator.</summary>
 Public Class ServerFixture
     Implements IDisposable
     Public Shared ReadOnly Root As String = FindRoot()
@@ -18,10 +18,15 @@ Public Class ServerFixture
     End Function
 
     Public Sub New()
-        _Server = Process.Start(New ProcessStartInfo("mono", String.Join(" ", Path.Combine(Root, "stubs/SqlServer/bin/Debug/net48/SqlServer.exe"), "14339", _Database, Path.Combine(Root, "src/Database/DravoNix.sql"))) With {.UseShellExecute = False})
+        Dim Free As New TcpListener(Net.IPAddress.Loopback, 0)
+        Free.Start()
+        Dim Port As Integer = CType(Free.LocalEndpoint, Net.IPEndPoint).Port
+        Free.Stop()
+        DB.ConnectionString = "Data Source=127.0.0.1," & Port & ";Initial Catalog=DravoNix;User ID=sa;Password=DravoNix;Encrypt=False;Pooling=False"
+        _Server = Process.Start(New ProcessStartInfo("mono", String.Join(" ", Path.Combine(Root, "stubs/SqlServer/bin/Debug/net48/SqlServer.exe"), Port, _Database, Path.Combine(Root, "src/Database/DravoNix.sql"))) With {.UseShellExecute = False})
         For Attempt As Integer = 1 To 100
             Try
-                Using Client As New TcpClient("127.0.0.1", 14339)
+                Using Client As New TcpClient("127.0.0.1", Port)
                 End Using
                 Exit For
             Catch ex As SocketException
