@@ -147,9 +147,9 @@ Public Class ManagePriceList
             ' Start at today 00:00 and end one minute earlier make the default window read 00:00
             ' to 23:59, covering the whole day.
             dtpEndTime.Value = Today.Date.AddMinutes(-1)
-            dtpActivationDate.Text = Today.Date
+            dtpActivationDate.Value = Today.Date
             ' A new list expires ten years after its activation date unless this is changed.
-            dtpExpiryDate.Text = dtpActivationDate.Value.AddYears(10)
+            dtpExpiryDate.Value = dtpActivationDate.Value.AddYears(10)
             txtPriceListTitle.Focus()
         Catch ex As Exception
             ShowError(Err)
@@ -276,8 +276,8 @@ Public Class ManagePriceList
             chkFriday.Checked = CType(strWeekDays.Substring(5, 1), Boolean)
             chkSaturday.Checked = CType(strWeekDays.Substring(6, 1), Boolean)
             txtPriceListTitle.Text = objPriceList.PriceListTitle
-            dtpActivationDate.Text = objPriceList.ActivationDate
-            dtpExpiryDate.Text = objPriceList.ExpiryDate
+            dtpActivationDate.Value = objPriceList.ActivationDate
+            dtpExpiryDate.Value = objPriceList.ExpiryDate
             dtpStartTime.Value = objPriceList.StartTime
             dtpEndTime.Value = objPriceList.EndTime
             chkIsForce.Checked = objPriceList.IsForce

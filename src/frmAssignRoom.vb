@@ -260,7 +260,7 @@ Public Class frmAssignRoom
             ' room count check finds the room in a status other than vacant or
             ' dirty-for-day-checkout.
             For Each dRow In table.Select
-                If DB.GetRowCount("tblReservationD", "RoomTitle='" & Replace(_RoomTitle, "'", "''") & "' AND RoomCategoryID=" & _RoomCategoryID & " AND IsDeleted=0 AND PropertyID=" & CurrentUser.LocationID & " AND ReservationTypeID IN (" & AppENUMS.ReservationType.ReservationType_Reservation & "," & AppENUMS.ReservationType.ReservationType_Departure & "," & AppENUMS.ReservationType.ReservationType_InHouse & ") AND RoomStatusID NOT IN(" & AppENUMS.RoomStatus.Status_DirtyForDayCheckOut & "," & AppENUMS.RoomStatus.Status_Vacant & ")") > 0 Then
+                If DB.GetRowCount("tblReservationD", "RoomTitle='" & Replace(_RoomTitle, "'", "''") & "' AND RoomCategoryID=" & _RoomCategoryID & " AND IsDeleted=0 AND PropertyID='" & CurrentUser.LocationID & "' AND ReservationTypeID IN (" & AppENUMS.ReservationType.ReservationType_Reservation & "," & AppENUMS.ReservationType.ReservationType_Departure & "," & AppENUMS.ReservationType.ReservationType_InHouse & ") AND RoomStatusID NOT IN(" & AppENUMS.RoomStatus.Status_DirtyForDayCheckOut & "," & AppENUMS.RoomStatus.Status_Vacant & ")") > 0 Then
                     Exit For
                 End If
                 ' A row is skipped when its arrival date matches the last date that got the room,

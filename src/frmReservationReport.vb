@@ -108,8 +108,8 @@ Public Class frmReservationReport
 
     Private Sub SelectDate(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblFromDate.Click, lblToDate.Click
         Try
-            ' When ModifyDate returns True the combos are not reloaded.
-            If ModifyDate(sender, False) Then Exit Sub
+            ' The combos are reloaded only when a new date was picked.
+            If Not ModifyDate(sender, False) Then Exit Sub
             LoadFilterContains(lblFromDate.Text, lblToDate.Text)
         Catch ex As Exception
             ShowError(Err)

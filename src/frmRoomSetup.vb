@@ -475,8 +475,8 @@ Public Class frmRoomSetup
             objManagePriceList.ShowDialog()
 
             ShowWait(objWaiting, True, "Please Wait ...")
-            ''Reload Services Table.
-            objBuffer.LoadServices()
+            ''Reload Price List Table.
+            objBuffer.LoadPriceList()
 
             ' The combo is refilled after the buffer reload, so price lists changed in the dialog
             ' appear in it.

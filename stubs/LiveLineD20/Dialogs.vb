@@ -335,9 +335,8 @@ Public Class About
     Inherits Form
 
     Sub New()
-        Dim app = Reflection.Assembly.GetEntryAssembly().GetName()
-        Controls.Add(New Label With {.Bounds = New Rectangle(12, 12, 296, 50), .Text = app.Name & vbCrLf & "Version " & app.Version.ToString()})
-        DialogFrame(Me, "About " & app.Name, 320, 104, "OK", Nothing)
+        Controls.Add(New Label With {.Bounds = New Rectangle(12, 12, 296, 50), .Text = Application.ProductName & vbCrLf & "Version " & Application.ProductVersion})
+        DialogFrame(Me, "About " & Application.ProductName, 320, 104, "OK", Nothing)
     End Sub
 End Class
 

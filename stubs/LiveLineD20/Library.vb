@@ -33,7 +33,6 @@ Public Class LiveLineMD10
             KeyValue = Guid.NewGuid.ToString
             Row(_MasterKey) = KeyValue
             Master.Rows.Add(Row)
-            RaiseEvent OnReset()
         End If
         RaiseEvent OnDataLoad(Master, Detail, KeyValue, IsNewRow)
     End Sub
@@ -59,19 +58,20 @@ Public Class LiveLineMD10
                 Continue For
             End If
             If IsDBNull(Row(Key)) OrElse Row(Key).ToString = "" Then Row(Key) = Guid.NewGuid.ToString
+            ' A changed row is found by the key it was loaded with; the key itself may have changed.
             Dim Names As New List(Of String)
-            Dim Values As New List(Of Object) From {Row(Key)}
+            Dim Values As New List(Of Object) From {If(Row.RowState = DataRowState.Modified, Row(Key, DataRowVersion.Original), Row(Key))}
             For Each Column As DataColumn In Data.Columns
-                If Column.ColumnName <> Key AndAlso TableColumns.Contains(Column.ColumnName) AndAlso Not IsDBNull(Row(Column)) Then
+                If TableColumns.Contains(Column.ColumnName) AndAlso Not IsDBNull(Row(Column)) Then
                     Names.Add(Column.ColumnName)
                     Values.Add(Row(Column))
                 End If
             Next
             Dim Sql As String
-            If DB.Run("SELECT COUNT(*) FROM " & Table & " WHERE " & Key & "=@p0", Row(Key)).Rows(0)(0) > 0 Then
+            If DB.Run("SELECT COUNT(*) FROM " & Table & " WHERE " & Key & "=@p0", Values(0)).Rows(0)(0) > 0 Then
                 Sql = "UPDATE " & Table & " SET " & String.Join(",", Names.Select(Function(N, I) N & "=@p" & (I + 1))) & " WHERE " & Key & "=@p0"
             Else
-                Sql = "INSERT INTO " & Table & " (" & Key & If(Names.Count > 0, "," & String.Join(",", Names), "") & ") VALUES (@p0" & String.Concat(Names.Select(Function(N, I) ",@p" & (I + 1))) & ")"
+                Sql = "INSERT INTO " & Table & " (" & String.Join(",", Names) & ") VALUES (" & String.Join(",", Names.Select(Function(N, I) "@p" & (I + 1))) & ")"
             End If
             DB.Run(Sql, Values.ToArray)
         Next

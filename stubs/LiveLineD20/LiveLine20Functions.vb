@@ -50,7 +50,7 @@ Public Module LiveLine20Functions
                 Return CDate(Value).ToString("dd MMM yyyy HH:mm:ss", Inv)
             Case Is <= FormatType.ServerDate
                 Return CDate(Value).ToString("dd MMM yyyy", Inv)
-            Case FormatType.Percentage, FormatType.PercentageComplete
+            Case FormatType.Percentage
                 Return Val(Value).ToString("0.00", Inv) & "%"
             Case Else
                 Return Val(Value).ToString("0." & New String("0"c, If(Decimals > 0, Decimals, 2)), Inv)
