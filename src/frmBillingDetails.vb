@@ -58,7 +58,7 @@ Public Class frmBillingDetails
                 ' cmbRoom.
                 While dtDate < ApplicationEssential.MyTodaysDate
                     Dim drNewDate As DataRow = _Dates.NewRow()
-                    drNewDate("Dates") = Format(dtDate, "dd MMM")
+                    drNewDate("Dates") = Format(dtDate, "dd MMM yyyy")
                     drNewDate("FullDate") = Format(dtDate, "dd MMM")
                     _Dates.Rows.Add(drNewDate)
                     dtDate = dtDate.AddDays(1)
@@ -271,7 +271,7 @@ Public Class frmBillingDetails
             _Dates.Rows.Clear()
             While dtDate < ApplicationEssential.MyTodaysDate
                 dr = _Dates.NewRow()
-                dr("Dates") = Format(dtDate, "dd MMM")
+                dr("Dates") = Format(dtDate, "dd MMM yyyy")
                 dr("FullDate") = Format(dtDate, "dd MMM")
                 _Dates.Rows.Add(dr)
                 dtDate = dtDate.AddDays(1)

@@ -47,7 +47,7 @@ Partial Public Class frmReservation
             If strAccountsMAutoID <> Nothing Then
                 ' Only added when the source had an account master for that year.
                 Query += ";UPDATE ST_AccountsM SET IsDeleted=1 WHERE ReferenceAutoID='" & EscapeSql(SourceAutoID) & "'"
-                Query += ";UPDATE ST_AccountsD SET ReferenceKeyID='" & EscapeSql(SourceAutoID) & "',AccountsMAutoID='" & EscapeSql(strAccountsMAutoID) & "' WHERE ReferenceKeyID='" & EscapeSql(DestinationAutoID) & "'"
+                Query += ";UPDATE ST_AccountsD SET ReferenceKeyID='" & EscapeSql(DestinationAutoID) & "',AccountsMAutoID='" & EscapeSql(strAccountsMAutoID) & "' WHERE ReferenceKeyID='" & EscapeSql(SourceAutoID) & "'"
             End If
 
             ' Every statement is joined with ";" and sent in one call. An exception anywhere goes

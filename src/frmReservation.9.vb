@@ -272,10 +272,10 @@ Partial Public Class frmReservation
         Try
             If dgvRoomInformation.RowCount = 0 Then Exit Sub
             If ApplicationEssential.CheckAccessRight(AppENUMS.AccessRights.RESERVATION_CHECK_OUT, False, False) = False Then Exit Sub
-            ' Only confirmed or tentative reservations can be checked out here. Any other type
-            ' leaves without a message.
+            ' Only checked-in stays can be checked out here. Any other type leaves without a
+            ' message.
             Select Case CInt(lblReservationTypeDisplay.Tag)
-                Case AppENUMS.ReservationType.CONFIRMED_RESERVATION, AppENUMS.ReservationType.TENTATIVE_RESERVATION
+                Case AppENUMS.ReservationType.DIRECT_CHECK_INN, AppENUMS.ReservationType.CHECK_INN_FROM_RESERVATION
                     Dim SQL As String = "SELECT GuestName,IsCheckedOut,ReservationDateTime FROM tblReservationM WHERE ReservationMAutoID='" & _dtMasterTable.Rows(0).Item("ReservationMAutoID").ToString & "'"
                     Dim dt As DataTable = DB.ExecuteQuery(SQL, True)
                     ' If the master reservation cannot be found in the database, the checkout

@@ -100,7 +100,9 @@ Public Class AccountsLib
         Reservation = 1
         SALE = 2
         JOURNAL = 3
+        PAYMENT = 4
         Accounts = 5
+        REFUND = 6
     End Enum
     Public Enum VoucherTag
         NORMAL = 1
@@ -140,9 +142,10 @@ Public Class AccountsLib
             Return EnumTable(GetType(VoucherTag))
         End Get
     End Property
+    ''' <summary>The types a voucher can be entered with (Auto is not one).</summary>
     Public ReadOnly Property VoucherTypes As DataTable
         Get
-            Return EnumTable(GetType(VoucherType))
+            Return New DataView(EnumTable(GetType(VoucherType)), "ValueColumn>0", "ValueColumn", DataViewRowState.CurrentRows).ToTable
         End Get
     End Property
 
@@ -383,38 +386,48 @@ Public Class Splash
     End Sub
 End Class
 
-''' <summary>Voucher list of a reference, with a form to add a receipt or payment.</summary>
+''' <summary>Voucher list of a reference (or of the member chosen), with a form to add a receipt or payment.</summary>
 Public Class Accounts
     Inherits Form
     Private _ReferenceKeyID As String
     Private _Lib As AccountsLib
     Private grdVouchers As New DataGridView With {.Dock = DockStyle.Fill, .ReadOnly = True, .AllowUserToAddRows = False}
     Private lblBalance As New Label With {.Dock = DockStyle.Bottom}
+    Private Entry As New FlowLayoutPanel With {.Dock = DockStyle.Top, .Height = 34}
 
     Public Sub New(ByVal Members As DataTable, ByVal ValueColumn As String, ByVal TitleColumn As String, ByVal MemberNoColumn As String)
-        Me.New(Members.Rows(0)(ValueColumn).ToString, Members.Rows(0)(TitleColumn).ToString, AccountsLib.VoucherType.Accounts, "", "")
+        Me.New(Nothing, "Members", AccountsLib.VoucherType.Accounts, "", "")
+        Dim cmbMember As New ComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList, .Width = 180, .DisplayMember = TitleColumn, .ValueMember = ValueColumn, .DataSource = Members}
+        AddHandler cmbMember.SelectedIndexChanged, Sub() ShowAccount(cmbMember.SelectedValue)
+        AddHandler Load, Sub() ShowAccount(cmbMember.SelectedValue)
+        Entry.Controls.Add(cmbMember)
+        Entry.Controls.SetChildIndex(cmbMember, 0)
     End Sub
 
     Public Sub New(ByVal ReferenceKeyID As String, ByVal Caption As Object, ByVal Type As AccountsLib.VoucherType, ByVal GuestName As String, ByVal ReservationNumber As String)
-        _ReferenceKeyID = ReferenceKeyID
-        _Lib = New AccountsLib(ReferenceKeyID)
         Text = "Accounts - " & Caption & " " & GuestName & " " & ReservationNumber
-        ClientSize = New Size(640, 360)
+        ClientSize = New Size(720, 360)
         StartPosition = FormStartPosition.CenterScreen
-        Dim Entry As New FlowLayoutPanel With {.Dock = DockStyle.Top, .Height = 34}
-        Dim cmbType As New ComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList, .DataSource = _Lib.VoucherTypes, .DisplayMember = "DisplayColumn", .ValueMember = "ValueColumn"}
-        Dim cmbMode As New ComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList, .DataSource = _Lib.PayModes, .DisplayMember = "DisplayColumn", .ValueMember = "ValueColumn"}
+        Dim cmbType As New ComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList, .DisplayMember = "DisplayColumn", .ValueMember = "ValueColumn", .DataSource = New AccountsLib(Nothing).VoucherTypes}
+        Dim cmbMode As New ComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList, .DisplayMember = "DisplayColumn", .ValueMember = "ValueColumn", .DataSource = New AccountsLib(Nothing).PayModes}
         Dim txtAmount As New TextBox With {.Width = 80}
         Dim txtNarration As New TextBox With {.Width = 160}
         Dim btnAdd As New Button With {.Text = "Add"}
         AddHandler btnAdd.Click, Sub()
-                                     If Val(txtAmount.Text) <= 0 Then Exit Sub
+                                     If _Lib Is Nothing OrElse Val(txtAmount.Text) <= 0 Then Exit Sub
                                      _Lib.AddVoucher(_ReferenceKeyID, cmbType.SelectedValue, DB.GetDateTime, Val(txtAmount.Text), txtNarration.Text, 0, AccountsLib.VoucherTag.NORMAL, cmbMode.SelectedValue, False, Nothing)
                                      LoadVouchers()
                                  End Sub
+        AddHandler Load, Sub() cmbType.SelectedValue = CInt(If(Type = AccountsLib.VoucherType.Auto, AccountsLib.VoucherType.Accounts, Type))
         Entry.Controls.AddRange(New Control() {cmbType, cmbMode, txtAmount, txtNarration, btnAdd})
         Controls.AddRange(New Control() {grdVouchers, Entry, lblBalance})
-        cmbType.SelectedValue = CInt(If(Type = AccountsLib.VoucherType.Auto, AccountsLib.VoucherType.Accounts, Type))
+        ShowAccount(ReferenceKeyID)
+    End Sub
+
+    Private Sub ShowAccount(ByVal ReferenceKeyID As Object)
+        If ReferenceKeyID Is Nothing OrElse TypeOf ReferenceKeyID Is DataRowView Then Exit Sub
+        _ReferenceKeyID = ReferenceKeyID.ToString
+        _Lib = New AccountsLib(_ReferenceKeyID)
         LoadVouchers()
     End Sub
 

@@ -94,9 +94,9 @@ Public Class SqlDatabase
     End Function
 
     Public Sub PopulateCombo(ByVal Combo As ComboBox, ByVal Data As DataTable, ByVal DisplayMember As String, ByVal ValueMember As String, Optional ByVal FirstItem As Object = Nothing, Optional ByVal SelectedValue As Object = Nothing)
-        Combo.DataSource = Data
         Combo.DisplayMember = DisplayMember
         Combo.ValueMember = ValueMember
+        Combo.DataSource = Data
         If SelectedValue IsNot Nothing Then Combo.SelectedValue = SelectedValue
     End Sub
 
