@@ -248,11 +248,11 @@ Public Class AppENUMS
         ALL = 9
         ReservationType_All = 9
         PENDING_RESERVATION = 0
+        PRE_RESERVATION = 0
         CONFIRM_RESERVATION = 1
         RESERVATION = 1
         ADVANCE_DEPOSIT_RESERVATION = 1
         ReservationType_Reservation = 1
-        PRE_RESERVATION = 1
         BOOKING = 1
         CONFIRMED_WAITING_RESERVATION = 2
         WAIT_LIST = 2

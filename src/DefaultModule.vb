@@ -176,7 +176,6 @@ Module DefaultModule
     Public Function GetReservationNumber() As String
        
         Dim MyReservationNumber As String = Nothing
-        Dim MyToDaysDate As Date = MyTodaysDate
 
 
         Try
@@ -195,7 +194,6 @@ Module DefaultModule
     Public Function GetInvoiceNumber(ByVal SerialNumber As Boolean) As String
 
         Dim MyReservationNumber As String = Nothing
-        Dim MyToDaysDate As Date = MyTodaysDate
 
         Try
 

@@ -5,7 +5,6 @@ Public Class frmCancelReservation
         NO_SHOW
         RESCHEDULED
         ROOM_UPDRADE
-        ShowcauseNotice
     End Enum
     Public Structure MyValue
         Dim _ReturnType As LiveLineD20.DLLObjects.MyReturnType

@@ -235,7 +235,7 @@ Partial Public Class frmReservation
                         row("RoomStatusID") = RoomStatusID.OPEN
                         row("Narration") = fCancelReserv.GetResults._ReturnNarration
                     Next
-                Case frmCancelReservation.ReservationOperation.ShowcauseNotice
+                Case frmCancelReservation.ReservationOperation.REMOVE
 
                     If DB.GetRowCount("SL_BillingDetails", "IsDeleted=0 AND ReferenceDAutoID IN (" & RDates & ")") > 0 Then
                         Dim msg As New MessageBox2("Billing Details Found," & vbNewLine & "Room Cannot be Canceled", "Reservation", MessageBox2.MessageIcons.Warning, _BEEP, 10, Nothing, False)

@@ -19,7 +19,7 @@ Public Class LiveLineMD10
     ''' <summary>Loads the master row of the key and its details; no key (or an unknown one) gives a new master row.</summary>
     Public Sub Load(ByVal KeyValue As String)
         Dim Master As DataTable = DB.Run("SELECT " & _MasterSelect & " FROM " & _MasterTable & " WHERE " & _MasterKey & "=@p0", If(KeyValue, ""))
-        Dim Detail As DataTable = DB.Run("SELECT " & _DetailSelect & " FROM " & _DetailTable & " WHERE " & _MasterKey & "=@p0 AND IsDeleted=0", If(KeyValue, ""))
+        Dim Detail As DataTable = DB.Run("SELECT " & _DetailSelect & " FROM " & _DetailTable & " WHERE " & _MasterKey & "=@p0", If(KeyValue, ""))
         Dim IsNewRow As Boolean = Master.Rows.Count = 0
         If IsNewRow Then
             Dim Row As DataRow = Master.NewRow
@@ -59,10 +59,11 @@ Public Class LiveLineMD10
             End If
             If IsDBNull(Row(Key)) OrElse Row(Key).ToString = "" Then Row(Key) = Guid.NewGuid.ToString
             ' A changed row is found by the key it was loaded with; the key itself may have changed.
+            ' An empty date (VB's Nothing) is no value: the column keeps its default or stored value.
             Dim Names As New List(Of String)
             Dim Values As New List(Of Object) From {If(Row.RowState = DataRowState.Modified, Row(Key, DataRowVersion.Original), Row(Key))}
             For Each Column As DataColumn In Data.Columns
-                If TableColumns.Contains(Column.ColumnName) AndAlso Not IsDBNull(Row(Column)) Then
+                If TableColumns.Contains(Column.ColumnName) AndAlso Not IsDBNull(Row(Column)) AndAlso Not Row(Column).Equals(Date.MinValue) Then
                     Names.Add(Column.ColumnName)
                     Values.Add(Row(Column))
                 End If

@@ -95,12 +95,15 @@ Public Module LiveLine20Functions
         Return True
     End Function
 
-    ''' <summary>Lets the user pick a new date for the label; True when it changed.</summary>
+    ''' <summary>Lets the user pick a new date for the label (starting from the date in its Tag or Text); True when it
+    ''' changed, with the label's Text and Tag set to the new date.</summary>
     Public Function ModifyDate(ByVal DateLabel As Label, Optional ByVal AllowPastDate As Boolean = True) As Boolean
         Dim Value As Date
-        If Not Date.TryParse(DateLabel.Text, CultureInfo.InvariantCulture, DateTimeStyles.None, Value) Then Value = Now.Date
+        If Not (IsDate(DateLabel.Tag) AndAlso Date.TryParse(DateLabel.Tag.ToString, Value)) AndAlso
+           Not Date.TryParse(DateLabel.Text, CultureInfo.InvariantCulture, DateTimeStyles.None, Value) Then Value = Now.Date
         If Not DatePicker.Pick(Value) Then Return False
         DateLabel.Text = FormatText(Value)
+        DateLabel.Tag = Value
         Return True
     End Function
 
