@@ -1,20 +1,6 @@
-Imports System.Reflection
-
 ''' <summary>Start-up, access rights, global settings and the occupancy board (J1, J2, J4, J5, J6, J8, J13).</summary>
 <Collection("Server")>
 Public Class BoardTests
-
-    ''' <summary>Clicks a control the way a mouse click does (labels have no PerformClick).</summary>
-    Private Shared Sub ClickOn(ByVal Target As Control)
-        GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Target, {EventArgs.Empty})
-    End Sub
-
-    Private Shared Sub TypeInto(ByVal Dialog As Form, ByVal ParamArray Texts() As String)
-        Dim Boxes = AllControls(Dialog).OfType(Of TextBox).ToList
-        For I As Integer = 0 To Texts.Length - 1
-            Boxes(I).Text = Texts(I)
-        Next
-    End Sub
 
     Private Shared Sub SignIn(ByVal Name As String)
         CurrentUser.SignIn(DLLObjects.UserInfo.Find(Name, Name))

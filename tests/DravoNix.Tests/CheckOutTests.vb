@@ -1,21 +1,8 @@
 Imports System.IO
-Imports System.Reflection
 
 ''' <summary>Extra charges, accounts, guests' IDs, check-out, split and merge of stays, and the check-out lookup (J12, J25-J29, J31, J32, J39-J41).</summary>
 <Collection("Server")>
 Public Class CheckOutTests
-
-    ''' <summary>Clicks (or double-clicks) a control the way the mouse does (labels have no PerformClick).</summary>
-    Private Shared Sub ClickOn(ByVal Target As Control, Optional ByVal Handler As String = "OnClick")
-        GetType(Control).GetMethod(Handler, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Target, {EventArgs.Empty})
-    End Sub
-
-    Private Shared Sub TypeInto(ByVal Dialog As Form, ByVal ParamArray Texts() As String)
-        Dim Boxes = AllControls(Dialog).OfType(Of TextBox).ToList
-        For I As Integer = 0 To Texts.Length - 1
-            Boxes(I).Text = Texts(I)
-        Next
-    End Sub
 
     ''' <summary>Answers the sign-in of an authorization with the administrator and confirms a Yes/No question; closes anything else.</summary>
     Private Shared Sub PermitAndConfirm(ByVal Dialog As Form)

@@ -441,16 +441,6 @@ End Class
 
 ''' <summary>What the lookup and setup tests share: driving forms as a user does, and making bookings.</summary>
 Friend Module FormDriver
-    ''' <summary>Clicks a control the way a mouse click does (labels have no PerformClick).</summary>
-    Sub ClickOn(ByVal Target As Control)
-        GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Target, {EventArgs.Empty})
-    End Sub
-
-    ''' <summary>A key pressed on the form (its KeyDown handler, as KeyPreview gives it).</summary>
-    Sub Press(ByVal Target As Form, ByVal KeyData As Keys)
-        GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Target, {New KeyEventArgs(KeyData)})
-    End Sub
-
     ''' <summary>Answers the date dialog with the day.</summary>
     Sub PickDate(ByVal Dialog As Form, ByVal Day As Date)
         Dim Calendar = AllControls(Dialog).OfType(Of MonthCalendar).FirstOrDefault

@@ -1,13 +1,8 @@
-Imports System.Reflection
 Imports System.Text.RegularExpressions
 
 ''' <summary>The printed pages: occupancy chart, new arrivals, reservation voucher, invoice, registration card (J9, J10, J22, J30, J38).</summary>
 <Collection("Server")>
 Public Class PrintTests
-
-    Private Shared Sub Press(ByVal Target As Control, ByVal Key As Keys)
-        GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Target, {New KeyEventArgs(Key)})
-    End Sub
 
     ''' <summary>Runs Body, which prints; returns the page named in the "written to" message, checked for unfilled placeholders.</summary>
     Private Shared Function Printed(ByVal Body As Action) As String

@@ -4,15 +4,6 @@ Imports System.Reflection
 <Collection("Server")>
 Public Class ReservationTests
 
-    ''' <summary>Clicks a control the way a mouse click does (labels have no PerformClick).</summary>
-    Private Shared Sub ClickOn(ByVal Target As Control)
-        GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Target, {EventArgs.Empty})
-    End Sub
-
-    Private Shared Sub Press(ByVal Target As Control, ByVal Key As Keys)
-        GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Target, {New KeyEventArgs(Key)})
-    End Sub
-
     ''' <summary>Confirms a question with Yes and closes any other dialog.</summary>
     Private Shared Sub Yes(ByVal Dialog As Form)
         If AllControls(Dialog).OfType(Of Button).Any(Function(B) B.Text = "Yes") Then Dialogs.Click(Dialog, "Yes") Else Dialog.Close()

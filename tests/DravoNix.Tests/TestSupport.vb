@@ -77,6 +77,24 @@ Public Module Dialogs
         Return Parent.Controls.Cast(Of Control).SelectMany(Function(C) {C}.Concat(AllControls(C)))
     End Function
 
+    ''' <summary>Clicks (or with Handler "OnDoubleClick", double-clicks) a control the way the mouse does (labels have no PerformClick).</summary>
+    Public Sub ClickOn(ByVal Target As Control, Optional ByVal Handler As String = "OnClick")
+        GetType(Control).GetMethod(Handler, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Target, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>A key pressed on the control (its KeyDown handler, as KeyPreview gives it to a form).</summary>
+    Public Sub Press(ByVal Target As Control, ByVal KeyData As Keys)
+        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Target, {New KeyEventArgs(KeyData)})
+    End Sub
+
+    ''' <summary>Fills the dialog's text boxes in order.</summary>
+    Public Sub TypeInto(ByVal Dialog As Form, ByVal ParamArray Texts() As String)
+        Dim Boxes = AllControls(Dialog).OfType(Of TextBox).ToList
+        For I As Integer = 0 To Texts.Length - 1
+            Boxes(I).Text = Texts(I)
+        Next
+    End Sub
+
     ''' <summary>Clicks the first button of the dialog whose text starts with Caption.</summary>
     Public Sub Click(ByVal Dialog As Form, ByVal Caption As String)
         AllControls(Dialog).OfType(Of Button).First(Function(B) B.Text.StartsWith(Caption)).PerformClick()
