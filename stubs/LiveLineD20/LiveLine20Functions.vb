@@ -132,8 +132,9 @@ Public Module LiveLine20Functions
         Return StrConv(Value, VbStrConv.ProperCase)
     End Function
 
+    ''' <summary>The program's folder, ending with a separator (callers append file names).</summary>
     Public Function GetApplicationPath() As String
-        Return AppDomain.CurrentDomain.BaseDirectory
+        Return AppDomain.CurrentDomain.BaseDirectory.TrimEnd(Path.DirectorySeparatorChar) & Path.DirectorySeparatorChar
     End Function
 
     Public Function ValideteEmailAddress(ByVal Address As String) As Boolean
