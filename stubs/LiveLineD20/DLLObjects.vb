@@ -126,46 +126,62 @@ Public Module DLLObjects
         End Function
     End Class
 
-    ''' <summary>Sign-in form: user name and password; closing it leaves the user signed out.</summary>
-    Public Class Login
+    ''' <summary>The user name and password form both sign-in stand-ins show; Accept gets the user found, or Nothing.</summary>
+    Public MustInherit Class CredentialsForm
         Inherits Form
-        Private txtUser As New TextBox With {.Left = 110, .Top = 20, .Width = 160}
-        Private txtPassword As New TextBox With {.Left = 110, .Top = 50, .Width = 160, .UseSystemPasswordChar = True}
-        Private lblStatus As New Label With {.Left = 10, .Top = 80, .Width = 270, .ForeColor = Color.Red}
+        Private txtUser As New TextBox With {.Left = 110, .Width = 160}
+        Private txtPassword As New TextBox With {.Left = 110, .Width = 160, .UseSystemPasswordChar = True}
+        Protected lblStatus As New Label With {.Left = 10, .Width = 270, .ForeColor = Color.Red}
 
-        Public Sub New(ByVal Locked As Boolean)
-            Text = "Login"
-            ClientSize = New Size(290, 145)
+        Protected Sub New(ByVal Title As String, ByVal Message As String, ByVal ButtonText As String)
+            Text = Title
+            Dim Top As Integer = If(Message = "", 20, 40)
+            ClientSize = New Size(290, Top + 125)
             FormBorderStyle = FormBorderStyle.FixedDialog
             StartPosition = FormStartPosition.CenterScreen
-            Controls.Add(New Label With {.Text = "User Name", .Left = 10, .Top = 23})
-            Controls.Add(New Label With {.Text = "Password", .Left = 10, .Top = 53})
-            Dim btnOK As New Button With {.Text = "Login", .Left = 110, .Top = 105}
-            Dim btnCancel As New Button With {.Text = "Cancel", .Left = 195, .Top = 105, .DialogResult = DialogResult.Cancel}
-            AddHandler btnOK.Click, AddressOf DoLogin
-            Controls.AddRange(New Control() {txtUser, txtPassword, lblStatus, btnOK, btnCancel})
+            txtUser.Top = Top
+            txtPassword.Top = Top + 30
+            lblStatus.Top = Top + 60
+            Dim btnOK As New Button With {.Text = ButtonText, .Left = 110, .Top = Top + 85}
+            Dim btnCancel As New Button With {.Text = "Cancel", .Left = 195, .Top = Top + 85, .DialogResult = DialogResult.Cancel}
+            AddHandler btnOK.Click, Sub()
+                                        Try
+                                            Accept(UserInfo.Find(txtUser.Text.Trim, txtPassword.Text))
+                                        Catch ex As Exception
+                                            ShowError(Err)
+                                        End Try
+                                    End Sub
+            Controls.AddRange(New Control() {New Label With {.Text = Message, .Left = 10, .Top = 12, .Width = 270},
+                New Label With {.Text = "User Name", .Left = 10, .Top = Top + 3}, New Label With {.Text = "Password", .Left = 10, .Top = Top + 33},
+                txtUser, txtPassword, lblStatus, btnOK, btnCancel})
             AcceptButton = btnOK
             CancelButton = btnCancel
         End Sub
 
-        Private Sub DoLogin(ByVal sender As Object, ByVal e As EventArgs)
-            Try
-                Dim User As DataRow = UserInfo.Find(txtUser.Text.Trim, txtPassword.Text)
-                If User Is Nothing Then
-                    lblStatus.Text = "Wrong user name or password."
-                    Exit Sub
-                End If
-                CurrentUser.SignIn(User)
-                Close()
-            Catch ex As Exception
-                ShowError(Err)
-            End Try
+        Protected MustOverride Sub Accept(ByVal User As DataRow)
+    End Class
+
+    ''' <summary>Sign-in form: user name and password; closing it leaves the user signed out.</summary>
+    Public Class Login
+        Inherits CredentialsForm
+
+        Public Sub New(ByVal Locked As Boolean)
+            MyBase.New("Login", "", "Login")
+        End Sub
+
+        Protected Overrides Sub Accept(ByVal User As DataRow)
+            If User Is Nothing Then
+                lblStatus.Text = "Wrong user name or password."
+                Exit Sub
+            End If
+            CurrentUser.SignIn(User)
+            Close()
         End Sub
     End Class
 
     ''' <summary>Asks for a user who holds the right (or a super admin) to permit an action.</summary>
     Public Class Authentication
-        Inherits Form
+        Inherits CredentialsForm
         Public Enum AppModuleName
             DRAVONIX_SPLITRESERVATION = 1001
         End Enum
@@ -177,26 +193,11 @@ Public Module DLLObjects
         Private _Results As New MyResults
         Private _AccessRightID As Integer
         Private _AdminRequired As Boolean
-        Private txtUser As New TextBox With {.Left = 110, .Top = 40, .Width = 160}
-        Private txtPassword As New TextBox With {.Left = 110, .Top = 70, .Width = 160, .UseSystemPasswordChar = True}
-        Private lblStatus As New Label With {.Left = 10, .Top = 100, .Width = 270, .ForeColor = Color.Red}
 
         Public Sub New(ByVal AccessRightID As Integer, ByVal AdminRequired As Boolean)
+            MyBase.New("Authorization", "This action needs an authorized user.", "Permit")
             _AccessRightID = AccessRightID
             _AdminRequired = AdminRequired
-            Text = "Authorization"
-            ClientSize = New Size(290, 165)
-            FormBorderStyle = FormBorderStyle.FixedDialog
-            StartPosition = FormStartPosition.CenterScreen
-            Controls.Add(New Label With {.Text = "This action needs an authorized user.", .Left = 10, .Top = 12, .Width = 270})
-            Controls.Add(New Label With {.Text = "User Name", .Left = 10, .Top = 43})
-            Controls.Add(New Label With {.Text = "Password", .Left = 10, .Top = 73})
-            Dim btnOK As New Button With {.Text = "Permit", .Left = 110, .Top = 125}
-            Dim btnCancel As New Button With {.Text = "Cancel", .Left = 195, .Top = 125, .DialogResult = DialogResult.Cancel}
-            AddHandler btnOK.Click, AddressOf Permit
-            Controls.AddRange(New Control() {txtUser, txtPassword, lblStatus, btnOK, btnCancel})
-            AcceptButton = btnOK
-            CancelButton = btnCancel
         End Sub
 
         Public ReadOnly Property GetResults As MyResults
@@ -205,18 +206,13 @@ Public Module DLLObjects
             End Get
         End Property
 
-        Private Sub Permit(ByVal sender As Object, ByVal e As EventArgs)
-            Try
-                Dim User As DataRow = UserInfo.Find(txtUser.Text.Trim, txtPassword.Text)
-                If User Is Nothing OrElse Not UserInfo.HasRight(User, _AccessRightID) OrElse (_AdminRequired AndAlso Not User("IsAdmin")) Then
-                    lblStatus.Text = "Not permitted."
-                    Exit Sub
-                End If
-                _Results.ReturnType = MyReturnType.Permitted
-                Close()
-            Catch ex As Exception
-                ShowError(Err)
-            End Try
+        Protected Overrides Sub Accept(ByVal User As DataRow)
+            If User Is Nothing OrElse Not UserInfo.HasRight(User, _AccessRightID) OrElse (_AdminRequired AndAlso Not User("IsAdmin")) Then
+                lblStatus.Text = "Not permitted."
+                Exit Sub
+            End If
+            _Results.ReturnType = MyReturnType.Permitted
+            Close()
         End Sub
     End Class
 End Module
