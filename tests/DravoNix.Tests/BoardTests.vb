@@ -114,6 +114,20 @@ Public Class BoardTests
     End Sub
 
     <Fact>
+    Public Sub J1_ExitAsksAndClosesOnlyOnYes()
+        Dim Board As frmOccupancy = OpenBoard()
+        Try
+            Dim Seen = WhileShowing(Sub() ClickOn(Board.lblExit), Sub(F) Dialogs.Click(F, "No"))
+            Assert.Contains(Seen, Function(S) S.Contains("Are you sure you want to exit?"))
+            Assert.False(Board.IsDisposed)
+            WhileShowing(Sub() ClickOn(Board.lblExit), Sub(F) Dialogs.Click(F, "Yes"))
+            Assert.True(Board.IsDisposed)
+        Finally
+            Board.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub J4_BoardShowsTheRoomsByCategoryAndAnOccupiedRoom()
         Dim Now As Date = DB.GetDateTime
         AddStay("Board Guest", "201 DLX", 2, Now, Now.Date.AddDays(1).AddHours(12))
