@@ -245,7 +245,7 @@ Public Class frmExtendStay
 
                         ' The balance is recalculated after each room is saved, not once at the
                         ' end.
-                        UpdateBalanceAmount(0, objExtendedRoom.ReservationMAutoID)
+                        UpdateBalanceAmount(0, objExtendedRoom.ReservationMAutoID, True)
 
                         objWaiting.SetMessage = "Room Extended " + objExtendedRoom.RoomTitle
 

@@ -229,5 +229,6 @@ Public Class BoardTests
         Assert.Equal(2, Nights.Rows.Count)
         Assert.Equal(Arrival.Date.AddDays(1), CDate(Nights.Rows(1)("ArrivalDateTime")).Date)
         Assert.Equal("104 STD", Nights.Rows(1)("RoomTitle"))
+        Assert.Equal(DB.Run("SELECT SUM(NetAmount) FROM tblReservationD WHERE ReservationMAutoID=@p0 AND IsDeleted=0", MAutoID).Rows(0)(0), DB.Run("SELECT BalanceAmount FROM tblReservationM WHERE ReservationMAutoID=@p0", MAutoID).Rows(0)(0))
     End Sub
 End Class
