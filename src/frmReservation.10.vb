@@ -305,6 +305,7 @@ Partial Public Class frmReservation
             If sender.Equals(lblArrivalDate) Then
                 nudStay.Focus()
             Else
+                nudStay.Value = DateDiff(DateInterval.Day, CDate(lblArrivalDate.Tag), CDate(lblDepatureDate.Tag))
                 nudAdults.Focus()
             End If
             ' The tariff depends on the price list for the arrival date, so it is looked up again
@@ -375,9 +376,9 @@ Partial Public Class frmReservation
     Private Sub ShowBillingDetails(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblBillingDetailsAmount.Click
         Try
 
-            ' Billing details open only for confirmed or pending reservations.
+            ' Billing details open only for checked-in stays.
             Select Case CInt(lblReservationTypeDisplay.Tag)
-                Case AppENUMS.ReservationType.CONFIRM_RESERVATION, AppENUMS.ReservationType.PENDING_RESERVATION
+                Case AppENUMS.ReservationType.DIRECT_CHECK_INN, AppENUMS.ReservationType.CHECK_INN_FROM_RESERVATION
                 Case Else
                     Exit Try
             End Select

@@ -391,10 +391,10 @@ Partial Public Class frmReservation
         Dim thisObject As NumericUpDown = CType(sender, NumericUpDown)
         thisObject.BackColor = Skin.MySkin.TextLostFocusColor
         ' Leaving the stay box moves the departure date. For example, 3 nights puts it three days
-        ' after arrival. The label text and the Tag are computed separately from the arrival
-        ' label's text and Tag.
+        ' after arrival. The label text and the Tag are both computed from the arrival label's
+        ' Tag, which holds the full date.
         If sender.Equals(nudStay) Then
-            lblDepatureDate.Text = Format(CDate(lblArrivalDate.Text).AddDays(nudStay.Value), "dd MMM")
+            lblDepatureDate.Text = Format(CDate(lblArrivalDate.Tag).AddDays(nudStay.Value), "dd MMM")
             lblDepatureDate.Tag = CDate(lblArrivalDate.Tag).AddDays(nudStay.Value)
         End If
     End Sub

@@ -74,7 +74,7 @@ Partial Public Class frmReservation
             lblArrivalDate.Tag = MyTodaysDate.AddDays(1)
             ' Departure is arrival plus the stay nights. For example, today 10 Mar gives
             ' arrival 11 Mar, and a stay of 1 gives departure 12 Mar.
-            lblDepatureDate.Text = Format(CDate(lblArrivalDate.Text).AddDays(CDbl(nudStay.Value)), "dd MMM")
+            lblDepatureDate.Text = Format(CDate(lblArrivalDate.Tag).AddDays(CDbl(nudStay.Value)), "dd MMM")
             lblDepatureDate.Tag = CDate(lblArrivalDate.Tag).AddDays(CDbl(nudStay.Value))
 
             SelectRoomCategory(Nothing, Nothing)

@@ -143,14 +143,14 @@ Partial Public Class frmReservation
 
             'CheckIn Date & Time'
             Dim MyCheckInDateTime As Date
-            ' Types not listed here, such as a tentative reservation, leave MyCheckInDateTime at
-            ' the Date default unless an existing row overrides it in the loop.
+            ' Types not listed here leave MyCheckInDateTime at the Date default unless an existing
+            ' row overrides it in the loop.
             Select Case CType(lblReservationTypeDisplay.Tag, AppENUMS.ReservationType)
                 Case AppENUMS.ReservationType.DIRECT_CHECK_INN, AppENUMS.ReservationType.DAY_USE
                     ' Direct check-in and day use keep today's server time of day on the arrival
                     ' date. Other reservation types check in at 12:00.
                     MyCheckInDateTime = CType(FormatText(CType(lblArrivalDate.Tag, Date), FormatType.LongDate, 0) & Format(MyTodaysDate, " HH:mm:ss"), Date)
-                Case AppENUMS.ReservationType.CONFIRMED_RESERVATION, AppENUMS.ReservationType.ADVANCE_DEPOSIT_RESERVATION
+                Case AppENUMS.ReservationType.CONFIRMED_RESERVATION, AppENUMS.ReservationType.ADVANCE_DEPOSIT_RESERVATION, AppENUMS.ReservationType.TENTATIVE_RESERVATION
                     MyCheckInDateTime = CType(FormatText(CType(lblArrivalDate.Tag, Date), FormatType.LongDate, 0) & " 12:00:00", Date)
             End Select
             Dim drRoomBufferTable As DataRow
@@ -347,6 +347,7 @@ Partial Public Class frmReservation
             lblNetAmount.Tag = AppENUMS.PercentageAmountModeID.PERCENTAGE
             lblcolDiscountAmount.Tag = AppENUMS.PercentageAmountModeID.PERCENTAGE
             nudStay.Value = 1
+            LostFocusForNumericUpDown(nudStay, Nothing)
             nudAdults.Value = 1
             nudChildren.Value = 0
             nudRoomCount.Value = 1

@@ -17,7 +17,7 @@ Partial Public Class frmReservation
             ReservationDAutoID = dgvRoomInformation("colReservationDAutoID", dgvRoomInformation.CurrentRow.Index).Value.ToString
             Dim RoomCategoryID As Integer = Val(dgvRoomInformation("colRoomCategoryID", dgvRoomInformation.CurrentRow.Index).Value)
             Select Case e.ColumnIndex
-                Case 6          'EXTEND NIGHT
+                Case 0          'EXTEND NIGHT
                     If ApplicationEssential.CheckAccessRight(AppENUMS.AccessRights.RESERVATION_STAY_EXTENDED, False, False) = False Then Exit Sub
                     Dim aRows As DataRow()
                     Dim RoomNumber As String = dgvRoomInformation("colReservationDAutoID", dgvRoomInformation.CurrentRow.Index).Value
@@ -173,11 +173,11 @@ Partial Public Class frmReservation
 
                     Next
                     SetRoomDetails(Nothing)
-                Case 13
+                Case 5
                     SetTariff(ReservationDAutoID)
-                Case 15
+                Case 6
                     SetExtraGuestTariff(ReservationDAutoID)
-                Case 10
+                Case 2
                     If ApplicationEssential.CheckAccessRight(AppENUMS.AccessRights.RESERVATION_UPDATE, False, False) = False Then Exit Sub
                     Dim ArrivalDateTime As Date = dgvRoomInformation("colArrivalDateTime", dgvRoomInformation.CurrentRow.Index).Value.ToString
                     ' Lines with an arrival before the last audit cannot be given a new room.
@@ -185,7 +185,7 @@ Partial Public Class frmReservation
                     RoomAssignment(ReservationDAutoID, RoomCategoryID, ArrivalDateTime)
 
 
-                Case 11
+                Case 3
                     If ApplicationEssential.CheckAccessRight(AppENUMS.AccessRights.RESERVATION_EDIT_PAX, False, False) = False Then Exit Sub
                     ' MyCondition is joined into the filter with AND, so it must be a valid filter
                     ' clause on its own.
@@ -225,7 +225,7 @@ Partial Public Class frmReservation
                     'UPDATE
                     DoRowWiseTaxCalculations(aRows(0))
                     SetRoomDetails(Nothing)
-                Case 12
+                Case 4
                     If ApplicationEssential.CheckAccessRight(AppENUMS.AccessRights.RESERVATION_EDIT_PAX, False, False) = False Then Exit Sub
                     Dim aRows As DataRow() = _dtDetailTable.Select("ReservationDAutoID='" & ReservationDAutoID & "' AND " & MyCondition)
                     If aRows.Length = 0 Then Exit Sub
@@ -261,7 +261,7 @@ Partial Public Class frmReservation
                     'UPDATE
                     DoRowWiseTaxCalculations(aRows(0))
                     SetRoomDetails(Nothing)
-                Case 20
+                Case 7
                     SetDiscounts(ReservationDAutoID, 0, AppENUMS.PercentageAmountModeID.PERCENTAGE)
             End Select
         Catch ex As Exception

@@ -185,7 +185,7 @@ ORDER BY ServiceID
 --#37 BILLING_DETAILS_GET_RESERVATION_ROOM
 SELECT MIN(ReservationDAutoID) AS ReservationDAutoID, RoomTitle, CheckInDateTime
 FROM tblReservationD
-WHERE ReservationMAutoID='varReservationMAutoID' AND IsDeleted=0 AND RoomTitle<>'-' AND ReservationTypeID IN (varReservationTypeID) AND RoomStatusID IN (varRoomStatusID)
+WHERE ReservationMAutoID='varReservationMAutoID' AND IsDeleted=0 AND RoomTitle<>'-' AND ReservationTypeID IN (varReservationTypeID) AND RoomStatusID IN (varRoomStatusID,5)
 GROUP BY RoomTitle, CheckInDateTime
 ORDER BY RoomTitle
 

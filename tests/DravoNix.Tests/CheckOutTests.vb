@@ -38,6 +38,16 @@ Public Class CheckOutTests
         Return MAutoID
     End Function
 
+    ''' <summary>The room and input state of the billing form that a key or click opens.</summary>
+    Private Shared Function BillingOpened(ByVal Opener As Action) As String
+        Dim Opened As String = Nothing
+        WhileShowing(Opener, Sub(F)
+                                 If TypeOf F Is frmBillingDetails Then Opened = CType(F, frmBillingDetails).cmbRoom.Text & " " & CType(F, frmBillingDetails).pnlInput.Enabled
+                                 F.Close()
+                             End Sub)
+        Return Opened
+    End Function
+
     ''' <summary>A laundry charge on a night of the stay.</summary>
     Private Shared Function AddBill(ByVal MAutoID As String, ByVal DAutoID As String, ByVal Amount As Double, ByVal Narration As String, ByVal Day As Date) As String
         Dim Key As String = Guid.NewGuid.ToString
@@ -106,6 +116,10 @@ Public Class CheckOutTests
         Dim Stay As String = AddStay("Charge Guest", CheckIn, 3, False, "302 STE")
         Dim Bills As New frmBillingDetails(Stay, "Charge Guest")
         Try
+            ' Ctrl+B on the in-house stay opens billing with its room.
+            Dim Screen = OpenStay(Stay, "302 STE")
+            Assert.Equal("302 True", BillingOpened(Sub() Press(Screen, Keys.Control Or Keys.B)))
+            Screen.Close()
             Assert.Empty(WhileShowing(Sub() Bills.Show()))
             Assert.Equal("302", Bills.cmbRoom.Text)
             ' The nights open to charges run from the check-in day (it is after the last audit) to today.
@@ -388,6 +402,8 @@ Public Class CheckOutTests
         Try
             Assert.Empty(WhileShowing(Sub() Lookup.Show()))
             Lookup.dgvCheckOutLookup.CurrentCell = Lookup.dgvCheckOutLookup.Rows.Cast(Of DataGridViewRow).Single(Function(R) R.Cells("colGuestName").Value.ToString = "Return Guest").Cells("colGuestName")
+            ' Its charges can still be posted: Ctrl+B opens billing with the checked-out room.
+            Assert.Equal("303 True", BillingOpened(Sub() Press(Lookup, Keys.Control Or Keys.B)))
             Dim Seen = WhileShowing(Sub() ClickOn(Lookup.lblCancelCheckOut), AddressOf PermitAndConfirm)
             Assert.Contains(Seen, Function(S) S.Contains("Cancel Checkout Sucessfully"))
             Dim Back As DataRow = Nights(Stay).Single

@@ -158,6 +158,7 @@ Public Class ReservationTests
             Assert.Equal(CInt(AppENUMS.ReservationType.TENTATIVE_RESERVATION), CInt(R("ReservationTypeID")))
             Assert.Equal("-", R("RoomTitle"))
             Assert.Equal(2, R("RoomCategoryID"))
+            Assert.Equal(New Date(2045, 3, 10, 12, 0, 0), R("CheckInDateTime"))
             Assert.Equal(New Date(2045, 3, 12, 12, 0, 0), R("CheckOutDateTime"))
             Assert.Equal(3000.0, R("ApplicableTariff"))
             Assert.Equal(3450.0, R("NetAmount"))
@@ -180,6 +181,7 @@ Public Class ReservationTests
         Const Guest As String = "Rhea Rooms"
         Dim Screen = Book(Guest, New Date(2045, 4, 10), 2, 1)
         Try
+            Assert.Equal("12 Apr", Screen.lblDepatureDate.Text)
             Screen.nudRoomCount.Value = 2
             Screen.nudAdults.Value = 3
             Screen.nudChildren.Value = 1
@@ -187,6 +189,10 @@ Public Class ReservationTests
             Assert.Equal(4, Screen.dgvRoomInformation.Rows.Count)
             Assert.Equal("4 Night(s)", Screen.lblcolArrivaleDate.Text)
             Assert.Equal(0, Nights(Guest).Length)
+            ' The entry row is back to one night, and a departure picked (Ctrl+2) sets the nights.
+            Assert.Equal({"1", "11 Apr"}, {Screen.nudStay.Value.ToString, Screen.lblDepatureDate.Text})
+            WhileShowing(Sub() Press(Screen, Keys.Control Or Keys.D2), Sub(F) PickDate(F, New Date(2045, 4, 13)))
+            Assert.Equal(3, Screen.nudStay.Value)
             Save(Screen)
         Finally
             Screen.Close()
@@ -197,6 +203,7 @@ Public Class ReservationTests
         For Each R In D
             Assert.Equal(3, R("Adults"))
             Assert.Equal(1, R("Children"))
+            Assert.Equal(New Date(2045, 4, 12, 12, 0, 0), R("CheckOutDateTime"))
             Assert.Equal(2000.0, R("ApplicableTariff"))
             Assert.Equal(750.0, R("ExtraGuestTarrif"))
             Assert.Equal(275.0, R("LuxaryTax"))
@@ -283,27 +290,27 @@ Public Class ReservationTests
     End Sub
 
     <Fact>
-    Public Sub J20_DoubleClickOnExtraGuestExtendsTheRoomsNights()
+    Public Sub J20_DoubleClickOnTheNightsExtendsThemAndOnAdultsChangesTheNight()
         Const Guest As String = "Ned Nights"
         Dim Screen = Book(Guest, New Date(2045, 8, 10), 1, 2)
         Try
             AddRooms(Screen)
             Dim Grid = Screen.dgvRoomInformation
-            Grid.CurrentCell = Grid("colExtraGuestTarrif", 0)
-            Dim Seen = WhileShowing(Sub() GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Grid, {New DataGridViewCellEventArgs(Grid.CurrentCell.ColumnIndex, 0)}),
-                                    Sub(F) Enter(F, "2"))
-            Assert.StartsWith("Extend Night(s) of -", Assert.Single(Seen))
+            Dim DoubleClick = Function(Column As String, Value As String) WhileShowing(Sub() GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Grid, {New DataGridViewCellEventArgs(Grid.Columns(Column).Index, 0)}), Sub(F) Enter(F, Value))
+            Grid.CurrentCell = Grid("colArrivalDateTime", 0)
+            Assert.StartsWith("Extend Night(s) of -", Assert.Single(DoubleClick("colArrivalDateTime", "2")))
             Assert.Equal(3, Grid.Rows.Count)
+            Grid.CurrentCell = Grid("colAdults", 0)
+            Assert.StartsWith("Adult(s)", Assert.Single(DoubleClick("colAdults", "3")))
             Save(Screen)
         Finally
             Screen.Close()
         End Try
         Dim D = Nights(Guest)
         Assert.Equal({New Date(2045, 8, 10, 12, 0, 0), New Date(2045, 8, 11, 12, 0, 0), New Date(2045, 8, 12, 12, 0, 0)}, D.Select(Function(R) CDate(R("ArrivalDateTime"))))
-        For Each R In D
-            Assert.Equal(3000.0, R("ApplicableTariff"))
-            Assert.Equal(3450.0, R("NetAmount"))
-        Next
+        Assert.Equal({3, 2, 2}, D.Select(Function(R) CInt(R("Adults"))))
+        Assert.Equal({700.0, 0, 0}, D.Select(Function(R) CDbl(R("ExtraGuestTarrif"))))
+        Assert.Equal({4255.0, 3450, 3450}, D.Select(Function(R) CDbl(R("NetAmount"))))
     End Sub
 
     <Fact>
