@@ -1346,9 +1346,9 @@ Public Class Analysis
                         Dim _ReservationTypeID As ReservationType = _DataRow("ReservationTypeID")
                         Select Case _ReservationTypeID
                             Case 1, 3, 4
-                                _TotalCheckInTatal = _DataRow("MyCount")
+                                _TotalCheckInTatal += _DataRow("MyCount")
                             Case 0, 2
-                                _TotalReservation = _DataRow("MyCount")
+                                _TotalReservation += _DataRow("MyCount")
                             Case 5
                             Case 6
                             Case 7

@@ -123,10 +123,10 @@ Public Class frmAssignRoom
 
         Try
             _Sql = LoadQuery.GetQuery(35)
-            ' The shown date is put into the query as quoted text. Rooms count as free when vacant
-            ' or dirty-for-day-checkout. Reservations, in-house and departures are all listed.
+            ' The shown date is put into the query as quoted text. Vacant, checked-in and
+            ' dirty-for-day-checkout nights of reservations, in-house stays and departures are listed.
             _Sql = _Sql.Replace("varTodaysDate", "'" & lblDate.Text & "' ")
-            _Sql = _Sql.Replace("varRoomStatusID", CStr(AppENUMS.RoomStatus.Status_Vacant) & ", " & CStr(AppENUMS.RoomStatus.Status_DirtyForDayCheckOut))
+            _Sql = _Sql.Replace("varRoomStatusID", CStr(AppENUMS.RoomStatus.Status_Vacant) & ", " & CStr(AppENUMS.RoomStatus.Checked_In) & ", " & CStr(AppENUMS.RoomStatus.Status_DirtyForDayCheckOut))
             _Sql = _Sql.Replace("varReservationTypeID", CStr(AppENUMS.ReservationType.ReservationType_Reservation) & "," & CStr(AppENUMS.ReservationType.ReservationType_InHouse) & "," & CStr(AppENUMS.ReservationType.ReservationType_Departure))
             _Reservation = DB.ExecuteQuery(_Sql, True)
             lblStatus.Text = Nothing
@@ -141,12 +141,11 @@ Public Class frmAssignRoom
             For Each dRow In _Reservation.Rows
                 ' Stay reads "night/total nights". A check-in and check-out on the same day shows
                 ' 1/1. For example, arrival and check-in on the 10th, check-out on the 13th and
-                ' shown date the 11th give 2/3. The night number counts from ArrivalDateTime and
-                ' the total from CheckInDateTime.
+                ' shown date the 11th give 2/3. Both count from CheckInDateTime, the night from its day.
                 If DateDiff(DateInterval.Day, CDate(dRow("CheckInDateTime")), CDate(dRow("CheckOutDateTime"))) = 0 Then
                     dRow("Stay") = "1/1"
                 Else
-                    dRow("Stay") = DateDiff(DateInterval.Day, CDate(dRow("ArrivalDateTime")), CDate(lblDate.Text)) + 1 & "/" & DateDiff(DateInterval.Day, CDate(dRow("CheckInDateTime")), CDate(dRow("CheckOutDateTime")))
+                    dRow("Stay") = DateDiff(DateInterval.Day, CDate(dRow("CheckInDateTime")).Date, CDate(lblDate.Text)) + 1 & "/" & DateDiff(DateInterval.Day, CDate(dRow("CheckInDateTime")), CDate(dRow("CheckOutDateTime")))
                 End If
             Next
 

@@ -13,7 +13,7 @@ Public Class LookupTests
     Public Sub J35_AssignRoomsListsTheChosenDaysBookings()
         Dim Day As New Date(2047, 11, 23)
         AddBooking("Assign Viewer", 1, 3, "-", Day, 2)
-        AddBooking("Assign Inhouse", 3, 3, "303 STE", Day.AddDays(-1), 3)
+        AddBooking("Assign Inhouse", 3, 3, "308 STE", Day.AddDays(-1), 3, 1)
         Dim Screen As New frmAssignRoom
         Try
             Open(Screen)
@@ -25,13 +25,13 @@ Public Class LookupTests
             Assert.Equal("-", Booked.Cells("colRoomTitle").Value)
             Assert.Equal(MyRed, Booked.DefaultCellStyle.BackColor)
             Dim InHouse = Rows.Single(Function(R) R.Cells("colBookingName").Value = "Assign Inhouse")
-            Assert.EndsWith("/3", InHouse.Cells("colStay").Value)
+            Assert.Equal("2/3", InHouse.Cells("colStay").Value)
             Assert.Equal(MyGreen, InHouse.DefaultCellStyle.BackColor)
 
             ' Ctrl+Right shows the next day, with the second night of the booking.
             WhileShowing(Sub() Press(Screen, Keys.Control Or Keys.Right))
             Assert.Equal("24 Nov 2047", Screen.lblDate.Text)
-            Assert.EndsWith("/2", Grid(Screen.dgvReservationList).Single(Function(R) R.Cells("colBookingName").Value = "Assign Viewer").Cells("colStay").Value)
+            Assert.Equal("2/2", Grid(Screen.dgvReservationList).Single(Function(R) R.Cells("colBookingName").Value = "Assign Viewer").Cells("colStay").Value)
         Finally
             Screen.Close()
         End Try
@@ -194,6 +194,9 @@ Public Class LookupTests
     Public Sub J45_ChartsAreExportedFromBothChartsAndAnalysis()
         Dim Day As New Date(2048, 6, 10)
         AddChartBookings(Day, "Chart Export")
+        ' A Deluxe day with a confirmed and an in-house night: Analysis adds them up.
+        AddBooking("Chart Export Deluxe", 1, 2, "-", Day, 1)
+        AddBooking("Chart Export Stay", 3, 2, "201 DLX", Day, 1, 1)
         Dim Chart As New frmReservationChart, Classic As New frmReservationClassicChart, Reports As New frmAnalysis
         Try
             Open(Chart)
@@ -216,7 +219,7 @@ Public Class LookupTests
             Lines = Exported("Reservation Chart.csv", Sub() Reports.cmdReservationChart.PerformClick())
             Assert.Equal({"""Reservation Chart""", """Between 10 Jun 2048 to 10 Jun 2048""",
                           """Reservation Date"",""Standard [5] "",""Deluxe [5] "",""Suite [4] """,
-                          """10 Jun 2048"",""5 [0 - 0]"",""5 [0 - 0]"",""2 [2 - 1]"""}, Lines)
+                          """10 Jun 2048"",""5 [0 - 0]"",""3 [2 - 0]"",""2 [2 - 1]"""}, Lines)
         Finally
             Chart.Close()
             Classic.Close()
