@@ -330,7 +330,7 @@ Version nvarchar(50),
 UpdateDateTime datetime);
 
 INSERT INTO tblSettingsG (SettingGAutoID,PropertyID,LastAuditDateTime,NetAmountRoundTypeID,NetAmountRoundingDigits,TaxAmountRoundingDigits,VATOnDiscountedAmount,LTOnDiscountedAmount,STOnDiscountedAmount,SCOnDiscountedAmount,ApplyTaxesOnExtraGuest,DefaultImagePath,OccupancySortByCategory,Tolerance,Sound,SMSMessageText,InvoiceFooter,GroupBillingDetails,AddRoundingtoDiscount,AddTentativeReservation,ReservationChartModeID,RefreshRatesforExtendStay,EarlyCheckInTolerance,IsDeleted) VALUES
-('6762b34f-4e26-4a8e-a032-35a1e58e1b1c','LOC-0001','2024-01-01 00:00:00',1,0,1,1,1,1,1,1,'',0,2,0,'','Thank you for staying with us.',0,0,0,0,1,5,0);
+('6762b34f-4e26-4a8e-a032-35a1e58e1b1c','LOC-0001','2024-01-01 00:00:00',1,0,1,1,1,1,1,1,'',0,2,0,'Thank you for your reservation with Demo Hotel. We look forward to welcoming you.','Thank you for staying with us.',0,0,0,0,1,5,0);
 
 INSERT INTO tblProperty (PropertyID,PropertyTitle,PrintTitle,PropertyAddress,City,Zipcode,Telephones,MobileNumber,EMail,WebsiteURL,ContactPerson,ContactPersonDesignation,ContactPersonPhone,ContactPersonEmail,VATNumber,LTNumber,SaleTaxNumber,STNumber,CentralSaleTaxNumber,LBTNumber,PAN,CompanyAutoID,AuthenticationSignature,IsDeleted) VALUES
 ('LOC-0001','Demo Hotel','DEMO HOTEL','12 Harbour Road<br>Marine Lines','Mumbai','400002','022-2200 0000','9800000000','desk@demohotel.example','www.demohotel.example','A. Manager','General Manager','9800000001','gm@demohotel.example','VAT-000001','LT-000001','SALE-000001','ST-000001','CST-000001','LBT-000001','AAAAA0000A','ORG-0001','',0);

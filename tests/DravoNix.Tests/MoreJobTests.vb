@@ -89,8 +89,6 @@ Public Class MoreJobTests
         Dim MAutoID = AddBooking("Anika Acknowledge", "490501-01", "9490000023", New Date(2049, 5, 1, 12, 0, 0))
         Dim Outbox As String = Path.Combine(SqlDatabase.OutputFolder(), "Outbox.txt")
         File.Delete(Outbox)
-        Dim Text As String = objSetting.SMSMessageText
-        objSetting.SMSMessageText = "Your booking is acknowledged."
         Dim Screen = Open(MAutoID)
         Try
             Dim Seen = WhileShowing(Sub() Press(Screen, Keys.Control Or Keys.M),
@@ -106,13 +104,12 @@ Public Class MoreJobTests
                                     End Sub)
             Assert.Contains(Seen, Function(S) S.Contains("Reservation Acknowledgement Sent Successfully"))
             Dim Sent = File.ReadAllText(Outbox)
-            Assert.Contains(vbTab & "SMS" & vbTab & "9490000023" & vbTab & "Your booking is acknowledged." & vbCrLf, Sent)
+            Assert.Contains(vbTab & "SMS" & vbTab & "9490000023" & vbTab & "Thank you for your reservation with Demo Hotel. We look forward to welcoming you." & vbCrLf, Sent)
             Assert.Contains(vbTab & "MAIL" & vbTab & "anika@example.com,desk@example.com" & vbTab & "Reservation Acknowledgement" & vbTab, Sent)
             Assert.Contains("Anika Acknowledge", Sent.Substring(Sent.IndexOf(vbTab & "MAIL" & vbTab)))
             Assert.EndsWith(vbTab & GetApplicationPath() & "ReservationForm.pdf" & vbCrLf, Sent)
         Finally
             Screen.Close()
-            objSetting.SMSMessageText = Text
         End Try
     End Sub
 End Class
