@@ -141,11 +141,11 @@ Public Class frmAssignRoom
             For Each dRow In _Reservation.Rows
                 ' Stay reads "night/total nights". A check-in and check-out on the same day shows
                 ' 1/1. For example, arrival and check-in on the 10th, check-out on the 13th and
-                ' shown date the 11th give 2/3. Both count from CheckInDateTime, the night from its day.
+                ' shown date the 11th give 2/3. Both count in days from the day of CheckInDateTime.
                 If DateDiff(DateInterval.Day, CDate(dRow("CheckInDateTime")), CDate(dRow("CheckOutDateTime"))) = 0 Then
                     dRow("Stay") = "1/1"
                 Else
-                    dRow("Stay") = DateDiff(DateInterval.Day, CDate(dRow("CheckInDateTime")).Date, CDate(lblDate.Text)) + 1 & "/" & DateDiff(DateInterval.Day, CDate(dRow("CheckInDateTime")), CDate(dRow("CheckOutDateTime")))
+                    dRow("Stay") = DateDiff(DateInterval.Day, CDate(dRow("CheckInDateTime")).Date, CDate(lblDate.Text)) + 1 & "/" & DateDiff(DateInterval.Day, CDate(dRow("CheckInDateTime")).Date, CDate(dRow("CheckOutDateTime")).Date)
                 End If
             Next
 

@@ -13,7 +13,8 @@ Public Class LookupTests
     Public Sub J35_AssignRoomsListsTheChosenDaysBookings()
         Dim Day As New Date(2047, 11, 23)
         AddBooking("Assign Viewer", 1, 3, "-", Day, 2)
-        AddBooking("Assign Inhouse", 3, 3, "308 STE", Day.AddDays(-1), 3, 1)
+        ' Checked in at 15:00 the day before, out at noon on the third day.
+        DB.Run("UPDATE tblReservationD SET CheckInDateTime=@p1 WHERE ReservationMAutoID=@p0", AddBooking("Assign Inhouse", 3, 3, "308 STE", Day.AddDays(-1), 3, 1), Day.AddDays(-1).AddHours(15))
         Dim Screen As New frmAssignRoom
         Try
             Open(Screen)
