@@ -407,7 +407,6 @@ Partial Class frmReservationChart
         Me.lblExploreReport.TabIndex = 4
         Me.lblExploreReport.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         Me.ttReservationChart.SetToolTip(Me.lblExploreReport, "Excel Reports [Ctrl + R]")
-        Me.lblExploreReport.Visible = False
         '
         'lblRefresh
         '

@@ -63,6 +63,9 @@ Public Class frmReservationChart
                 Case Keys.E And e.Modifiers = Keys.Control
                     CategoryWiseReservationChart(Nothing, Nothing)
 
+                Case Keys.R And e.Modifiers = Keys.Control
+                    ShowReservationReport(Nothing, Nothing)
+
 
                 Case Keys.NumPad1 And e.Modifiers = Keys.Control, Keys.D1 And e.Modifiers = Keys.Control
                     ShowDate(lblFromDate, Nothing)
@@ -396,6 +399,15 @@ Public Class frmReservationChart
         End Try
     End Sub
 #End Region
+
+    Private Sub ShowReservationReport(ByVal sender As System.Object, ByVal e As EventArgs) Handles lblExploreReport.Click
+        Try
+            Dim objForm As New frmReservationReport
+            objForm.ShowDialog()
+        Catch ex As Exception
+            Call ShowError(Err)
+        End Try
+    End Sub
 
 #Region "Refresh"
     Private Sub RefreshData(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblRefresh.Click

@@ -419,22 +419,30 @@ Public Class LookupTests
     End Sub
 
     <Fact>
-    Public Sub J58_ReservationListOfTheChosenDatesIsExported()
+    Public Sub J58_ChartCtrlROpensTheReservationListExport()
         AddBooking("Listed Quennell", 1, 2, "-", New Date(2048, 9, 14), 2, 0, 3000)
-        Dim Screen As New frmReservationReport
+        Dim Chart As New frmReservationChart, Filters As String = Nothing, Lines As String() = Nothing
         Try
-            Open(Screen)
-            Screen.rbReservationList.Checked = True
-            SetDates(Screen.lblFromDate, Screen.lblToDate, New Date(2048, 9, 1), New Date(2048, 9, 30))
-            ' The filters list what the chosen dates hold.
-            Assert.Equal("Deluxe", Screen.cmbCatagory.Text)
-            Assert.Equal("Confirmed Reservation", Screen.cmbReservation.Text)
-            Dim Lines = Exported("Reservation List [Confirmed Reservation].csv", Sub() ClickOn(Screen.lblReport))
+            Open(Chart)
+            Dim Seen = WhileShowing(Sub() Press(Chart, Keys.Control Or Keys.R),
+                                    Sub(F)
+                                        Dim Screen = TryCast(F, frmReservationReport)
+                                        If Screen IsNot Nothing Then
+                                            Screen.rbReservationList.Checked = True
+                                            SetDates(Screen.lblFromDate, Screen.lblToDate, New Date(2048, 9, 1), New Date(2048, 9, 30))
+                                            ' The filters list what the chosen dates hold.
+                                            Filters = Screen.cmbCatagory.Text & "/" & Screen.cmbReservation.Text
+                                            Lines = Exported("Reservation List [Confirmed Reservation].csv", Sub() ClickOn(Screen.lblReport))
+                                        End If
+                                        F.Close()
+                                    End Sub)
+            Assert.DoesNotContain(Seen, Function(S) S.StartsWith("Error"))
+            Assert.Equal("Deluxe/Confirmed Reservation", Filters)
             Assert.Equal("""Between 01 Sep 2048 to 30 Sep 2048""", Lines(1))
             Assert.Contains("""Listed Quennell""", LineOf(Lines, "Quennell"))
             Assert.EndsWith(",""6000""", LineOf(Lines, "Quennell"))
         Finally
-            Screen.Close()
+            Chart.Close()
         End Try
     End Sub
 End Class
