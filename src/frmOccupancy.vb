@@ -769,6 +769,11 @@ Public Class frmOccupancy
                     MyRow("FormTitle") = "Manage Property"
                     MyBuffer.Rows.Add(MyRow)
 
+                    MyRow = MyBuffer.NewRow
+                    MyRow("FormID") = 4
+                    MyRow("FormTitle") = "Environment Settings"
+                    MyBuffer.Rows.Add(MyRow)
+
                     Dim SelectedModule As New ShowChoice("Setup", ShowChoice.FORM_MODE.Deactivated, MyBuffer, "FormID", "FormTitle")
                     SelectedModule.ShowDialog()
                     Dim MyResults As ShowChoice.MyResults = SelectedModule.GetResults
@@ -782,14 +787,14 @@ Public Class frmOccupancy
                     Else
                         MyResults = SelectedModule.GetResults
                         Select Case MyResults.ReturnValue
-                            Case 0
-                                ' Configuration needs its own authentication dialog instead of the
-                                ' access-right check the other choices use.
+                            Case 0, 4
+                                ' Configuration and Environment Settings need their own authentication
+                                ' dialog instead of the access-right check the other choices use.
                                 Dim objAu As New Authentication(AppENUMS.AccessRights.CONFIGURATION_ACCESS, True)
                                 objAu.ShowDialog()
                                 Dim MyE As Authentication.MyResults = objAu.GetResults
                                 If MyE.ReturnType = MyReturnType.Cancelled Then Exit Sub
-                                SelectedForm = New frmGlobalSettings
+                                SelectedForm = If(MyResults.ReturnValue = 0, New frmGlobalSettings, New frmEnvironmentSettings)
 
                             Case 1
                                 If CheckAccessRight(AppENUMS.AccessRights.ACCESS_ROOM_SETUP, False, False) = False Then Exit Sub

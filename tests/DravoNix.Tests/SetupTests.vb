@@ -279,20 +279,35 @@ Public Class SetupTests
     End Sub
 
     <Fact>
-    Public Sub J56_EnvironmentSettingIsSavedFromItsScreen()
+    Public Sub J56_EnvironmentSettingIsSavedFromTheBoardsSetupList()
         Dim Before As Boolean = New DravoNixEnvironment().Setting2
-        Dim Screen As New frmEnvironmentSettings
+        Dim Board As New frmOccupancy, Shown As Boolean, Status As String = Nothing
         Try
-            Open(Screen)
-            Assert.Equal(Before, Screen.chkSetting2.Checked)
-            Screen.chkSetting2.Checked = Not Before
-            NoErrors(WhileShowing(Sub() Press(Screen, Keys.Control Or Keys.S)))
-            Assert.Equal("Environment Setting Updated Successfully", Screen.lblStatus.Text)
+            Open(Board)
+            Dim Seen = NoErrors(WhileShowing(Sub() Press(Board, Keys.Control Or Keys.F12),
+                                             Sub(F)
+                                                 If TypeOf F Is ShowChoice Then
+                                                     Choose(F, "Environment Settings")
+                                                 ElseIf TypeOf F Is frmEnvironmentSettings Then
+                                                     Dim Screen = CType(F, frmEnvironmentSettings)
+                                                     Shown = Screen.chkSetting2.Checked
+                                                     Screen.chkSetting2.Checked = Not Before
+                                                     Press(Screen, Keys.Control Or Keys.S)
+                                                     Status = Screen.lblStatus.Text
+                                                     Screen.Close()
+                                                 Else
+                                                     TypeInto(F, "admin", "admin")
+                                                     Dialogs.Click(F, "Permit")
+                                                 End If
+                                             End Sub))
+            Assert.StartsWith("Authorization", Seen(1))
+            Assert.Equal(Before, Shown)
+            Assert.Equal("Environment Setting Updated Successfully", Status)
             Assert.Equal(Not Before, New DravoNixEnvironment().Setting2)
         Finally
-            Screen.chkSetting2.Checked = Before
-            WhileShowing(Sub() Press(Screen, Keys.Control Or Keys.S))
-            Screen.Close()
+            _Enivornment.Setting2 = Before
+            _Enivornment.UpdateSettings()
+            Board.Close()
         End Try
     End Sub
 
