@@ -41,6 +41,7 @@ Module DefaultModule
                 Exit Sub
             End If
 
+            AutoExpireReservation()
             Dim objFrmOccupancy As New frmOccupancy
             objFrmOccupancy.ShowDialog()
 

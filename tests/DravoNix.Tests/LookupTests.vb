@@ -78,9 +78,13 @@ Public Class LookupTests
     End Sub
 
     <Fact>
-    Public Sub J42_LookupFindsByNameAndShowsCancelledOnlyWhenTicked()
+    Public Sub J42_LookupFindsByNameAndShowsCancelledAndExpiredOnlyWhenTicked()
         AddBooking("Lookup Quillon", 1, 2, "-", New Date(2048, 1, 14), 2)
         AddBooking("Lookup Quillon", 6, 2, "-", New Date(2048, 2, 3), 1)
+        ' A confirmed booking that arrived two days ago is expired by the next start.
+        Dim Lapsed = AddBooking("Lookup Quillon", 1, 2, "-", DB.GetDateTime.Date.AddDays(-2), 1)
+        Assert.DoesNotContain(WhileShowing(AddressOf StartApplication), Function(S) S.StartsWith("Error"))
+        Assert.Equal(8, CInt(DB.Run("SELECT ReservationTypeID FROM tblReservationM WHERE ReservationMAutoID=@p0", Lapsed).Rows(0)(0)))
         Dim Screen As New frmReservationLookUp
         Try
             Open(Screen)
@@ -97,6 +101,10 @@ Public Class LookupTests
             Rows = Grid(Screen.dgvReservationLookUp)
             Assert.Equal(2, Rows.Count)
             Assert.Equal(MyRed, Rows.Single(Function(R) R.Cells("colStatus").Value = "Canceled").DefaultCellStyle.BackColor)
+
+            Screen.chkAutoExpire.Checked = True
+            WhileShowing(Sub() ClickOn(Screen.lblSearch))
+            Assert.Equal(MyRed, Grid(Screen.dgvReservationLookUp).Single(Function(R) R.Cells("colStatus").Value = "Auto Expired").DefaultCellStyle.BackColor)
         Finally
             Screen.Close()
         End Try
