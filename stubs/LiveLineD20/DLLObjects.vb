@@ -151,7 +151,7 @@ Public Module DLLObjects
                                             ShowError(Err)
                                         End Try
                                     End Sub
-            Controls.AddRange(New Control() {New Label With {.Text = Message, .Left = 10, .Top = 12, .Width = 270},
+            Controls.AddRange(New Control() {New Label With {.Text = Message, .Left = 10, .Top = 12, .Width = 270, .Visible = Message <> ""},
                 New Label With {.Text = "User Name", .Left = 10, .Top = Top + 3}, New Label With {.Text = "Password", .Left = 10, .Top = Top + 33},
                 txtUser, txtPassword, lblStatus, btnOK, btnCancel})
             AcceptButton = btnOK

@@ -407,20 +407,22 @@ Public Class Accounts
 
     Public Sub New(ByVal ReferenceKeyID As String, ByVal Caption As Object, ByVal Type As AccountsLib.VoucherType, ByVal GuestName As String, ByVal ReservationNumber As String)
         Text = "Accounts - " & Caption & " " & GuestName & " " & ReservationNumber
-        ClientSize = New Size(720, 360)
+        ClientSize = New Size(880, 360)
         StartPosition = FormStartPosition.CenterScreen
         Dim cmbType As New ComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList, .DisplayMember = "DisplayColumn", .ValueMember = "ValueColumn", .DataSource = New AccountsLib(Nothing).VoucherTypes}
         Dim cmbMode As New ComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList, .DisplayMember = "DisplayColumn", .ValueMember = "ValueColumn", .DataSource = New AccountsLib(Nothing).PayModes}
         Dim txtAmount As New TextBox With {.Width = 80}
         Dim txtNarration As New TextBox With {.Width = 160}
         Dim btnAdd As New Button With {.Text = "Add"}
+        Dim btnClose As New Button With {.Text = "Close", .DialogResult = DialogResult.Cancel}
         AddHandler btnAdd.Click, Sub()
                                      If _Lib Is Nothing OrElse Val(txtAmount.Text) <= 0 Then Exit Sub
                                      _Lib.AddVoucher(_ReferenceKeyID, cmbType.SelectedValue, DB.GetDateTime, Val(txtAmount.Text), txtNarration.Text, 0, AccountsLib.VoucherTag.NORMAL, cmbMode.SelectedValue, False, Nothing)
                                      LoadVouchers()
                                  End Sub
         AddHandler Load, Sub() cmbType.SelectedValue = CInt(If(Type = AccountsLib.VoucherType.Auto, AccountsLib.VoucherType.Accounts, Type))
-        Entry.Controls.AddRange(New Control() {cmbType, cmbMode, txtAmount, txtNarration, btnAdd})
+        Entry.Controls.AddRange(New Control() {cmbType, cmbMode, txtAmount, txtNarration, btnAdd, btnClose})
+        CancelButton = btnClose
         Controls.AddRange(New Control() {grdVouchers, Entry, lblBalance})
         ShowAccount(ReferenceKeyID)
     End Sub
