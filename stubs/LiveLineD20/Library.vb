@@ -138,9 +138,10 @@ Public Class AccountsLib
             Return EnumTable(GetType(PayModes))
         End Get
     End Property
+    ''' <summary>The name of each voucher type, by its VoucherTypeID.</summary>
     Public ReadOnly Property VoucherTags As DataTable
         Get
-            Return EnumTable(GetType(VoucherTag))
+            Return EnumTable(GetType(VoucherType))
         End Get
     End Property
     ''' <summary>The types a voucher can be entered with (Auto is not one).</summary>

@@ -145,7 +145,7 @@ Public Class PrintTests
             Assert.Contains("<td>P-J38</td>", Grouped)
             Assert.Contains("<td>205 DLX</td><td>Deluxe</td><td>1</td><td>01 Jul 2044</td><td>02 Jul 2044</td><td>3000 + 700 + 450 [Taxes]</td>", Grouped)
             Assert.Contains(">4150.00<", Grouped)
-            Assert.Contains(", Cash</td><td align=""right"">0.00</td><td align=""right"">1000.00</td></tr>", Grouped)
+            Assert.Contains(">Reservation , Cash</td><td align=""right"">0.00</td><td align=""right"">1000.00</td></tr>", Grouped)
         Finally
             DefaultModule._Enivornment.Setting1 = False
             Screen.Close()
