@@ -1,7 +1,7 @@
 Imports System.IO
 Imports System.Reflection
 
-''' <summary>Assign Rooms, Reservation Lookup, the charts, Analysis and the orphan report screens (J35-J37, J42-J50, J57, J58).</summary>
+''' <summary>Assign Rooms, Reservation Lookup, the charts, Analysis, the guest history and the reservation reports (J35-J37, J42-J50, J57, J58).</summary>
 <Collection("Server")>
 Public Class LookupTests
 
