@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Reflection
 
 ''' <summary>Assign Rooms, Reservation Lookup, the charts, Analysis, the guest history and the reservation reports (J35-J37, J42-J50, J57, J58).</summary>
 <Collection("Server")>
@@ -162,9 +161,8 @@ Public Class LookupTests
             Assert.Equal(MyYellow, Row.DefaultCellStyle.BackColor)
 
             ' A double-click on the Confirmed count starts a booking of that day and category.
-            Chart.dgvRservationChart.CurrentCell = Row.Cells("colConfirmed")
             Dim Category As Object = Nothing, Arrival As Object = Nothing
-            Dim Seen = WhileShowing(Sub() GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Chart.dgvRservationChart, {New DataGridViewCellEventArgs(Row.Cells("colConfirmed").ColumnIndex, Row.Index)}),
+            Dim Seen = WhileShowing(Sub() DoubleClickCell(Row.Cells("colConfirmed")),
                          Sub(F)
                              If TypeOf F Is frmReservation Then
                                  Category = CType(F, frmReservation).cmbRoomCategory.SelectedValue

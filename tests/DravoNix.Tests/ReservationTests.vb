@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>The reservation screen (frmReservation): check-in, bookings, rooms, rates and cancellations (J7, J14, J16-J21).</summary>
 <Collection("Server")>
 Public Class ReservationTests
@@ -296,12 +294,9 @@ Public Class ReservationTests
         Try
             AddRooms(Screen)
             Dim Grid = Screen.dgvRoomInformation
-            Dim DoubleClick = Function(Column As String, Value As String) WhileShowing(Sub() GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Grid, {New DataGridViewCellEventArgs(Grid.Columns(Column).Index, 0)}), Sub(F) Enter(F, Value))
-            Grid.CurrentCell = Grid("colArrivalDateTime", 0)
-            Assert.StartsWith("Extend Night(s) of -", Assert.Single(DoubleClick("colArrivalDateTime", "2")))
+            Assert.StartsWith("Extend Night(s) of -", Assert.Single(WhileShowing(Sub() DoubleClickCell(Grid("colArrivalDateTime", 0)), Sub(F) Enter(F, "2"))))
             Assert.Equal(3, Grid.Rows.Count)
-            Grid.CurrentCell = Grid("colAdults", 0)
-            Assert.StartsWith("Adult(s)", Assert.Single(DoubleClick("colAdults", "3")))
+            Assert.StartsWith("Adult(s)", Assert.Single(WhileShowing(Sub() DoubleClickCell(Grid("colAdults", 0)), Sub(F) Enter(F, "3"))))
             Save(Screen)
         Finally
             Screen.Close()

@@ -82,6 +82,12 @@ Public Module Dialogs
         GetType(Control).GetMethod(Handler, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Target, {EventArgs.Empty})
     End Sub
 
+    ''' <summary>Double-clicks a grid cell as the mouse does: the cell becomes current, then the grid's CellDoubleClick runs.</summary>
+    Public Sub DoubleClickCell(ByVal Cell As DataGridViewCell)
+        Cell.DataGridView.CurrentCell = Cell
+        GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Cell.DataGridView, {New DataGridViewCellEventArgs(Cell.ColumnIndex, Cell.RowIndex)})
+    End Sub
+
     ''' <summary>A key pressed on the control (its KeyDown handler, as KeyPreview gives it to a form).</summary>
     Public Sub Press(ByVal Target As Control, ByVal KeyData As Keys)
         GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Target, {New KeyEventArgs(KeyData)})
