@@ -34,6 +34,7 @@ Module DefaultModule
 
         Try
             InitilizationObjects()
+            If _Enivornment Is Nothing Then Exit Sub
 
             If DB.GetRowCount("tblSettingsG", "") = 0 Then
                 Dim objFrmGlobalSettings As New frmGlobalSettings
@@ -76,6 +77,7 @@ Module DefaultModule
             _Enivornment = New DravoNixEnvironment
 
         Catch ex As Exception
+            _Enivornment = Nothing
             ShowError(Err())
         End Try
 
@@ -92,7 +94,7 @@ Module DefaultModule
                 If IsNumeric(FilterText) Then
                     DR = MyDataTable.Select("PromptValue=" & Val(FilterText) & "")
                 Else
-                    DR = MyDataTable.Select("PromptTag LIKE '%" & FilterText & "%'")
+                    DR = MyDataTable.Select("PromptTag LIKE '%" & FilterText.Replace("'", "''") & "%'")
                 End If
 
                 If DR.Length = 1 Then
@@ -502,7 +504,7 @@ Module DefaultModule
                 BalanceAmount = Val(DTRoom.Compute("SUM(NetAmount)", "").ToString)
                 BalanceAmount += Val(DTBilling.Compute("SUM(TransactionAmount)", "").ToString)
              
-                BalanceAmount += Val(DTAccountM.Compute("SUM(OpeningBalance)", "").ToString)
+                BalanceAmount -= Val(DTAccountM.Compute("SUM(OpeningBalance)", "").ToString)
                 BalanceAmount -= Val(DTAccountD.Compute("SUM(VoucherValue)", "VoucherTypeID IN (1,3,5)").ToString)
                 BalanceAmount += Val(DTAccountD.Compute("SUM(VoucherValue)", "VoucherTypeID IN (4,2,6)").ToString)
 
