@@ -411,6 +411,7 @@ Public Class Organization20
             DB.Execute(str, True)
         Catch ex As Exception
             ShowError(Err)
+            Throw
         End Try
     End Sub
 
