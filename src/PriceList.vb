@@ -287,6 +287,7 @@ Public Class PriceList
     ''' once a key exists.
     ''' </summary>
     Public Sub Update(Optional ByVal NewKeyID As String = Nothing)
+        Dim IsInsert As Boolean = (_PriceListAutoID = Nothing)
         Try
             ' The ´ substitution is applied to the fields themselves, so the object keeps the
             ' changed text after saving.
@@ -316,6 +317,7 @@ Public Class PriceList
             DB.Execute(Str, True)
 
         Catch ex As Exception
+            If IsInsert Then _PriceListAutoID = Nothing
             ShowError(Err)
         End Try
     End Sub
