@@ -188,6 +188,7 @@ Public Class PropertyClass
     ''' PropertyID is empty. NewKeyID is used only for a new row.
     ''' </summary>
     Public Sub Update(Optional ByVal NewKeyID As String = Nothing)
+        Dim blnInsert As Boolean = False
         Try
             ' Each `<> Nothing` test is false for both Nothing and "", so only non-empty values
             ' are re-escaped. Every apostrophe becomes an acute accent, so "Sea's Edge" is stored
@@ -267,10 +268,11 @@ Public Class PropertyClass
             ' VB compares a String to Nothing as if to "", so an empty PropertyID also takes the
             ' insert branch. Any other value updates the row that already has that key.
             If (PropertyID = Nothing) Then
+                blnInsert = True
                 If (NewKeyID = Nothing) Then
                     ' Without a supplied key, a new GUID string (36 characters, e.g. "3f2a…-…")
-                    ' becomes the key and is left on the object. Calling Update again then changes
-                    ' that same row.
+                    ' becomes the key and is left on the object once the row is stored. Calling
+                    ' Update again then changes that same row.
                     PropertyID = Guid.NewGuid().ToString
                 Else
                     ' The supplied key gets the same accent replacement as the other fields, so a
@@ -288,6 +290,7 @@ Public Class PropertyClass
             End If
             DB.Execute(strSQL, True)
         Catch ex As Exception
+            If blnInsert Then PropertyID = Nothing
             ShowError(Err())
         End Try
     End Sub
