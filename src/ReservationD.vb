@@ -530,9 +530,10 @@ Public Class ReservationD
             ' has the key, the UPDATE writes nothing.
             DLLObjects.DB.Execute(strSQL, True)
         Catch ex As Exception
-            ' Every exception is shown to the user and swallowed, so the caller cannot tell
+            ' Every exception is shown to the user and then passed on, so the caller can tell
             ' that the save failed.
             LiveLine20Functions.ShowError(Err)
+            Throw
         Finally
         End Try
     End Sub

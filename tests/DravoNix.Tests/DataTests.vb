@@ -230,7 +230,7 @@ Public Class DataTests
         Dim D As New ReservationD With {.ReservationMAutoID = Guid.NewGuid.ToString, .PropertyID = CurrentUser.LocationID, .RoomTitle = "104 STD", .RoomCategoryID = 1}
         ' A tariff of 0/0 reaches the statement as the bare word NaN, which the server reads as a column.
         D.ApplicableTariff = Double.NaN
-        Dim Seen = WhileShowing(Sub() D.Update())
+        Dim Seen = WhileShowing(Sub() Assert.Throws(Of SqlClient.SqlException)(Sub() D.Update()))
         Assert.Single(Seen)
         Assert.StartsWith("Error:", Seen(0))
         Assert.Contains("NaN", Seen(0))
