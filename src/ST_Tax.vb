@@ -60,7 +60,7 @@ Public Class ST_Tax
             _Reader.Close()
             ' BETWEEN includes both ends. For example, a 1000 to 2500 slab matches both 1000 and
             ' 2500. A flat row matches here only when Amount is 0.
-            _SQL = "SELECT TOP 1 * FROM ST_Tax WHERE TaxGroupID=" & TaxGroupID & " AND (" & Amount & " BETWEEN MinimumAmount AND MaximumAmount) AND IsDeleted=0"
+            _SQL = "SELECT TOP 1 * FROM ST_Tax WHERE TaxGroupID=" & TaxGroupID & " AND (" & Amount.ToString(CultureInfo.InvariantCulture) & " BETWEEN MinimumAmount AND MaximumAmount) AND IsDeleted=0"
             _Reader = LiveLineD20.DLLObjects.DB.LoadDataReader(_SQL)
             ' A matching slab overwrites the flat values. When no slab matches, all fields are
             ' reset.
@@ -108,7 +108,7 @@ Public Class ST_Tax
                 Return myDataRow(0)
             Else
                 ' Both bounds are inclusive. For example, Amount 500 matches a 0 to 1000 slab.
-                myDataRow = _Tax.Select("TaxGroupID = " & TaxGroupID & " AND (MinimumAmount<=" & Amount & ") AND (MaximumAmount>=" & Amount & ") AND IsDeleted = 0")
+                myDataRow = _Tax.Select("TaxGroupID = " & TaxGroupID & " AND (MinimumAmount<=" & Amount.ToString(CultureInfo.InvariantCulture) & ") AND (MaximumAmount>=" & Amount.ToString(CultureInfo.InvariantCulture) & ") AND IsDeleted = False")
             End If
             If myDataRow.Length = 0 Then
                 ResetValues()
