@@ -202,6 +202,8 @@ Public Class Services
 
     Public Sub Update(Optional ByVal NewKeyID As String = Nothing)
 
+        Dim isInsert As Boolean = False
+
         Try
 
             If Me._ServiceAutoID <> Nothing Then Me._ServiceAutoID = Me._ServiceAutoID.ToString.Replace("'", "´")
@@ -215,6 +217,8 @@ Public Class Services
 
             If Me._ServiceAutoID = Nothing Then
 
+                isInsert = True
+
                 If NewKeyID = Nothing Then
 
                     Me._ServiceAutoID = System.Guid.NewGuid.ToString
@@ -227,12 +231,12 @@ Public Class Services
 
                 strSQL = "INSERT INTO [SL_Services]" _
                 & "(ServiceAutoID,ServiceID,PropertyID,ServiceTitle,ServicePrintTitle,ServiceUnitPrice,VATPercentage,ServiceTaxPercentage,ServiceChargePercentage,LuxaryTaxPercentage,TransactionModeID,Narration,IsNarrationRequired,IsAccommodation,IsBlocked,AuthenticationSignature,IsDeleted) " _
-                & "VALUES('" & Replace(_ServiceAutoID, "'", "''") & "'," & _ServiceID & ",'" & _PropertyID & "','" & _ServiceTitle & "','" & _ServicePrintTitle & "'," & _ServiceUnitPrice & "," & _VATPercentage & "," & _ServiceTaxPercentage & "," & _ServiceChargePercentage & "," & _LuxaryTaxPercentage & "," & _TransactionModeID & ",'" & _Narration & "','" & _IsNarrationRequired & "','" & _IsAccommodation & "','" & _IsBlocked & "','" & _AuthenticationSignature & "','" & _IsDeleted & "')"
+                & "VALUES('" & Replace(_ServiceAutoID, "'", "''") & "'," & _ServiceID & ",'" & _PropertyID & "','" & _ServiceTitle & "','" & _ServicePrintTitle & "'," & _ServiceUnitPrice.ToString(CultureInfo.InvariantCulture) & "," & _VATPercentage.ToString(CultureInfo.InvariantCulture) & "," & _ServiceTaxPercentage.ToString(CultureInfo.InvariantCulture) & "," & _ServiceChargePercentage.ToString(CultureInfo.InvariantCulture) & "," & _LuxaryTaxPercentage.ToString(CultureInfo.InvariantCulture) & "," & _TransactionModeID & ",'" & _Narration & "','" & _IsNarrationRequired & "','" & _IsAccommodation & "','" & _IsBlocked & "','" & _AuthenticationSignature & "','" & _IsDeleted & "')"
 
             Else
 
                 strSQL = "UPDATE [SL_Services] SET " _
-                & "ServiceAutoID='" & _ServiceAutoID & "',ServiceID=" & _ServiceID & ",PropertyID='" & _PropertyID & "',ServiceTitle='" & _ServiceTitle & "',ServicePrintTitle='" & _ServicePrintTitle & "',ServiceUnitPrice=" & _ServiceUnitPrice & ",VATPercentage=" & _VATPercentage & ",ServiceTaxPercentage=" & _ServiceTaxPercentage & ",ServiceChargePercentage=" & _ServiceChargePercentage & ",LuxaryTaxPercentage=" & _LuxaryTaxPercentage & ",TransactionModeID=" & _TransactionModeID & ",Narration='" & _Narration & "',IsNarrationRequired='" & _IsNarrationRequired & "',IsAccommodation='" & _IsAccommodation & "',IsBlocked='" & _IsBlocked & "',AuthenticationSignature='" & _AuthenticationSignature & "',IsDeleted='" & _IsDeleted & "' " _
+                & "ServiceAutoID='" & _ServiceAutoID & "',ServiceID=" & _ServiceID & ",PropertyID='" & _PropertyID & "',ServiceTitle='" & _ServiceTitle & "',ServicePrintTitle='" & _ServicePrintTitle & "',ServiceUnitPrice=" & _ServiceUnitPrice.ToString(CultureInfo.InvariantCulture) & ",VATPercentage=" & _VATPercentage.ToString(CultureInfo.InvariantCulture) & ",ServiceTaxPercentage=" & _ServiceTaxPercentage.ToString(CultureInfo.InvariantCulture) & ",ServiceChargePercentage=" & _ServiceChargePercentage.ToString(CultureInfo.InvariantCulture) & ",LuxaryTaxPercentage=" & _LuxaryTaxPercentage.ToString(CultureInfo.InvariantCulture) & ",TransactionModeID=" & _TransactionModeID & ",Narration='" & _Narration & "',IsNarrationRequired='" & _IsNarrationRequired & "',IsAccommodation='" & _IsAccommodation & "',IsBlocked='" & _IsBlocked & "',AuthenticationSignature='" & _AuthenticationSignature & "',IsDeleted='" & _IsDeleted & "' " _
                 & "WHERE ServiceAutoID = '" & Me._ServiceAutoID & "'"
 
             End If
@@ -240,6 +244,7 @@ Public Class Services
             DB.Execute(strSQL, True)
 
         Catch ex As Exception
+            If isInsert Then Me._ServiceAutoID = Nothing
             ShowError(Err)
         End Try
 
