@@ -383,9 +383,9 @@ Public Class frmAnalysis
     End Sub
     ''' <summary>
     ''' Builds a fixed six-row comparison table, one row per YTD_Particulars value. Each row is
-    ''' filled by running the same query template with a different check-in date filter. If any one
-    ''' period returns no rows, the sub exits silently and no file is written, even when earlier
-    ''' periods had data.
+    ''' filled by running the same query template with a different check-in date filter. A period
+    ''' that returns no rows keeps its zero values, and the file is still written with the other
+    ''' periods.
     ''' </summary>
     Private Sub YTDReports(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdYTDReports.Click
         Try
@@ -466,9 +466,9 @@ Public Class frmAnalysis
                         strSQLQUery = strSQLQUery.Replace("varCheckInDateTime", "DATEDIFF(DAY,CheckInDateTime,GETDATE())=0")
                     Case YTD_Particulars.SAME_DAY_PREVIOUS_YEAR
                         strSQLQUery = strQuery
-                        ' Matches check-ins in the previous calendar year that are exactly 365
-                        ' days back.
-                        strSQLQUery = strSQLQUery.Replace("varCheckInDateTime", "DATEDIFF(YEAR,CheckInDateTime,GETDATE())=1 AND DATEDIFF(DAY,CheckInDateTime,GETDATE())=365")
+                        ' Matches check-ins in the previous calendar year on today's month and
+                        ' day. On 29 Feb no rows match.
+                        strSQLQUery = strSQLQUery.Replace("varCheckInDateTime", "DATEDIFF(YEAR,CheckInDateTime,GETDATE())=1 AND DATEPART(MM,CheckInDateTime)=DATEPART(MM,GETDATE()) AND DATEPART(dd,CheckInDateTime)=DATEPART(dd,GETDATE())")
                     Case YTD_Particulars.SAME_DAY_PREVIOUS_MONTH
                         strSQLQUery = strQuery
                         ' Previous calendar month, with the same day-of-month number as today.
@@ -488,8 +488,8 @@ Public Class frmAnalysis
                         strSQLQUery = strSQLQUery.Replace("varCheckInDateTime", "DATEDIFF(MONTH,CheckInDateTime,GETDATE())=1")
                 End Select
                 dtYTD = DLLObjects.DB.ExecuteQuery(strSQLQUery)
-                ' The whole export is abandoned here on the first empty period.
-                If dtYTD.Rows.Count = 0 Then Exit Sub
+                ' An empty period keeps its zero values and the loop moves on.
+                If dtYTD.Rows.Count = 0 Then Continue For
                 ' Val turns the computed sum into a number, so a missing SUM result does not stop
                 ' the row from being filled.
                 oDR("COUNT") = Val(dtYTD.Compute("SUM(COUNT)", ""))
