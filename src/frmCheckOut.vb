@@ -339,7 +339,7 @@ Public Class frmCheckOut
                 Catch ex As Exception
                 End Try
             Next
-            If RoomsToCheckOut <= 0 Then Exit Sub
+            If RoomsToCheckOut <= 0 OrElse RoomsToCheckOut >= dtCheckOut.Rows.Count Then Exit Sub
 
             For Each dr As DataRow In dtCheckOut.Rows
                 Try
@@ -380,6 +380,7 @@ Public Class frmCheckOut
             objReservationM.GuestName = _ReservationM.Rows(0)("GuestName").ToString
             objReservationM.GuestAddress = _ReservationM.Rows(0)("GuestAddress").ToString
             objReservationM.City = _ReservationM.Rows(0)("City").ToString
+            objReservationM.ZipCode = _ReservationM.Rows(0)("ZipCode").ToString
             objReservationM.MobileNumber = _ReservationM.Rows(0)("MobileNumber").ToString
             objReservationM.EMailAddress = _ReservationM.Rows(0)("EMailAddress").ToString
             objReservationM.BillingInstructionID = _ReservationM.Rows(0)("BillingInstructionID")

@@ -284,17 +284,25 @@ Public Class CheckOutTests
         Dim Moving As String = AddGuest(Stay, "204 DLX", "Ravi Split"), Staying As String = AddGuest(Stay, "205 DLX", "Mira Split")
         Dim Form = OpenStay(Stay, "204 DLX")
         Dim Copy As String = Nothing
+        Dim MastersWithAllTicked As Integer
         Try
             Dim Seen = WhileShowing(Sub() ClickOn(Form.lblSplitReservation),
                                     Sub(F)
                                         If Not TypeOf F Is frmCheckOut Then PermitAndConfirm(F) : Exit Sub
                                         Dim Split = CType(F, frmCheckOut)
-                                        CType(Split.dgvAvailableRooms.DataSource, DataTable).Select("RoomTitle='204 DLX'")(0)("RoomStatus") = True
+                                        Dim Rooms = CType(Split.dgvAvailableRooms.DataSource, DataTable)
+                                        Rooms.Select("RoomTitle='204 DLX'")(0)("RoomStatus") = True
+                                        Rooms.Select("RoomTitle='205 DLX'")(0)("RoomStatus") = True
                                         F.BeginInvoke(Sub()
+                                                          ' With every room ticked nothing is split: the stay keeps one room.
+                                                          Split.cmdCheckOut.PerformClick()
+                                                          MastersWithAllTicked = DB.GetRowCount("tblReservationM", "GuestName='Split Guest' AND IsDeleted=0")
+                                                          Rooms.Select("RoomTitle='205 DLX'")(0)("RoomStatus") = False
                                                           Split.cmdCheckOut.PerformClick()
                                                           F.Close()
                                                       End Sub)
                                     End Sub)
+            Assert.Equal(1, MastersWithAllTicked)
             Assert.Equal({"Authorization", "Split Reservation"}, Seen.Select(Function(S) S.Split(":"c)(0)).ToArray)
             Dim Master As DataRow = DB.Run("SELECT * FROM tblReservationM WHERE GuestName=@p0 AND ReservationMAutoID<>@p1 AND IsDeleted=0", "Split Guest", Stay).Rows.Cast(Of DataRow).Single
             Copy = Master("ReservationMAutoID").ToString
