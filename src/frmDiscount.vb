@@ -25,9 +25,9 @@ Public Class frmDiscount
         Try
             InitializeComponent()
             _Title = Title
-            ' DefaultValue is converted to Double here, and Nothing becomes 0. A non-numeric
-            ' string throws, so the mode and font steps below are skipped.
-            _Value = DefaultValue
+            ' DefaultValue is converted to Double here, and Nothing or an empty string leaves 0. A
+            ' non-numeric string throws, so the mode and font steps below are skipped.
+            If DefaultValue <> "" Then _Value = DefaultValue
             _DiscountType = DiscountType
 
             ' lblTitle.Tag holds the current mode, 0 for percentage and 1 for amount. SelectValue
