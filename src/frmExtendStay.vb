@@ -127,6 +127,7 @@ Public Class frmExtendStay
             _MySQL = Nothing
 
             Dim sbError As New StringBuilder
+            Dim ExtendedCount As Integer = 0
             Dim sNotAvailableRooms As String = Nothing
 
             For Each dr As DataRow In dt.Rows
@@ -145,7 +146,7 @@ Public Class frmExtendStay
                         objExtendedRoom.CheckOutDateTime = objExtendedRoom.CheckOutDateTime.AddDays(1)
 
                         Dim AvailableRooms As DataTable = objBuffer.GetAvailableRooms(objExtendedRoom.RoomCategoryID, FormatText(objExtendedRoom.ArrivalDateTime, FormatType.LocalShortDate))
-                        Dim RoomToExtend As DataRow() = AvailableRooms.Select("RoomTitle='" + objExtendedRoom.RoomTitle + "'")
+                        Dim RoomToExtend As DataRow() = AvailableRooms.Select("RoomTitle='" + objExtendedRoom.RoomTitle.Replace("'", "''") + "'")
 
                         objWaiting.SetMessage = "Room Not Available"
                         ' A room that is no longer free on the new arrival date is skipped
@@ -198,11 +199,11 @@ Public Class frmExtendStay
 
                             Dim DiscountAmount As Double = 0
                             If objExtendedRoom.DiscountPercentage <> 0 Then
-                                ' The discount base is TotalTariff plus ExtraGuestTariff, so 1000
-                                ' tariff, 200 extra guest and 10% give 120 when extra guests are
-                                ' not taxed. Without a percentage, the fixed amount from the
+                                ' The discount base is ApplicableTariff plus ExtraGuestTariff, so 1000
+                                ' tariff, 200 extra guest and 10% give 120 whether or not extra guests
+                                ' are taxed. Without a percentage, the fixed amount from the
                                 ' source row is kept.
-                                DiscountAmount = ((TotalTariff + ExtraGuestTariff) * 0.01) * objExtendedRoom.DiscountPercentage
+                                DiscountAmount = ((ApplicableTariff + ExtraGuestTariff) * 0.01) * objExtendedRoom.DiscountPercentage
                             Else
                                 DiscountAmount = objExtendedRoom.DiscountAmount
                             End If
@@ -241,6 +242,7 @@ Public Class frmExtendStay
                         objExtendedRoom.Narration = Nothing
                         objExtendedRoom.AuthenticationSignature = CurrentUser.LoginInfo.AuthenticationSignature
                         objExtendedRoom.Update()
+                        ExtendedCount += 1
 
 
                         ' The balance is recalculated after each room is saved, not once at the
@@ -252,8 +254,9 @@ Public Class frmExtendStay
                     End If
 
                 Catch ex As Exception
-                    ' A failure on one room skips that room without any message, and the loop goes
-                    ' on with the rest.
+                    ' A failure on one room skips that room, its error is kept for the message
+                    ' shown after the loop, and the loop goes on with the rest.
+                    sbError.AppendLine(ex.Message)
                     Continue For
                 End Try
 
@@ -262,8 +265,15 @@ Public Class frmExtendStay
 
             ShowWait(objWaiting, False, "Please Wait ...")
 
-            ' This message is shown even when no room was extended.
-            Dim msgbox As New MessageBox2("Room Extended", "Room Extend", MessageBox2.MessageIcons.miAlert)
+            ' This message says whether any room was extended and lists any errors.
+            Dim sMessage As String = "No Room Extended"
+            If ExtendedCount > 0 Then
+                sMessage = "Room Extended"
+            End If
+            If sbError.Length > 0 Then
+                sMessage &= vbCrLf & sbError.ToString
+            End If
+            Dim msgbox As New MessageBox2(sMessage, "Room Extend", MessageBox2.MessageIcons.miAlert)
             msgbox.ShowDialog()
 
             ' The list is reloaded from the stored reservation ID, and the form closes once no
