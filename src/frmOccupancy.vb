@@ -180,12 +180,10 @@ Public Class frmOccupancy
         Dim MarginTop As Short
         Dim MyRoomTitle As String
         Try
-            ' Assigning the Double result of / to a Short rounds to the nearest whole number
-            ' instead of truncating. For example, 878 / 100 = 8.78 gives 9 columns, and 9 * 100 =
-            ' 900 is wider than the panel. MarginLeft below then turns negative, so neighbouring
-            ' labels overlap.
-            MyColumns = pnlMain.Width / MyLebalWidth
-            MyRows = pnlMain.Height / MyLebalHeight
+            ' Integer division truncates, so 878 \ 100 gives 8 columns and 8 * 100 = 800 fits
+            ' within the panel.
+            MyColumns = pnlMain.Width \ MyLebalWidth
+            MyRows = pnlMain.Height \ MyLebalHeight
             ' The spare width is spread over the gaps between columns. For example, a panel 878
             ' wide with labels 120 wide gives 7 columns, and (878 - 840) / 6 = 6.33, so the gap is
             ' 6. With a single column the divisor is zero, the Short conversion overflows, the
@@ -411,13 +409,18 @@ Public Class frmOccupancy
 
             objBuffer.LoadOccupancyTable(DB.GetDateTime)
             LoadReservations()
-            ShowOccupancy(_PageNumber)
-            ' The page count is worked out after drawing, from the newly loaded table.
+            ' The page count is worked out before drawing, from the newly loaded table.
             _MaxPages = GetPageCount(objBuffer.GetOccupancyTable.Rows.Count, pnlMain.Controls.Count)
+            If _PageNumber > _MaxPages Then _PageNumber = _MaxPages
+            If _PageNumber < 1 Then _PageNumber = 1
+            ShowOccupancy(_PageNumber)
             ShowWait(objWaiting, False, "Please Wait ...")
             If _MaxPages = 1 Or _MaxPages = 0 Then
                 Me.lblPrevious.Enabled = False
                 Me.lblNext.Enabled = False
+            Else
+                Me.lblPrevious.Enabled = True
+                Me.lblNext.Enabled = True
             End If
         Catch ex As Exception
             ShowError(Err)
@@ -1164,20 +1167,19 @@ Public Class frmOccupancy
                 For Each MyRow In MyRows
                     ' 1 EXPECTED CHECKIN
                     MyArrivalDate = MyRow("Arrival")
-                    ' These tallies compare DayOfYear only, so the year of each date plays no
-                    ' part. An arrival on 30 Dec (day 364) seen on 2 Jan (day 2) is not today's
-                    ' arrival, and since 364 is not less than 2 it is not a continued stay either.
-                    If MyArrivalDate.DayOfYear = (MyTodaysDate.DayOfYear) Then
+                    ' These tallies compare calendar dates, year included. An arrival on 30 Dec
+                    ' seen on 2 Jan is not today's arrival but counts as a continued stay.
+                    If MyArrivalDate.Date = MyTodaysDate.Date Then
                         MyNewArrival += 1
                     End If
                     'Expected deparature
                     MyDepartureDate = MyRow("Departure")
-                    If MyDepartureDate.DayOfYear = (MyTodaysDate.DayOfYear) Then
+                    If MyDepartureDate.Date = MyTodaysDate.Date Then
                         MyExpectedDeparture += 1
                     End If
                     'Expected First Day of Continue Stay
                     MyArrivalDate = MyRow("Arrival")
-                    If (MyArrivalDate.DayOfYear < MyTodaysDate.DayOfYear) And (MyDepartureDate > MyTodaysDate) Then
+                    If (MyArrivalDate.Date < MyTodaysDate.Date) And (MyDepartureDate > MyTodaysDate) Then
                         MyContinueStay += 1
                     End If
                 Next

@@ -23,10 +23,6 @@ Public Class BoardTests
         Return Board
     End Function
 
-    Private Shared Function Tile(ByVal Board As frmOccupancy, ByVal Room As String) As Label
-        Return Board.pnlMain.Controls.OfType(Of Label).FirstOrDefault(Function(L) L.Tag IsNot Nothing AndAlso L.Text.Contains(vbCrLf & Room & vbCrLf))
-    End Function
-
     <Fact>
     Public Sub J1_SplashEndsTheDemoAtTheRecordLimit()
         Dim Count As Integer = DB.GetRowCount("tblReservationM")

@@ -71,10 +71,6 @@ Public Class ReservationTests
         Assert.Matches("^" & Format(CDate(Row("ReservationDateTime")), "yyMMdd") & "\d\d$", Row("ReservationNumber").ToString)
     End Sub
 
-    Private Shared Function Tile(ByVal Board As frmOccupancy, ByVal Room As String) As Label
-        Return Board.pnlMain.Controls.OfType(Of Label).FirstOrDefault(Function(L) L.Tag IsNot Nothing AndAlso L.Text.Contains(vbCrLf & Room & vbCrLf))
-    End Function
-
     <Fact>
     Public Sub J7_WalkInIsCheckedInFromAVacantTileAndReopensLocked()
         Const Guest As String = "Walter Walkin"

@@ -53,6 +53,19 @@ End Class
 
 ''' <summary>Answers the dialogs a call opens: each modal form is handed to Answer (by default closed) and its texts noted.</summary>
 Public Module Dialogs
+    ''' <summary>The board's tile of the room, looked for from the first page on with the board's arrows: a panel holds only the tiles that fit it.</summary>
+    Public Function Tile(ByVal Board As frmOccupancy, ByVal Room As String) As Label
+        For Page As Integer = 1 To 5
+            ClickOn(Board.lblPrevious)
+        Next
+        For Page As Integer = 1 To 5
+            Dim Found As Label = Board.pnlMain.Controls.OfType(Of Label).FirstOrDefault(Function(L) L.Tag IsNot Nothing AndAlso L.Text.Contains(vbCrLf & Room & vbCrLf))
+            If Found IsNot Nothing Then Return Found
+            ClickOn(Board.lblNext)
+        Next
+        Return Nothing
+    End Function
+
     Public Function WhileShowing(ByVal Body As Action, Optional ByVal Answer As Action(Of Form) = Nothing) As List(Of String)
         Dim Seen As New List(Of String)
         Dim Ticker As New Timer With {.Interval = 150}
