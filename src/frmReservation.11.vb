@@ -38,14 +38,16 @@ Partial Public Class frmReservation
             Dim TempDiscounType As PercentageAmountModeID = DiscounType
 
             ' A zero amount means the user is asked. The dialog starts from the first selected
-            ' room, using its percentage when that is non-zero and otherwise its amount.
+            ' room, using its percentage when that is non-zero, otherwise its amount in amount mode,
+            ' and percentage mode when the room has no discount.
             If DiscountAmount = 0 Then
                 If Val(dr(0)("DiscountPercentage").ToString) = 0 Then
                     TempDiscountAmount = Val(dr(0)("DiscountAmount").ToString)
+                    TempDiscounType = If(TempDiscountAmount = 0, PercentageAmountModeID.PERCENTAGE, PercentageAmountModeID.AMOUNT)
                 Else
                     TempDiscountAmount = Val(dr(0)("DiscountPercentage").ToString)
+                    TempDiscounType = PercentageAmountModeID.PERCENTAGE
                 End If
-                TempDiscounType = PercentageAmountModeID.PERCENTAGE
 
                 Dim objDwellingDiscounts As New frmDiscount("Discount", TempDiscountAmount, Nothing, TempDiscounType)
                 objDwellingDiscounts.ShowDialog()
