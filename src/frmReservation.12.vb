@@ -108,8 +108,8 @@ Partial Public Class frmReservation
             Dim dtPayment As DataTable = DB.ExecuteQuery(sqlSelect, True)
 
             lblBillingDetailsAmount.Text = dtPayment.Rows(0)("TransactionAmount")
-            ' This net total excludes forecast-cancelled, checked-out and completed rows.
-            lblTotalNetAmount.Text = Val(_dtDetailTable.Compute("SUM(NetAmount)", " IsDeleted=0 AND ReservationTypeID NOT IN (" & AppENUMS.ReservationType.CANCEL_FOTCAST_RESERVATION & "," & AppENUMS.ReservationType.CHECK_OUT & "," & AppENUMS.ReservationType.COMPLETED_RESERVATION & ")").ToString)
+            ' This net total excludes cancelled, forecast-cancelled, checked-out and completed rows.
+            lblTotalNetAmount.Text = Val(_dtDetailTable.Compute("SUM(NetAmount)", " IsDeleted=0 AND ReservationTypeID NOT IN (" & AppENUMS.ReservationType.CANCEL_RESERVATION & "," & AppENUMS.ReservationType.CANCEL_FOTCAST_RESERVATION & "," & AppENUMS.ReservationType.CHECK_OUT & "," & AppENUMS.ReservationType.COMPLETED_RESERVATION & ")").ToString)
             ' Billed transactions for this reservation are added on top of the room net amount,
             ' e.g. 5000 net + 800 billed = 5800 total.
             lblTotalNetAmount.Text = Val(lblTotalNetAmount.Text) + Val(lblBillingDetailsAmount.Text)
@@ -153,15 +153,17 @@ Partial Public Class frmReservation
             If drTarrif Is Nothing Then
                 lblExtraTariff.Text = 0
             Else
-                ' Once either count is above its base, both the adult and child differences are
-                ' charged.
+                ' Once either count is above its base, the adult and child surpluses are charged;
+                ' a count below its base adds nothing.
                 If nudAdults.Tag < nudAdults.Value Or nudChildren.Tag < nudChildren.Value Then
                     'Additional Adult Charges
                     Dim process As Integer = nudAdults.Value - nudAdults.Tag
+                    If process < 0 Then process = 0
                     Dim additionalcharges As Double = process * Val(drTarrif("AdditionalAdultTariff").ToString)
 
                     'Additional Child Charges
                     process = nudChildren.Value - nudChildren.Tag
+                    If process < 0 Then process = 0
                     additionalcharges += process * Val(drTarrif("AdditionalChildTariff").ToString)
 
                     lblExtraTariff.Text = additionalcharges

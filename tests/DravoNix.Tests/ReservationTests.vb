@@ -304,6 +304,18 @@ Public Class ReservationTests
         Assert.Equal({4255.0, 3450, 3450}, D.Select(Function(R) CDbl(R("NetAmount"))))
     End Sub
 
+    ''' <summary>Ctrl+Delete on the first row of the grid, answered with Cancel and a narration.</summary>
+    Private Shared Sub CancelFirstRoom(ByVal Screen As frmReservation)
+        Screen.dgvRoomInformation.CurrentCell = Screen.dgvRoomInformation("colArrivalDateTime", 0)
+        WhileShowing(Sub() Press(Screen, Keys.Control Or Keys.Delete),
+                     Sub(F)
+                         Dim Dialog = CType(F, frmCancelReservation)
+                         Dialog.rbCancel.Checked = True
+                         Dialog.txtNarration.Text = "Guest called off"
+                         ClickOn(Dialog.lblSelect)
+                     End Sub)
+    End Sub
+
     <Fact>
     Public Sub J21_CancellingAllNightsCancelsTheReservation()
         Const Guest As String = "Cliff Cancel"
@@ -316,14 +328,7 @@ Public Class ReservationTests
         End Try
         Screen = Open(Master(Guest)("ReservationMAutoID").ToString)
         Try
-            Screen.dgvRoomInformation.CurrentCell = Screen.dgvRoomInformation("colArrivalDateTime", 0)
-            WhileShowing(Sub() Press(Screen, Keys.Control Or Keys.Delete),
-                         Sub(F)
-                             Dim Dialog = CType(F, frmCancelReservation)
-                             Dialog.rbCancel.Checked = True
-                             Dialog.txtNarration.Text = "Guest called off"
-                             ClickOn(Dialog.lblSelect)
-                         End Sub)
+            CancelFirstRoom(Screen)
             Assert.Equal(0, Screen.dgvRoomInformation.Rows.Count)
             Assert.Contains(Save(Screen), Function(S) S.Contains("Do you want to Cancel Current Reservation?"))
         Finally
@@ -336,5 +341,27 @@ Public Class ReservationTests
             Assert.Equal(CInt(AppENUMS.ReservationType.CANCELED), CInt(R("ReservationTypeID")))
             Assert.Equal("Guest called off", R("Narration"))
         Next
+    End Sub
+
+    <Fact>
+    Public Sub J21_ACancelledRoomIsLeftOutOfTheTotal()
+        Const Guest As String = "Cora Cancelone"
+        Dim Screen = Book(Guest, New Date(2045, 9, 20), 1, 2, "Confirmed Reservation")
+        Try
+            AddRooms(Screen)
+            Screen.cmbRoomCategory.SelectedValue = 3
+            AddRooms(Screen)
+            Save(Screen)
+        Finally
+            Screen.Close()
+        End Try
+        Screen = Open(Master(Guest)("ReservationMAutoID").ToString)
+        Try
+            CancelFirstRoom(Screen)
+            Assert.Equal(1, Screen.dgvRoomInformation.Rows.Count)
+            Assert.Equal(FormatText(Screen.dgvRoomInformation("colNetAmount", 0).Value, FormatType.Currency, 0), Screen.lblTotalNetAmount.Text)
+        Finally
+            Screen.Close()
+        End Try
     End Sub
 End Class
