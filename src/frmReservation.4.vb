@@ -291,9 +291,10 @@ Partial Public Class frmReservation
                     txtReservationTypeSearch.Enabled = False
                 Case AppENUMS.ReservationType.CONFIRMED_RESERVATION
                     ' This is the earliest arrival among undeleted confirmed detail rows. If no
-                    ' row matches, Compute returns DBNull, the Date assignment throws, and the
-                    ' Catch below skips the rest of this method.
-                    Dim mDate As Date = _dtDetailTable.Compute("MIN(ArrivalDateTime)", "IsDeleted=0 AND ReservationTypeID=" & AppENUMS.ReservationType.CONFIRMED_RESERVATION & "")
+                    ' row matches, Compute returns DBNull and the booking stays confirmed.
+                    Dim objMinDate As Object = _dtDetailTable.Compute("MIN(ArrivalDateTime)", "IsDeleted=0 AND ReservationTypeID=" & AppENUMS.ReservationType.CONFIRMED_RESERVATION & "")
+                    Dim mDate As Date = Date.MaxValue
+                    If Not IsDBNull(objMinDate) Then mDate = CDate(objMinDate)
                     ' If that arrival is today or earlier, the booking is shown as a check-in from
                     ' reservation and the type can no longer be changed.
                     If mDate <= ApplicationEssential.MyTodaysDate Then
