@@ -253,11 +253,11 @@ Partial Public Class frmReservation
                 End If
             End If
 
-            ' Rows.Count includes rows with IsDeleted=1, which this count leaves out. The
-            ' prompt therefore appears only when no row is deleted and every row is cancelled
+            ' Both this count and the total leave out rows with IsDeleted=1. The prompt
+            ' therefore appears when every active row is cancelled
             ' or auto checked out.
             Dim CancelCount As Integer = _dtDetailTable.Compute("COUNT(ReservationDAutoID)", " IsDeleted=0 AND ReservationTypeID IN (" & AppENUMS.ReservationType.CANCELED & "," & AppENUMS.ReservationType.CHECK_OUT_AUTO & ")")
-            If CancelCount = _dtDetailTable.Rows.Count Then
+            If CancelCount = _dtDetailTable.Select("IsDeleted=0").Length Then
                 Dim objMsgBox As New MessageBox2("Do you want to Cancel Current Reservation?", "Cancel Reservation", MessageBox2.MessageIcons.Question, True)
                 objMsgBox.ShowDialog()
                 If CType(objMsgBox.GetResults, LiveLineD20.DLLObjects.MyReturnType) = DLLObjects.MyReturnType.No_Cancel Then
@@ -272,7 +272,7 @@ Partial Public Class frmReservation
             ' This check runs after the cancel check. Because no row can be both cancelled and
             ' no-show, at most one of the two prompts can appear.
             Dim NoShowCount As Integer = _dtDetailTable.Compute("COUNT(ReservationDAutoID)", " IsDeleted=0 AND ReservationTypeID=" & AppENUMS.ReservationType.NO_SHOW & "")
-            If NoShowCount = _dtDetailTable.Rows.Count Then
+            If NoShowCount = _dtDetailTable.Select("IsDeleted=0").Length Then
                 Dim objRD As New MessageBox2("Do you want set Current Reservation as NO SHOW?", "Cancel Reservation", MessageBox2.MessageIcons.Question, _BEEP)
                 objRD.ShowDialog()
                 If CType(objRD.GetResults, DLLObjects.MyReturnType) = DLLObjects.MyReturnType.No_Cancel Then
