@@ -97,7 +97,7 @@ Partial Public Class frmReservation
                            "GROUP BY CONVERT(VARCHAR,ArrivalDateTime,106),RoomTitle"
             sSql = sSql.Replace("varRoomCategoryID", RoomCategoryIDs).Replace("varReservationTypeID", AppENUMS.ReservationTypeTransaction.ADVANCE_RESERVATION & "," & AppENUMS.ReservationTypeTransaction.CHECKED_IN & "," & AppENUMS.ReservationTypeTransaction.CHECKED_OUT).Replace("varFromDate", LiveLine20Functions.FormatText(CheckInDate, 0, 0) & " 00:00:00").Replace("varToDate", LiveLine20Functions.FormatText(CheckoutDate, 0, 0) & " 23:59:59").Replace("varReservationMAutoID", ReservationMAutoID)
             Dim dtDuplicatess As DataTable = DB.ExecuteQuery(sSql, True)
-            Dim drr() As DataRow = DetailTable.Select("ReservationTypeID=" & AppENUMS.ReservationTypeTransaction.CHECKED_OUT & " OR ReservationTypeID=" & AppENUMS.ReservationTypeTransaction.ADVANCE_RESERVATION & " OR ReservationTypeID=" & AppENUMS.ReservationTypeTransaction.CHECKED_IN & " AND IsDeleted=0", "RoomCategoryID")
+            Dim drr() As DataRow = DetailTable.Select("(ReservationTypeID=" & AppENUMS.ReservationTypeTransaction.CHECKED_OUT & " OR ReservationTypeID=" & AppENUMS.ReservationTypeTransaction.ADVANCE_RESERVATION & " OR ReservationTypeID=" & AppENUMS.ReservationTypeTransaction.CHECKED_IN & ") AND IsDeleted=0", "RoomCategoryID")
             For j As Integer = 0 To drr.Length - 1
                 Dim drr1 As DataRow = drr(j)
                 Dim dr() As DataRow = dtDuplicatess.Select("RoomTitle='" & drr1("RoomTitle").ToString & "' AND ArrivalDateTime='" & LiveLine20Functions.FormatText(CDate(drr1("ArrivalDateTime")), 0, 0) & "'", "")
@@ -205,6 +205,7 @@ Partial Public Class frmReservation
             Dim drr() As DataRow = dt.Select("ReservationNumber LIKE '%" & txtSearch.Text.Trim.Replace("'", "''") & "%' OR GuestName LIKE '%" & txtSearch.Text.Trim.Replace("'", "''") & "%'", "ReservationNumber")
             If drr.Length = 1 Then
                 _MasterDetails.Load(drr(0)("ReservationMAutoID").ToString)
+                ShowWait(objWaiting, False, "Please Wait ...")
                 Return
             End If
 
