@@ -83,7 +83,8 @@ Partial Public Class frmReservation
                     ' checked for the chosen room title among active reservations, and the check
                     ' stops at the first clash.
                     While _MyDate < CType(lblDepatureDate.Tag, Date)
-                        Dim rows() As DataRow = _dtDetailTable.Select("ArrivalDateTime='" & FormatText(_MyDate, FormatType.LongDate, 0) & _
+                        Dim rows() As DataRow = _dtDetailTable.Select("ArrivalDateTime>='" & FormatText(_MyDate, FormatType.LongDate, 0) & _
+                                                                      "' AND ArrivalDateTime<'" & FormatText(_MyDate.AddDays(1), FormatType.LongDate, 0) & _
                                                                       "' AND RoomCategoryID=" & cmbRoomCategory.SelectedValue & _
                                                                       " AND RoomTitle='" & _DefaultRoomTitle & _
                                                         "' AND IsDeleted=0 AND ReservationTypeID NOT IN (" & AppENUMS.ReservationType.AUTO_EXPIRED & "," & _
@@ -210,9 +211,12 @@ Partial Public Class frmReservation
                                                                      AppENUMS.ReservationType.RESCHEDULED & "," & _
                                                                      AppENUMS.ReservationType.CANCELED & "," & _
                                                                      AppENUMS.ReservationType.CANCELED_AGAINST_ROOM_UPGRADE & _
-                                                                     ") AND RoomStatusID NOT IN(" & AppENUMS.RoomStatusID.UPGRADE & "," & AppENUMS.RoomStatusID.CHECKOUT & ") AND IsDeleted=0")
+                                                                     ") AND RoomStatusID NOT IN(" & AppENUMS.RoomStatusID.UPGRADE & "," & AppENUMS.RoomStatusID.CHECKOUT & ") AND IsDeleted=0" & _
+                                            " AND CheckInDateTime>='" & FormatText(CType(lblArrivalDate.Tag, Date), FormatType.LongDate, 0) & _
+                                            "' AND CheckInDateTime<'" & FormatText(CType(lblArrivalDate.Tag, Date).AddDays(1), FormatType.LongDate, 0) & "'")
                         ' The first active row of this category that is neither upgraded nor
-                        ' checked out supplies the check-in time. Once set, the variable keeps it
+                        ' checked out, with check-in on the arrival date, supplies the check-in
+                        ' time. Once set, the variable keeps it
                         ' for every later room and night in the loop.
                         If drDetailRows.Length > 0 Then
                             MyCheckInDateTime = CDate(drDetailRows(0)("CheckInDateTime"))
@@ -274,9 +278,9 @@ Partial Public Class frmReservation
                         Dim MyDiscountAmount As Double = 0
                         If _DefaultDiscount <> 0 Then
                             ' Percentage of tariff plus extra-guest charge. Example: tariff 2000,
-                            ' extra 500, discount 10 gives (2000 + 500) * 0.01 * 10 = 250, with
-                            ' ApplyTaxesOnExtraGuest off.
-                            MyDiscountAmount = (MyAmount + MyExtraGuestTarrif) * 0.01 * _DefaultDiscount
+                            ' extra 500, discount 10 gives (2000 + 500) * 0.01 * 10 = 250, whether
+                            ' ApplyTaxesOnExtraGuest is on or off.
+                            MyDiscountAmount = (MyApplicableTariff + MyExtraGuestTarrif) * 0.01 * _DefaultDiscount
                         End If
 
                         .Item("ApplicableTariff") = MyApplicableTariff

@@ -231,17 +231,22 @@ Public Class ReservationTests
         Assert.Equal(0.0, D("NetAmount"))
     End Sub
 
+    ''' <summary>F7, the reference found by the name Acme (Acme Travels, 10% discount).</summary>
+    Private Shared Sub ChooseAcme(ByVal Screen As frmReservation)
+        WhileShowing(Sub() Press(Screen, Keys.F7),
+                     Sub(F)
+                         AllControls(F).OfType(Of TextBox).Single.Text = "Acme"
+                         Dialogs.Click(F, "OK")
+                     End Sub)
+    End Sub
+
     <Fact>
     Public Sub J18_ReferenceChosenFromContactsGivesItsDiscount()
         Const Guest As String = "Remy Reference"
         Dim Screen = Book(Guest, New Date(2045, 6, 10), 1, 2)
         Try
             AddRooms(Screen)
-            WhileShowing(Sub() Press(Screen, Keys.F7),
-                         Sub(F)
-                             AllControls(F).OfType(Of TextBox).Single.Text = "Acme"
-                             Dialogs.Click(F, "OK")
-                         End Sub)
+            ChooseAcme(Screen)
             Assert.Equal("Acme Travels", Screen.lblReferenceDisplay.Text)
             Save(Screen)
         Finally
@@ -252,6 +257,23 @@ Public Class ReservationTests
         Assert.Equal(10.0, D("DiscountPercentage"))
         Assert.Equal(300.0, D("DiscountAmount"))
         Assert.Equal(3105.0, D("NetAmount"))
+    End Sub
+
+    <Fact>
+    Public Sub J18_ReferenceDiscountTakesTheExtraGuestChargeOnce()
+        Const Guest As String = "Remo Reference"
+        Dim Screen = Book(Guest, New Date(2045, 6, 20), 1, 2)
+        Try
+            ChooseAcme(Screen)
+            Screen.nudAdults.Value = 3
+            AddRooms(Screen)
+            Save(Screen)
+        Finally
+            Screen.Close()
+        End Try
+        Dim D = Assert.Single(Nights(Guest))
+        Assert.NotEqual(0.0, D("ExtraGuestTarrif"))
+        Assert.Equal((D("ApplicableTariff") + D("ExtraGuestTarrif")) * 0.1, D("DiscountAmount"))
     End Sub
 
     <Fact>
