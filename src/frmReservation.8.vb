@@ -50,7 +50,7 @@ Partial Public Class frmReservation
 
             ' The night count always leaves out closed types, even in the unfiltered view, so each
             ' counted row is one active night.
-            lblcolArrivaleDate.Text = dtfilteredRoomDetail.Select("ReservationTypeID NOT IN (" & ReservationType.SHIFTED & "," & ReservationType.CANCELED & "," & ReservationType.RESCHEDULED & "," & ReservationType.NO_SHOW & "," & ReservationType.CANCELED_AGAINST_ROOM_UPGRADE & ")", "").Length & " Night(s)"
+            lblcolArrivaleDate.Text = dtfilteredRoomDetail.Select("IsDeleted=0 AND ReservationTypeID NOT IN (" & ReservationType.SHIFTED & "," & ReservationType.CANCELED & "," & ReservationType.RESCHEDULED & "," & ReservationType.NO_SHOW & "," & ReservationType.CANCELED_AGAINST_ROOM_UPGRADE & ")", "").Length & " Night(s)"
 
 
             ' VB compares Nothing as an empty string, so an empty title also skips selection.
@@ -121,9 +121,9 @@ Partial Public Class frmReservation
     ''' later nights of the same room.
     ''' </summary>
     Private Sub DoReservationOperation()
+        Dim fCancelReserv As frmCancelReservation = Nothing
         Try
             Dim dr() As DataRow
-            Dim fCancelReserv As frmCancelReservation
 
             ' With an empty grid there is no current row to read.
             If dgvRoomInformation.RowCount = 0 Then
@@ -150,19 +150,24 @@ Partial Public Class frmReservation
 
             Select Case CType(Val(dgvRoomInformation.Item("colReservationTypeID", dgvRoomInformation.CurrentRow.Index).Value), ReservationType)
                 Case ReservationType.ADVANCEBOOKING
+                    fCancelReserv.Dispose()
                     fCancelReserv = New frmCancelReservation("-")
                     fCancelReserv.ShowDialog()
 
                 Case ReservationType.PRE_CHECKIN
+                    fCancelReserv.Dispose()
                     fCancelReserv = New frmCancelReservation("-")
                     fCancelReserv.ShowDialog()
                 Case ReservationType.BOOKING
+                    fCancelReserv.Dispose()
                     fCancelReserv = New frmCancelReservation(RoomTitle)
                     fCancelReserv.ShowDialog()
                 Case ReservationType.PRE_RESERVATION
+                    fCancelReserv.Dispose()
                     fCancelReserv = New frmCancelReservation(RoomTitle)
                     fCancelReserv.ShowDialog()
                 Case ReservationType.PRE_CHECKOUT
+                    fCancelReserv.Dispose()
                     fCancelReserv = New frmCancelReservation(RoomTitle)
                     fCancelReserv.ShowDialog()
                 ' Rows that are already closed end here without showing a dialog.
@@ -182,7 +187,7 @@ Partial Public Class frmReservation
             ' The action covers the selected night and every later live night of the same room and
             ' category. For example, choosing the second of four nights changes nights two to
             ' four.
-            dr = _dtDetailTable.Select("IsDeleted=0 AND RoomStatusID NOT IN (" & RoomStatusID.CHECK_OUTED & "," & RoomStatusID.CANCELED & ") AND ArrivalDateTime>='" & dr(0).Item("ArrivalDateTime") & "' AND RoomTitle='" & dr(0).Item("RoomTitle") & "' AND RoomCategoryID=" & dr(0).Item("RoomCategoryID") & "")
+            dr = _dtDetailTable.Select("IsDeleted=0 AND ReservationTypeID NOT IN (" & ReservationType.SHIFTED & "," & ReservationType.NO_SHOW & "," & ReservationType.CANCELED_AGAINST_ROOM_UPGRADE & "," & ReservationType.CANCELED & "," & ReservationType.RESCHEDULED & ") AND RoomStatusID NOT IN (" & RoomStatusID.CHECK_OUTED & "," & RoomStatusID.CANCELED & ") AND ArrivalDateTime>='" & dr(0).Item("ArrivalDateTime") & "' AND RoomTitle='" & dr(0).Item("RoomTitle").ToString.Replace("'", "''") & "' AND RoomCategoryID=" & dr(0).Item("RoomCategoryID") & "")
 
             If dr.Length = 0 Then
                 Exit Sub
@@ -277,6 +282,10 @@ Partial Public Class frmReservation
 
         Catch ex As Exception
             LiveLine20Functions.ShowError(Err)
+        Finally
+            If fCancelReserv IsNot Nothing Then
+                fCancelReserv.Dispose()
+            End If
         End Try
     End Sub
 #End Region
