@@ -134,9 +134,9 @@ Partial Public Class frmReservation
 
                             Dim DiscountAmount As Double = 0
                             ' _DefaultDiscount is a percentage of tariff plus extra-guest charge.
-                            ' With NetAmount 100, ExtraTarrif 20 and a 10 percent discount: (100 +
+                            ' With SingleTarrif 100, ExtraTarrif 20 and a 10 percent discount: (100 +
                             ' 20) * 0.01 * 10 = 12.
-                            If _DefaultDiscount <> 0 Then DiscountAmount = (NetAmount + ExtraTarrif) * 0.01 * _DefaultDiscount
+                            If _DefaultDiscount <> 0 Then DiscountAmount = (SingleTarrif + ExtraTarrif) * 0.01 * _DefaultDiscount
                             .Item("ApplicableTariff") = SingleTarrif
                             .Item("ExtraGuestTarrif") = ExtraTarrif
                             .Item("DiscountAmount") = DiscountAmount
