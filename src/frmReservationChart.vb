@@ -217,15 +217,15 @@ Public Class frmReservationChart
                     ReservationType = Val(DrResult("ReservationTypeID"))
                     Select Case ReservationType
                         Case Is = AppENUMS.ReservationType.CONFIRMED_RESERVATION
-                            ' Counts are assigned, not summed. CHECK_IN and EXTENDED_STAY both
-                            ' write CheckIn, so when both exist for a date the later row wins.
+                            ' Counts are assigned, except CheckIn, which adds the CHECK_IN and
+                            ' EXTENDED_STAY rows for the same date.
                             ReservationDate("Confirmed") = DrResult("MyCount")
                         Case Is = AppENUMS.ReservationType.CONFIRMED_WAITING_RESERVATION
                             ReservationDate("Confirmed Waiting") = DrResult("MyCount")
                         Case Is = AppENUMS.ReservationType.TENTATIVE_RESERVATION
                             ReservationDate("Tentative") = DrResult("MyCount")
                         Case Is = AppENUMS.ReservationType.CHECK_IN, AppENUMS.ReservationType.EXTENDED_STAY
-                            ReservationDate("CheckIn") = DrResult("MyCount")
+                            ReservationDate("CheckIn") = CInt(ReservationDate("CheckIn")) + CInt(DrResult("MyCount"))
                         Case Is = AppENUMS.ReservationType.ROOM_IN_HOUSE
                         Case Is = AppENUMS.ReservationType.CHECK_OUT
                         Case Is = AppENUMS.ReservationType.ROOM_UNDER_SERVICE
@@ -344,7 +344,7 @@ Public Class frmReservationChart
         Try
             If lblCategoryTitle.Tag = Nothing Then Exit Sub
 
-            lblCategoryTitle.Tag = lblCategoryTitle.Tag + CType(sender, Label).Tag
+            lblCategoryTitle.Tag = _dtCategory.Rows.IndexOf(_dtCategory.Select("RoomCategoryID=" & lblCategoryTitle.Tag & "")(0)) + 1 + CType(sender, Label).Tag
 
             ' Wraps around at both ends. With 4 categories, 4 + 1 = 5 becomes 1, and 1 - 1 = 0
             ' becomes 4.

@@ -145,6 +145,9 @@ Public Class LookupTests
     Public Sub J44_StandardChartCountsTheCategorysBookingsAndBooksFromADay()
         Dim Day As New Date(2048, 5, 10)
         AddChartBookings(Day, "Chart Std")
+        ' The next day has a walk-in and a check-in from a booking.
+        AddBooking("Chart Std Walkin", 3, 3, "301 STE", Day.AddDays(1), 1, 1)
+        AddBooking("Chart Std Arrived", 4, 3, "302 STE", Day.AddDays(1), 1, 1)
         Dim Chart As New frmReservationChart
         Try
             Open(Chart)
@@ -159,6 +162,7 @@ Public Class LookupTests
             Assert.Equal(0, CInt(Row.Cells("colCheckIn").Value))
             Assert.Equal(5000.0, CDbl(Row.Cells("colTariff").Value))
             Assert.Equal(MyYellow, Row.DefaultCellStyle.BackColor)
+            Assert.Equal(2, CInt(Grid(Chart.dgvRservationChart).Single(Function(R) R.Cells("colReservationDate").Value = "11 May 2048").Cells("colCheckIn").Value))
 
             ' A double-click on the Confirmed count starts a booking of that day and category.
             Dim Category As Object = Nothing, Arrival As Object = Nothing
