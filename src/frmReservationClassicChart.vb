@@ -127,7 +127,7 @@ Public Class frmReservationClassicChart
             Dim DTo As Date = ToDate
 
             'Add Columns
-            For Each r As DataRow In objBuffer.GetRoomCategory.Rows
+            For Each r As DataRow In _dtCategory.Rows
                 dt.Columns.Add(r("RoomCategoryID").ToString)
             Next
             'Add Date
@@ -184,17 +184,17 @@ Public Class frmReservationClassicChart
                         End If
                     End If
 
-                    ' Each reservation type assigns its count rather than adding to it. Both
-                    ' RESERVATION and TENTATIVE_RESERVATION write nsc, so the last such row read
-                    ' wins.
+                    ' Each reservation type adds its count to its total. Both
+                    ' RESERVATION and TENTATIVE_RESERVATION add to nsc, and both hold types add
+                    ' to fbr.
                     For Each r As DataRow In row
                         Select Case CType(r("ReservationTypeID"), AppENUMS.ReservationType)
                             Case AppENUMS.ReservationType.CONFIRMED_RESERVATION
-                                h4f = CShort(r("MyCount"))
+                                h4f += CShort(r("MyCount"))
                             Case AppENUMS.ReservationType.RESERVATION, AppENUMS.ReservationType.TENTATIVE_RESERVATION
-                                nsc = CShort(r("MyCount"))
+                                nsc += CShort(r("MyCount"))
                             Case AppENUMS.ReservationType.HOLD_SAME_24HRS_RELEASE, AppENUMS.ReservationType.HOLD_RELEASE_ON_RELEASE_DATE
-                                fbr = CShort(r("MyCount"))
+                                fbr += CShort(r("MyCount"))
                         End Select
 
                     Next
@@ -333,6 +333,7 @@ Public Class frmReservationClassicChart
 
     Private Sub ChangeContains(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvRservationChart.CellDoubleClick
         Try
+            If e.RowIndex < 0 Then Exit Sub
             ' This ends up holding the RoomCategoryID passed to frmReservation, not a room count.
             ' It stays 99999999 when the header title matches no category.
             Dim TotalRoom As Integer = 99999999
