@@ -80,6 +80,7 @@ Public Class frmReservationReport
         Try
             MyCombo.DisplayMember = DisplayValue
             MyCombo.ValueMember = ValueMember
+            MyCombo.Enabled = rbReservationList.Checked
             ' With no rows the combo is cleared and disabled. With one row that row is selected
             ' directly, with no ALL entry. With more rows an ALL entry is appended and selected.
             Select Case MyData.Rows.Count
