@@ -208,10 +208,9 @@ Public Class frmRoomSetup
 
                 End If
 
-                ' The save always stops here while _DetailTable has no rows, even when all four
-                ' tariff boxes are filled. A tariff has to be added with lblUpdateTariff first,
-                ' and this count includes rows marked IsDeleted.
-                Exit Sub
+                ' While _DetailTable has no rows, the four filled tariff boxes are added as a
+                ' tariff row before the save continues. This count includes rows marked IsDeleted.
+                AddTariff(Nothing, Nothing)
 
             End If
 
@@ -280,6 +279,9 @@ Public Class frmRoomSetup
             ' executed.
             If sql <> Nothing Then
                 DLLObjects.DB.Execute(sql, True)
+                For Each rowRooms As DataRow In _RoomsTable.Rows
+                    rowRooms("IsUpdate") = -1
+                Next
             End If
 
             UpdateAccessLog(_MasterTable.Rows(0)("RoomCategoryAutoID").ToString, _
@@ -595,10 +597,13 @@ Public Class frmRoomSetup
 
             Dim MyRow() As DataRow = _RoomsTable.Select("RoomAutoID='" & dgvRoomTitles.Item("colRoomAutoID", _
             dgvRoomTitles.CurrentRow.Index).Value.ToString() & "'")
-            ' Only IsHidden changes here. IsUpdate keeps its value, which decides whether the save
-            ' inserts or updates this row.
+            ' A saved room (IsUpdate -1) is marked 1 so the save updates it. A room added on this
+            ' screen keeps 0 and is inserted with the flag.
             MyRow(0).Item("IsHidden") = 1
-            dgvRoomTitles.DataSource = _RoomsTable
+            If Val(MyRow(0).Item("IsUpdate")) = -1 Then
+                MyRow(0).Item("IsUpdate") = 1
+            End If
+            dgvRoomTitles.DataSource = DLLObjects.DB.FilterDataTable(_RoomsTable, "IsDeleted=0", "RoomTitle")
 
         Catch ex As Exception
 
@@ -760,7 +765,7 @@ Public Class frmRoomSetup
 
             ' Room titles must be unique across all categories of the current property, among the
             ' rooms already saved.
-            Dim MyRows() As DataRow = _AllRooms.Select("RoomTitle='" & txtRoomTitle.Text.Trim() & _
+            Dim MyRows() As DataRow = _AllRooms.Select("RoomTitle='" & FormatRoomTitles(txtRoomTitle.Text) & _
             "' AND PropertyID='" & DLLObjects.CurrentUser.LocationID & "' AND RoomAutoID <> '" & sRoomAutoID & "' AND IsDeleted=0")
 
             If MyRows.Length > 0 Then
@@ -771,7 +776,7 @@ Public Class frmRoomSetup
             End If
 
             'Checking for available rooms in UI Table
-            MyRows = _RoomsTable.Select("RoomTitle='" & txtRoomTitle.Text & "' AND RoomAutoID <>'" & sRoomAutoID & "' AND IsDeleted='False'")
+            MyRows = _RoomsTable.Select("RoomTitle='" & FormatRoomTitles(txtRoomTitle.Text) & "' AND RoomAutoID <>'" & sRoomAutoID & "' AND IsDeleted='False'")
 
             If MyRows.Length > 0 Then
 
@@ -803,6 +808,7 @@ Public Class frmRoomSetup
         Catch ex As Exception
 
             ShowError(Err)
+            Return False
 
         End Try
 

@@ -49,9 +49,15 @@ Public Class SetupTests
             Dim Tariff = DB.Run("SELECT * FROM tblTariff WHERE RoomCategoryAutoID=@p0 AND IsDeleted=0", CategoryAutoID).Rows.Cast(Of DataRow).Single
             Assert.Equal({1.0, NextID, 9000.0, 1500.0, 700.0, 8000.0}, {Tariff("PriceListTitleID"), Tariff("RoomCategoryID"), Tariff("ActualTariff"), Tariff("AdditionalAdultTariff"), Tariff("AdditionalChildTariff"), Tariff("SingleOccupancyTariff")}.Select(Function(V) CDbl(V)))
             Assert.Equal(1, DB.GetRowCount("ST_AccessLog", "KeyID='" & CategoryAutoID & "'"))
+
+            ' A room added after the save is the only room the next save writes.
+            Screen.txtRoomTitle.Text = "902 PH"
+            NoErrors(WhileShowing(Sub() ClickOn(Screen.lblSaveRoomTitle)))
+            NoErrors(WhileShowing(Sub() Press(Screen, Keys.Control Or Keys.S)))
+            Assert.Equal({"901 PH", "902 PH"}, DB.Run("SELECT RoomTitle FROM tblRooms WHERE RoomCategoryAutoID=@p0 AND IsDeleted=0 ORDER BY RoomTitle", CategoryAutoID).Rows.Cast(Of DataRow).Select(Function(R) R(0).ToString))
         Finally
             Screen.Close()
-            DB.Run("DELETE FROM tblRooms WHERE RoomTitle='901 PH'")
+            DB.Run("DELETE FROM tblRooms WHERE RoomTitle IN ('901 PH','902 PH')")
             DB.Run("DELETE FROM tblTariff WHERE RoomCategoryAutoID=@p0", If(CategoryAutoID, ""))
             DB.Run("DELETE FROM tblRoomCategory WHERE CategoryTitle='Penthouse'")
             Reload()
