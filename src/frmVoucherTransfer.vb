@@ -102,6 +102,7 @@ Public Class frmVoucherTransfer
             ' straight away.
             dgvVoucherTransfer.DataSource = dtReservation
         Catch ex As Exception
+            ShowWait(objWaiting, False)
             ShowError(Err)
         End Try
     End Sub
