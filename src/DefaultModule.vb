@@ -512,7 +512,7 @@ Module DefaultModule
 
 
 
-            SqlStr = "UPDATE tblReservationM SET BalanceAmount=" & BalanceAmount & " WHERE ReservationMAutoID='" & ReservationMAutoID.Replace("'", "''") & "'"
+            SqlStr = "UPDATE tblReservationM SET BalanceAmount=" & BalanceAmount.ToString(CultureInfo.InvariantCulture) & " WHERE ReservationMAutoID='" & ReservationMAutoID.Replace("'", "''") & "'"
             DB.ExecuteQuery(SqlStr, True)
 
         Catch ex As Exception
