@@ -343,6 +343,7 @@ Public Class BillingDetails
 
 #End Region
     Public Sub Update(Optional NewKeyID As String = Nothing)
+        Dim IsInsert As Boolean = (_BillingDetailsAutoID = Nothing)
         Try
             ' The ´ replacement runs before the statement is built, so no field adds a quote to
             ' the SQL text. Empty strings are left as they are.
@@ -358,7 +359,7 @@ Public Class BillingDetails
             ' A missing or empty key means insert. The key comes from NewKeyID, or from a new Guid
             ' when none is given.
             If _BillingDetailsAutoID = Nothing Then
-                ' After this assignment the object holds its key, so a second Update call issues
+                ' Once the row is stored the object holds its key, so a second Update call issues
                 ' an UPDATE for the same row.
                 _BillingDetailsAutoID = If(NewKeyID = Nothing, Guid.NewGuid.ToString, NewKeyID.Replace("'", "´"))
                 ' Dates are written as "dd-MMM-yyyy HH:mm:ss", so fractions of a second are
@@ -373,7 +374,9 @@ Public Class BillingDetails
             End If
             DB.Execute(sqlString, True)
         Catch ex As Exception
+            If IsInsert Then _BillingDetailsAutoID = Nothing
             LiveLine20Functions.ShowError(Err)
+            Throw
         End Try
     End Sub
 #Region "Delete Function"

@@ -269,6 +269,7 @@ Public Class GuestDetails
     End Sub
 
     Public Sub Update(Optional ByVal NewKeyID As String = Nothing)
+        Dim IsInsert As Boolean = (_GuestDetailsAutoID = Nothing)
         Try
             If _GuestDetailsAutoID <> Nothing Then _GuestDetailsAutoID = _GuestDetailsAutoID.ToString.Replace("'", "´")
             If _ReservationMAutoID <> Nothing Then _ReservationMAutoID = _ReservationMAutoID.ToString.Replace("'", "´")
@@ -301,7 +302,9 @@ Public Class GuestDetails
 
             LiveLineD20.DLLObjects.DB.Execute(strSQL, True)
         Catch ex As Exception
+            If IsInsert Then _GuestDetailsAutoID = Nothing
             LiveLineD20.LiveLine20Functions.ShowError(Err)
+            Throw
         End Try
     End Sub
 

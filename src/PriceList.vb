@@ -319,6 +319,7 @@ Public Class PriceList
         Catch ex As Exception
             If IsInsert Then _PriceListAutoID = Nothing
             ShowError(Err)
+            Throw
         End Try
     End Sub
 

@@ -292,6 +292,7 @@ Public Class PropertyClass
         Catch ex As Exception
             If blnInsert Then PropertyID = Nothing
             ShowError(Err())
+            Throw
         End Try
     End Sub
 

@@ -246,6 +246,7 @@ Public Class Services
         Catch ex As Exception
             If isInsert Then Me._ServiceAutoID = Nothing
             ShowError(Err)
+            Throw
         End Try
 
     End Sub

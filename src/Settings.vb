@@ -403,9 +403,10 @@ Public Class Settings
 
     ''' <summary>
     ''' Inserts when no key is held, otherwise updates the row with that key. Errors go to ShowError
-    ''' and are not rethrown.
+    ''' and are then rethrown, and a failed insert leaves no key.
     ''' </summary>
     Public Sub Update(Optional ByVal NewKeyID As String = Nothing)
+        Dim IsInsert As Boolean = (_SettingGAutoID = Nothing)
         Try
             ' Re-applies the ´ substitution because callers may have set these properties to text
             ' containing apostrophes since loading.
@@ -439,7 +440,9 @@ Public Class Settings
 
             DB.Execute(_Statement, True)
         Catch ex As Exception
+            If IsInsert Then _SettingGAutoID = Nothing
             ShowError(Err)
+            Throw
         End Try
     End Sub
 
