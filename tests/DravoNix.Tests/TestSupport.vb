@@ -69,9 +69,11 @@ Public Module Dialogs
     Public Function WhileShowing(ByVal Body As Action, Optional ByVal Answer As Action(Of Form) = Nothing) As List(Of String)
         Dim Seen As New List(Of String)
         Dim Ticker As New Timer With {.Interval = 150}
+        ' A form's Load may pump messages (the wait box does), so the dialog is answered only once Mono marks it loaded.
+        Dim Loaded = GetType(Form).GetField("is_loaded", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
         AddHandler Ticker.Tick, Sub()
                                     Dim Dialog As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(F) F.Modal AndAlso F.Visible)
-                                    If Dialog Is Nothing Then Exit Sub
+                                    If Dialog Is Nothing OrElse Not CBool(Loaded.GetValue(Dialog)) Then Exit Sub
                                     Ticker.Stop()
                                     Seen.Add(Dialog.Text & ": " & String.Join(" ", AllControls(Dialog).OfType(Of Label).Select(Function(L) L.Text)))
                                     If Answer Is Nothing Then Dialog.Close() Else Answer(Dialog)
