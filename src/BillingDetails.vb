@@ -343,6 +343,7 @@ Public Class BillingDetails
 
 #End Region
     Public Sub Update(Optional NewKeyID As String = Nothing)
+        Dim IsInsert As Boolean = (_BillingDetailsAutoID = Nothing)
         Try
             ' The ´ replacement runs before the statement is built, so no field adds a quote to
             ' the SQL text. Empty strings are left as they are.
@@ -358,23 +359,24 @@ Public Class BillingDetails
             ' A missing or empty key means insert. The key comes from NewKeyID, or from a new Guid
             ' when none is given.
             If _BillingDetailsAutoID = Nothing Then
-                ' After this assignment the object holds its key, so a second Update call issues
+                ' Once the row is stored the object holds its key, so a second Update call issues
                 ' an UPDATE for the same row.
                 _BillingDetailsAutoID = If(NewKeyID = Nothing, Guid.NewGuid.ToString, NewKeyID.Replace("'", "´"))
                 ' Dates are written as "dd-MMM-yyyy HH:mm:ss", so fractions of a second are
-                ' dropped. The month name follows the current culture. Doubles are joined as text
-                ' from the current culture, so the statement reads them correctly only where the
-                ' decimal separator is ".". IsDeleted is written as 'True' or 'False', which SQL
-                ' Server turns into 1 or 0.
-                sqlString = "INSERT INTO [SL_BillingDetails](BillingDetailsAutoID,TransactionNumber,TransactionDateTime,UpdateDateTime,ReferenceMAutoID,ReferenceDAutoID,ServiceID,ServiceUnitPrice,ServiceApplicableCharges,VAT,ServiceTax,ServiceCharge,LuxaryTax,DiscountAmount,TransactionAmount,Narration,CompanyAutoID,LocationAutoID,AuthenticationSignature,IsDeleted) VALUES('" & _BillingDetailsAutoID & "','" & _TransactionNumber & "','" & Format(_TransactionDateTime, "dd-MMM-yyyy HH:mm:ss") & "','" & Format(_UpdateDateTime, "dd-MMM-yyyy HH:mm:ss") & "','" & _ReferenceMAutoID & "','" & _ReferenceDAutoID & "'," & _ServiceID & "," & _ServiceUnitPrice & "," & _ServiceApplicableCharges & "," & _VAT & "," & _ServiceTax & "," & _ServiceCharge & "," & _LuxaryTax & "," & _DiscountAmount & "," & _TransactionAmount & ",'" & _Narration & "','" & _CompanyAutoID & "','" & _LocationAutoID & "','" & _AuthenticationSignature & "','" & _IsDeleted & "')"
+                ' dropped. The month name follows the current culture. Doubles are written with
+                ' the invariant culture, so their decimal separator is always ".". IsDeleted is
+                ' written as 'True' or 'False', which SQL Server turns into 1 or 0.
+                sqlString = "INSERT INTO [SL_BillingDetails](BillingDetailsAutoID,TransactionNumber,TransactionDateTime,UpdateDateTime,ReferenceMAutoID,ReferenceDAutoID,ServiceID,ServiceUnitPrice,ServiceApplicableCharges,VAT,ServiceTax,ServiceCharge,LuxaryTax,DiscountAmount,TransactionAmount,Narration,CompanyAutoID,LocationAutoID,AuthenticationSignature,IsDeleted) VALUES('" & _BillingDetailsAutoID & "','" & _TransactionNumber & "','" & Format(_TransactionDateTime, "dd-MMM-yyyy HH:mm:ss") & "','" & Format(_UpdateDateTime, "dd-MMM-yyyy HH:mm:ss") & "','" & _ReferenceMAutoID & "','" & _ReferenceDAutoID & "'," & _ServiceID & "," & _ServiceUnitPrice.ToString(CultureInfo.InvariantCulture) & "," & _ServiceApplicableCharges.ToString(CultureInfo.InvariantCulture) & "," & _VAT.ToString(CultureInfo.InvariantCulture) & "," & _ServiceTax.ToString(CultureInfo.InvariantCulture) & "," & _ServiceCharge.ToString(CultureInfo.InvariantCulture) & "," & _LuxaryTax.ToString(CultureInfo.InvariantCulture) & "," & _DiscountAmount.ToString(CultureInfo.InvariantCulture) & "," & _TransactionAmount.ToString(CultureInfo.InvariantCulture) & ",'" & _Narration & "','" & _CompanyAutoID & "','" & _LocationAutoID & "','" & _AuthenticationSignature & "','" & _IsDeleted & "')"
             Else
                 ' The row is matched only by key, not by IsDeleted. Saving an object whose
                 ' IsDeleted is False therefore clears the flag on that row.
-                sqlString = "UPDATE [SL_BillingDetails] SET BillingDetailsAutoID='" & _BillingDetailsAutoID & "',TransactionNumber='" & _TransactionNumber & "',TransactionDateTime='" & Format(_TransactionDateTime, "dd-MMM-yyyy HH:mm:ss") & "',UpdateDateTime='" & Format(_UpdateDateTime, "dd-MMM-yyyy HH:mm:ss") & "',ReferenceMAutoID='" & _ReferenceMAutoID & "',ReferenceDAutoID='" & _ReferenceDAutoID & "',ServiceID=" & _ServiceID & ",ServiceUnitPrice=" & _ServiceUnitPrice & ",ServiceApplicableCharges=" & _ServiceApplicableCharges & ",VAT=" & _VAT & ",ServiceTax=" & _ServiceTax & ",ServiceCharge=" & _ServiceCharge & ",LuxaryTax=" & _LuxaryTax & ",DiscountAmount=" & _DiscountAmount & ",TransactionAmount=" & _TransactionAmount & ",Narration='" & _Narration & "',CompanyAutoID='" & _CompanyAutoID & "',LocationAutoID='" & _LocationAutoID & "',AuthenticationSignature='" & _AuthenticationSignature & "',IsDeleted='" & _IsDeleted & "' WHERE BillingDetailsAutoID = '" & _BillingDetailsAutoID & "'"
+                sqlString = "UPDATE [SL_BillingDetails] SET BillingDetailsAutoID='" & _BillingDetailsAutoID & "',TransactionNumber='" & _TransactionNumber & "',TransactionDateTime='" & Format(_TransactionDateTime, "dd-MMM-yyyy HH:mm:ss") & "',UpdateDateTime='" & Format(_UpdateDateTime, "dd-MMM-yyyy HH:mm:ss") & "',ReferenceMAutoID='" & _ReferenceMAutoID & "',ReferenceDAutoID='" & _ReferenceDAutoID & "',ServiceID=" & _ServiceID & ",ServiceUnitPrice=" & _ServiceUnitPrice.ToString(CultureInfo.InvariantCulture) & ",ServiceApplicableCharges=" & _ServiceApplicableCharges.ToString(CultureInfo.InvariantCulture) & ",VAT=" & _VAT.ToString(CultureInfo.InvariantCulture) & ",ServiceTax=" & _ServiceTax.ToString(CultureInfo.InvariantCulture) & ",ServiceCharge=" & _ServiceCharge.ToString(CultureInfo.InvariantCulture) & ",LuxaryTax=" & _LuxaryTax.ToString(CultureInfo.InvariantCulture) & ",DiscountAmount=" & _DiscountAmount.ToString(CultureInfo.InvariantCulture) & ",TransactionAmount=" & _TransactionAmount.ToString(CultureInfo.InvariantCulture) & ",Narration='" & _Narration & "',CompanyAutoID='" & _CompanyAutoID & "',LocationAutoID='" & _LocationAutoID & "',AuthenticationSignature='" & _AuthenticationSignature & "',IsDeleted='" & _IsDeleted & "' WHERE BillingDetailsAutoID = '" & _BillingDetailsAutoID & "'"
             End If
             DB.Execute(sqlString, True)
         Catch ex As Exception
+            If IsInsert Then _BillingDetailsAutoID = Nothing
             LiveLine20Functions.ShowError(Err)
+            Throw
         End Try
     End Sub
 #Region "Delete Function"

@@ -71,10 +71,6 @@ Public Class ReservationTests
         Assert.Matches("^" & Format(CDate(Row("ReservationDateTime")), "yyMMdd") & "\d\d$", Row("ReservationNumber").ToString)
     End Sub
 
-    Private Shared Function Tile(ByVal Board As frmOccupancy, ByVal Room As String) As Label
-        Return Board.pnlMain.Controls.OfType(Of Label).FirstOrDefault(Function(L) L.Tag IsNot Nothing AndAlso L.Text.Contains(vbCrLf & Room & vbCrLf))
-    End Function
-
     <Fact>
     Public Sub J7_WalkInIsCheckedInFromAVacantTileAndReopensLocked()
         Const Guest As String = "Walter Walkin"
@@ -235,17 +231,22 @@ Public Class ReservationTests
         Assert.Equal(0.0, D("NetAmount"))
     End Sub
 
+    ''' <summary>F7, the reference found by the name Acme (Acme Travels, 10% discount).</summary>
+    Private Shared Sub ChooseAcme(ByVal Screen As frmReservation)
+        WhileShowing(Sub() Press(Screen, Keys.F7),
+                     Sub(F)
+                         AllControls(F).OfType(Of TextBox).Single.Text = "Acme"
+                         Dialogs.Click(F, "OK")
+                     End Sub)
+    End Sub
+
     <Fact>
     Public Sub J18_ReferenceChosenFromContactsGivesItsDiscount()
         Const Guest As String = "Remy Reference"
         Dim Screen = Book(Guest, New Date(2045, 6, 10), 1, 2)
         Try
             AddRooms(Screen)
-            WhileShowing(Sub() Press(Screen, Keys.F7),
-                         Sub(F)
-                             AllControls(F).OfType(Of TextBox).Single.Text = "Acme"
-                             Dialogs.Click(F, "OK")
-                         End Sub)
+            ChooseAcme(Screen)
             Assert.Equal("Acme Travels", Screen.lblReferenceDisplay.Text)
             Save(Screen)
         Finally
@@ -256,6 +257,23 @@ Public Class ReservationTests
         Assert.Equal(10.0, D("DiscountPercentage"))
         Assert.Equal(300.0, D("DiscountAmount"))
         Assert.Equal(3105.0, D("NetAmount"))
+    End Sub
+
+    <Fact>
+    Public Sub J18_ReferenceDiscountTakesTheExtraGuestChargeOnce()
+        Const Guest As String = "Remo Reference"
+        Dim Screen = Book(Guest, New Date(2045, 6, 20), 1, 2)
+        Try
+            ChooseAcme(Screen)
+            Screen.nudAdults.Value = 3
+            AddRooms(Screen)
+            Save(Screen)
+        Finally
+            Screen.Close()
+        End Try
+        Dim D = Assert.Single(Nights(Guest))
+        Assert.NotEqual(0.0, D("ExtraGuestTarrif"))
+        Assert.Equal((D("ApplicableTariff") + D("ExtraGuestTarrif")) * 0.1, D("DiscountAmount"))
     End Sub
 
     <Fact>
@@ -308,6 +326,18 @@ Public Class ReservationTests
         Assert.Equal({4255.0, 3450, 3450}, D.Select(Function(R) CDbl(R("NetAmount"))))
     End Sub
 
+    ''' <summary>Ctrl+Delete on the first row of the grid, answered with Cancel and a narration.</summary>
+    Private Shared Sub CancelFirstRoom(ByVal Screen As frmReservation)
+        Screen.dgvRoomInformation.CurrentCell = Screen.dgvRoomInformation("colArrivalDateTime", 0)
+        WhileShowing(Sub() Press(Screen, Keys.Control Or Keys.Delete),
+                     Sub(F)
+                         Dim Dialog = CType(F, frmCancelReservation)
+                         Dialog.rbCancel.Checked = True
+                         Dialog.txtNarration.Text = "Guest called off"
+                         ClickOn(Dialog.lblSelect)
+                     End Sub)
+    End Sub
+
     <Fact>
     Public Sub J21_CancellingAllNightsCancelsTheReservation()
         Const Guest As String = "Cliff Cancel"
@@ -320,14 +350,7 @@ Public Class ReservationTests
         End Try
         Screen = Open(Master(Guest)("ReservationMAutoID").ToString)
         Try
-            Screen.dgvRoomInformation.CurrentCell = Screen.dgvRoomInformation("colArrivalDateTime", 0)
-            WhileShowing(Sub() Press(Screen, Keys.Control Or Keys.Delete),
-                         Sub(F)
-                             Dim Dialog = CType(F, frmCancelReservation)
-                             Dialog.rbCancel.Checked = True
-                             Dialog.txtNarration.Text = "Guest called off"
-                             ClickOn(Dialog.lblSelect)
-                         End Sub)
+            CancelFirstRoom(Screen)
             Assert.Equal(0, Screen.dgvRoomInformation.Rows.Count)
             Assert.Contains(Save(Screen), Function(S) S.Contains("Do you want to Cancel Current Reservation?"))
         Finally
@@ -340,5 +363,27 @@ Public Class ReservationTests
             Assert.Equal(CInt(AppENUMS.ReservationType.CANCELED), CInt(R("ReservationTypeID")))
             Assert.Equal("Guest called off", R("Narration"))
         Next
+    End Sub
+
+    <Fact>
+    Public Sub J21_ACancelledRoomIsLeftOutOfTheTotal()
+        Const Guest As String = "Cora Cancelone"
+        Dim Screen = Book(Guest, New Date(2045, 9, 20), 1, 2, "Confirmed Reservation")
+        Try
+            AddRooms(Screen)
+            Screen.cmbRoomCategory.SelectedValue = 3
+            AddRooms(Screen)
+            Save(Screen)
+        Finally
+            Screen.Close()
+        End Try
+        Screen = Open(Master(Guest)("ReservationMAutoID").ToString)
+        Try
+            CancelFirstRoom(Screen)
+            Assert.Equal(1, Screen.dgvRoomInformation.Rows.Count)
+            Assert.Equal(FormatText(Screen.dgvRoomInformation("colNetAmount", 0).Value, FormatType.Currency, 0), Screen.lblTotalNetAmount.Text)
+        Finally
+            Screen.Close()
+        End Try
     End Sub
 End Class
