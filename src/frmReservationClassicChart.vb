@@ -115,7 +115,7 @@ Public Class frmReservationClassicChart
 
         Dim dtinfo As DataTable
         Dim TotalRoom As Short
-        Dim h2f, h4f, nsc, fbr As Short
+        Dim ConfirmedCount, TentativeCount, HoldCount As Short
         Dim str As String
         Dim TotalRoomAvailable As Short
         Dim strTariff As String = "0"
@@ -149,10 +149,9 @@ Public Class frmReservationClassicChart
             ShowWait(objWaiting, True)
             dtinfo = DB.LoadDataTable(Query)
             TotalRoom = 0
-            nsc = 0
-            h4f = 0
-            h2f = 0
-            fbr = 0
+            TentativeCount = 0
+            ConfirmedCount = 0
+            HoldCount = 0
             strTariff = "0"
 
             '-----Now
@@ -161,10 +160,9 @@ Public Class frmReservationClassicChart
                     ' The Date column holds the row key, not category data.
                     If c.ColumnName = "Date" Then Continue For
                     TotalRoom = 0
-                    nsc = 0
-                    h4f = 0
-                    h2f = 0
-                    fbr = 0
+                    TentativeCount = 0
+                    ConfirmedCount = 0
+                    HoldCount = 0
                     strTariff = "0"
                     'Get Total Available
                     RowRCC = objBuffer.GetRoomCategory.Select("RoomCategoryID=" & c.ColumnName & "")
@@ -184,32 +182,32 @@ Public Class frmReservationClassicChart
                         End If
                     End If
 
-                    ' Each reservation type adds its count to its total. Both
-                    ' RESERVATION and TENTATIVE_RESERVATION add to nsc, and both hold types add
-                    ' to fbr.
+                    ' Each reservation type adds its count to its total. Both RESERVATION and
+                    ' TENTATIVE_RESERVATION add to TentativeCount, and both hold types add to
+                    ' HoldCount.
                     For Each r As DataRow In row
                         Select Case CType(r("ReservationTypeID"), AppENUMS.ReservationType)
                             Case AppENUMS.ReservationType.CONFIRMED_RESERVATION
-                                h4f += CShort(r("MyCount"))
+                                ConfirmedCount += CShort(r("MyCount"))
                             Case AppENUMS.ReservationType.RESERVATION, AppENUMS.ReservationType.TENTATIVE_RESERVATION
-                                nsc += CShort(r("MyCount"))
+                                TentativeCount += CShort(r("MyCount"))
                             Case AppENUMS.ReservationType.HOLD_SAME_24HRS_RELEASE, AppENUMS.ReservationType.HOLD_RELEASE_ON_RELEASE_DATE
-                                fbr += CShort(r("MyCount"))
+                                HoldCount += CShort(r("MyCount"))
                         End Select
 
                     Next
                     ' Reserved/tentative counts reduce availability only when this setting is on.
                     ' They are shown in the brackets either way.
                     If objSetting.AddTentativeReservation Then
-                        TotalRoomAvailable = CShort(TotalRoom - (h4f + fbr + nsc))
+                        TotalRoomAvailable = CShort(TotalRoom - (ConfirmedCount + HoldCount + TentativeCount))
                     Else
-                        TotalRoomAvailable = CShort(TotalRoom - (h4f + fbr))
+                        TotalRoomAvailable = CShort(TotalRoom - (ConfirmedCount + HoldCount))
                     End If
                     ' Cell text is "free [confirmed - reserved/tentative - hold]" plus a tariff
                     ' line. SetColorToGrid reads the number before the first space, so the text
                     ' must start with the free count. Example: 10 rooms, 3 confirmed, 2 reserved,
                     ' 1 hold, setting off gives "6 [3 - 2 - 1]".
-                    str = TotalRoomAvailable & " [" & h4f & " - " & nsc & " - " & fbr & "]" & vbNewLine & "Rs. " & FormatText(strTariff, FormatType.Currency)
+                    str = TotalRoomAvailable & " [" & ConfirmedCount & " - " & TentativeCount & " - " & HoldCount & "]" & vbNewLine & "Rs. " & FormatText(strTariff, FormatType.Currency)
                     n(c.ColumnName) = str
                 Next
 
@@ -334,9 +332,9 @@ Public Class frmReservationClassicChart
     Private Sub ChangeContains(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvRservationChart.CellDoubleClick
         Try
             If e.RowIndex < 0 Then Exit Sub
-            ' This ends up holding the RoomCategoryID passed to frmReservation, not a room count.
-            ' It stays 99999999 when the header title matches no category.
-            Dim TotalRoom As Integer = 99999999
+            ' The RoomCategoryID passed to frmReservation. It stays 99999999 when the header title
+            ' matches no category.
+            Dim RoomCategoryID As Integer = 99999999
             Dim arrstr1() As String
             Dim RoomRowViw() As DataRow
             Dim strText As String
@@ -348,7 +346,7 @@ Public Class frmReservationClassicChart
             RoomRowViw = objBuffer.GetRoomCategory.Select("CategoryTitle='" & arrstr1(0).Replace("'", "''") & "'")
 
             If RoomRowViw.Length > 0 Then
-                TotalRoom = CInt(Val(RoomRowViw(0)("RoomCategoryID").ToString))
+                RoomCategoryID = CInt(Val(RoomRowViw(0)("RoomCategoryID").ToString))
             End If
 
             Dim arrstr2() As String
@@ -366,9 +364,7 @@ Public Class frmReservationClassicChart
                     MyReservation.ShowDialog()
 
                 Case Else
-                    Dim MyKey As Guid
-                    MyKey = Guid.NewGuid
-                    Dim MyReservation As New frmReservation(CStr(MyKey.ToString), , arrstr2(0).ToString(), TotalRoom, "-")
+                    Dim MyReservation As New frmReservation(Guid.NewGuid.ToString, , arrstr2(0).ToString(), RoomCategoryID, "-")
                     MyReservation.ShowDialog()
 
             End Select
