@@ -28,8 +28,8 @@ Partial Public Class frmReservation
             ' Tentative reservations skip the availability, duplicate and per-room checks
             ' altogether.
             If MyReservationTypeID <> AppENUMS.ReservationType.TENTATIVE_RESERVATION Then
-                Dim tmpPopulationCount As Short
-                tmpPopulationCount = 0
+                Dim TotalShortRooms As Short
+                TotalShortRooms = 0
 
                 Const MyNothingString As String = ""
                 Dim dtDetailTable As DataTable
@@ -48,9 +48,9 @@ Partial Public Class frmReservation
 
                 ' SUM over no rows gives DBNull, whose ToString is "". Val("") is 0, so an empty
                 ' result counts as no shortage.
-                tmpPopulationCount = Val(dtRoomAvailability.Compute("SUM(ShortRooms)", "").ToString())
+                TotalShortRooms = Val(dtRoomAvailability.Compute("SUM(ShortRooms)", "").ToString())
 
-                If tmpPopulationCount > 0 Then
+                If TotalShortRooms > 0 Then
                     Dim MyRoomAvail As New frmRoomAvailabelity(dtRoomAvailability)
                     MyRoomAvail.ShowDialog()
                     Exit Sub
@@ -154,7 +154,7 @@ Partial Public Class frmReservation
                 Case AppENUMS.ReservationType.CONFIRMED_RESERVATION, AppENUMS.ReservationType.ADVANCE_DEPOSIT_RESERVATION, AppENUMS.ReservationType.TENTATIVE_RESERVATION
                     MyCheckInDateTime = CType(FormatText(CType(lblArrivalDate.Tag, Date), FormatType.LongDate, 0) & " 12:00:00", Date)
             End Select
-            Dim drRoomBufferTable As DataRow
+            Dim drNewDetailRow As DataRow
             Dim MsgBoxConDetails As MessageBox2 = New MessageBox2(nudRoomCount.Value & " " & cmbRoomCategory.Text.ToString & "(s), " & vbNewLine & nudStay.Value & " Night(s)", "Confirmation", MessageBox2.MessageIcons.Question, False, 10, Nothing, True)
             MsgBoxConDetails.ShowDialog()
             ' Only an explicit No cancels. Any other result goes on to add the rooms.
@@ -195,9 +195,9 @@ Partial Public Class frmReservation
                 ' with arrivals on D, D+1 and D+2 at 12:00. The night count comes from nudStay,
                 ' not from the date tags.
                 For DayIndex As Integer = 0 To CType(nudStay.Value - 1, Integer)
-                    drRoomBufferTable = _dtDetailTable.NewRow
+                    drNewDetailRow = _dtDetailTable.NewRow
 
-                    With drRoomBufferTable
+                    With drNewDetailRow
                         .Item("PropertyID") = CurrentUser.LocationID
                         Dim MyArrivalDateTime As Date = CType(FormatText(CType(lblArrivalDate.Tag, Date).AddDays(CType(DayIndex, Double)), FormatType.LongDate, 0) & " 12:00:00", Date)
                         .Item("ReservationDAutoID") = Guid.NewGuid.ToString
@@ -321,7 +321,7 @@ Partial Public Class frmReservation
                         .Item("AuthenticationSignature") = CurrentUser.LoginInfo.AuthenticationSignature
                         .Item("IsDeleted") = False
                     End With
-                    _dtDetailTable.Rows.Add(drRoomBufferTable)
+                    _dtDetailTable.Rows.Add(drNewDetailRow)
                 Next
             Next
             '----------------- End Bulk Room -------------------'

@@ -20,10 +20,9 @@ Partial Public Class frmReservation
                 Case 0          'EXTEND NIGHT
                     If ApplicationEssential.CheckAccessRight(AppENUMS.AccessRights.RESERVATION_STAY_EXTENDED, False, False) = False Then Exit Sub
                     Dim aRows As DataRow()
-                    Dim RoomNumber As String = dgvRoomInformation("colReservationDAutoID", dgvRoomInformation.CurrentRow.Index).Value
-                    ' RoomNumber holds the detail row ID from the grid. This row only supplies the
-                    ' room title and category for the next lookup of that room's active rows.
-                    aRows = _dtDetailTable.Select("ReservationDAutoID='" & RoomNumber & "'")
+                    ' The selected detail row only supplies the room title and category for the
+                    ' next lookup of that room's active rows.
+                    aRows = _dtDetailTable.Select("ReservationDAutoID='" & ReservationDAutoID & "'")
                     If aRows.Length = 0 Then Exit Sub
                     'ROOM NO WISE AND ACTIVE
                     aRows = _dtDetailTable.Select("RoomTitle='" & aRows(0)("RoomTitle") & "' AND RoomCategoryID=" & aRows(0)("RoomCategoryID") & " AND IsDeleted=0 AND ReservationTypeID IN (" & AppENUMS.ReservationType.TENTATIVE_RESERVATION & "," & AppENUMS.ReservationType.CONFIRMED_RESERVATION & "," & AppENUMS.ReservationType.DIRECT_CHECK_INN & "," & AppENUMS.ReservationType.CHECK_INN_FROM_RESERVATION & ") AND RoomStatusID NOT IN (" & AppENUMS.RoomStatusID.CHECKOUT & "," & AppENUMS.RoomStatusID.UPGRADE & ")", "ArrivalDateTime DESC")
@@ -74,7 +73,7 @@ Partial Public Class frmReservation
                             .Item("Adults") = rRow.Item("Adults")
                             .Item("Children") = rRow.Item("Children")
 
-                            Dim SingleTarrif As Double = 0
+                            Dim ApplicableTarrif As Double = 0
                             Dim ExtraTarrif As Double = 0
                             If objSetting.RefreshRatesforExtendStay = True Then
                                 '<---------------------------------------------------------------------------------------->
@@ -82,18 +81,18 @@ Partial Public Class frmReservation
                                 'UPDATE
                                 'REFRESH RATES
 
-                                Dim crto As DataRow
-                                crto = objBuffer.GetRow(objBuffer.GetTariff, "RoomCategoryID=" & RoomCategoryID & " AND PriceListTitleID=" & GetCurrentPriceListID(.Item("ArrivalDateTime")) & "")
-                                .Item("ActualTariff") = crto("ActualTariff")
-                                .Item("ApplicableTariff") = crto("ActualTariff")
+                                Dim crTariff As DataRow
+                                crTariff = objBuffer.GetRow(objBuffer.GetTariff, "RoomCategoryID=" & RoomCategoryID & " AND PriceListTitleID=" & GetCurrentPriceListID(.Item("ArrivalDateTime")) & "")
+                                .Item("ActualTariff") = crTariff("ActualTariff")
+                                .Item("ApplicableTariff") = crTariff("ActualTariff")
 
                                 ' A single guest, adults and children together, is charged the
                                 ' single-occupancy tariff. Any other count gets the full tariff.
                                 If Val(rRow.Item("Adults")) + Val(rRow.Item("Children")) = 1 Then
-                                    SingleTarrif = Val(crto("SingleOccupancyTariff"))
+                                    ApplicableTarrif = Val(crTariff("SingleOccupancyTariff"))
 
                                 Else
-                                    SingleTarrif = Val(crto("ActualTariff"))
+                                    ApplicableTarrif = Val(crTariff("ActualTariff"))
                                 End If
                                 ' Extra charges apply only above the category defaults. Each
                                 ' shortfall counts as zero, so it cannot reduce the other charge.
@@ -103,11 +102,11 @@ Partial Public Class frmReservation
                                     Dim i As Integer
                                     i = rRow.Item("Adults") - crRoomCategory("DefaultAdults")
                                     If i < 0 Then i = 0
-                                    ExtraTarrif = i * Val(crto("AdditionalAdultTariff").ToString)
+                                    ExtraTarrif = i * Val(crTariff("AdditionalAdultTariff").ToString)
 
                                     i = rRow.Item("Children") - crRoomCategory("DefaultChildren")
                                     If i < 0 Then i = 0
-                                    ExtraTarrif += i * Val(crto("AdditionalChildTariff").ToString)
+                                    ExtraTarrif += i * Val(crTariff("AdditionalChildTariff").ToString)
                                 End If
                             Else
                                 'SAME RATES
@@ -115,16 +114,16 @@ Partial Public Class frmReservation
                                 .Item("ApplicableTariff") = rRow.Item("ApplicableTariff")
                                 ' Without a rate refresh, every new night copies the latest
                                 ' night's tariff and extra-guest charge unchanged.
-                                SingleTarrif = rRow.Item("ApplicableTariff")
+                                ApplicableTarrif = rRow.Item("ApplicableTariff")
                                 ExtraTarrif = rRow.Item("ExtraGuestTarrif")
                             End If
-                            Dim NetAmount As Double = SingleTarrif
+                            Dim NetAmount As Double = ApplicableTarrif
                             ' Under a no-charges billing instruction, tariff and extra charge are
                             ' zeroed before the discount and taxes are worked out. That makes the
                             ' discount zero too.
                             If CInt(lblBillingInstructionDisplay.Tag) = BillingInstruction.NO_CHARGES Then
                                 NetAmount = 0
-                                SingleTarrif = 0
+                                ApplicableTarrif = 0
                                 ExtraTarrif = 0
                             End If
                             ' The local NetAmount is only the tax base. The extra-guest charge
@@ -134,10 +133,10 @@ Partial Public Class frmReservation
 
                             Dim DiscountAmount As Double = 0
                             ' _DefaultDiscount is a percentage of tariff plus extra-guest charge.
-                            ' With SingleTarrif 100, ExtraTarrif 20 and a 10 percent discount: (100 +
-                            ' 20) * 0.01 * 10 = 12.
-                            If _DefaultDiscount <> 0 Then DiscountAmount = (SingleTarrif + ExtraTarrif) * 0.01 * _DefaultDiscount
-                            .Item("ApplicableTariff") = SingleTarrif
+                            ' With ApplicableTarrif 100, ExtraTarrif 20 and a 10 percent discount:
+                            ' (100 + 20) * 0.01 * 10 = 12.
+                            If _DefaultDiscount <> 0 Then DiscountAmount = (ApplicableTarrif + ExtraTarrif) * 0.01 * _DefaultDiscount
+                            .Item("ApplicableTariff") = ApplicableTarrif
                             .Item("ExtraGuestTarrif") = ExtraTarrif
                             .Item("DiscountAmount") = DiscountAmount
                             Dim LT As Double = 0
@@ -163,7 +162,7 @@ Partial Public Class frmReservation
                             ' The stored net amount is the tariff plus both taxes plus the
                             ' extra-guest charge, minus the discount, rounded the way the settings
                             ' say. It is not the tax base held in the local NetAmount.
-                            .Item("NetAmount") = Round(SingleTarrif + LT + ST + ExtraTarrif - DiscountAmount, objSetting.NetAmountRoundTypeID, objSetting.NetAmountRoundingDigits)
+                            .Item("NetAmount") = Round(ApplicableTarrif + LT + ST + ExtraTarrif - DiscountAmount, objSetting.NetAmountRoundTypeID, objSetting.NetAmountRoundingDigits)
                             .Item("AuthenticationSignature") = CurrentUser.LoginInfo.AuthenticationSignature
                             .Item("IsDeleted") = False
                         End With
@@ -281,11 +280,11 @@ Partial Public Class frmReservation
                     ' If the master reservation cannot be found in the database, the checkout
                     ' dialog does not open.
                     If dt.Rows.Count = 0 Then Exit Sub
-                    Dim nid As New frmCheckOut(_dtMasterTable.Rows(0).Item("ReservationMAutoID"), frmCheckOut.OperationMode.CHECK_OUT)
-                    nid.ShowDialog()
-                    Dim dStates As frmCheckOut.MyValue = nid.GetResults
+                    Dim objCheckOut As New frmCheckOut(_dtMasterTable.Rows(0).Item("ReservationMAutoID"), frmCheckOut.OperationMode.CHECK_OUT)
+                    objCheckOut.ShowDialog()
+                    Dim CheckOutResult As frmCheckOut.MyValue = objCheckOut.GetResults
                     ' The form closes only when the checkout dialog reports that it finished.
-                    If dStates._ReturnType = MyReturnType.DONE Then
+                    If CheckOutResult._ReturnType = MyReturnType.DONE Then
                         Me.Close()
                     End If
                 Case Else

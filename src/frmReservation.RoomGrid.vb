@@ -193,15 +193,15 @@ Partial Public Class frmReservation
                 Exit Sub
             End If
 
-            Dim RDates As String = Nothing
+            Dim ReservationDAutoIDs As String = Nothing
             For Each row As DataRow In dr
                 ' This builds a quoted IN list with embedded quotes doubled. For example, IDs a
                 ' and b give ",'a','b'", and the Remove below drops the leading comma.
-                RDates &= ",'" & row.Item("ReservationDAutoID").ToString.Replace("'", "''") & "'"
+                ReservationDAutoIDs &= ",'" & row.Item("ReservationDAutoID").ToString.Replace("'", "''") & "'"
             Next
 
-            ' dr is non-empty at this point, so RDates is never Nothing here.
-            RDates = RDates.Remove(0, 1)
+            ' dr is non-empty at this point, so ReservationDAutoIDs is never Nothing here.
+            ReservationDAutoIDs = ReservationDAutoIDs.Remove(0, 1)
 
             ReturnValue = fCancelReserv.GetResults
 
@@ -210,7 +210,7 @@ Partial Public Class frmReservation
 
                     ' If any affected night has live billing rows, the action stops here before
                     ' any row is changed.
-                    If DB.GetRowCount("SL_BillingDetails", "IsDeleted=0 AND ReferenceDAutoID IN (" & RDates & ")") > 0 Then
+                    If DB.GetRowCount("SL_BillingDetails", "IsDeleted=0 AND ReferenceDAutoID IN (" & ReservationDAutoIDs & ")") > 0 Then
                         Dim msg As New MessageBox2("Billing Details Found," & vbNewLine & "Room Cannot be Canceled", "Reservation", MessageBox2.MessageIcons.Warning, _BEEP, 10, Nothing, False)
                         msg.ShowDialog()
                         Exit Sub
@@ -228,7 +228,7 @@ Partial Public Class frmReservation
 
                 Case frmCancelReservation.ReservationOperation.NO_SHOW
 
-                    If DB.GetRowCount("SL_BillingDetails", "IsDeleted=0 AND ReferenceDAutoID IN (" & RDates & ")") > 0 Then
+                    If DB.GetRowCount("SL_BillingDetails", "IsDeleted=0 AND ReferenceDAutoID IN (" & ReservationDAutoIDs & ")") > 0 Then
                         Dim msg As New MessageBox2("Billing Details Found," & vbNewLine & "Room Cannot be Canceled", "Reservation", MessageBox2.MessageIcons.Warning, _BEEP, 10, Nothing, False)
                         msg.ShowDialog()
                         Exit Sub
@@ -242,7 +242,7 @@ Partial Public Class frmReservation
                     Next
                 Case frmCancelReservation.ReservationOperation.REMOVE
 
-                    If DB.GetRowCount("SL_BillingDetails", "IsDeleted=0 AND ReferenceDAutoID IN (" & RDates & ")") > 0 Then
+                    If DB.GetRowCount("SL_BillingDetails", "IsDeleted=0 AND ReferenceDAutoID IN (" & ReservationDAutoIDs & ")") > 0 Then
                         Dim msg As New MessageBox2("Billing Details Found," & vbNewLine & "Room Cannot be Canceled", "Reservation", MessageBox2.MessageIcons.Warning, _BEEP, 10, Nothing, False)
                         msg.ShowDialog()
                         Exit Sub
@@ -263,7 +263,7 @@ Partial Public Class frmReservation
                 Case frmCancelReservation.ReservationOperation.RESCHEDULED
 
 
-                    If DB.GetRowCount("SL_BillingDetails", "IsDeleted=0 AND ReferenceDAutoID IN (" & RDates & ")") > 0 Then
+                    If DB.GetRowCount("SL_BillingDetails", "IsDeleted=0 AND ReferenceDAutoID IN (" & ReservationDAutoIDs & ")") > 0 Then
                         Dim msg As New MessageBox2("Billing Details Found," & vbNewLine & "Room Cannot be Canceled", "Reservation", MessageBox2.MessageIcons.Warning, _BEEP, 10, Nothing, False)
                         msg.ShowDialog()
                         Exit Sub

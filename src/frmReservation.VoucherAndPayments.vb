@@ -157,14 +157,14 @@ Partial Public Class frmReservation
                 ' a count below its base adds nothing.
                 If nudAdults.Tag < nudAdults.Value Or nudChildren.Tag < nudChildren.Value Then
                     'Additional Adult Charges
-                    Dim process As Integer = nudAdults.Value - nudAdults.Tag
-                    If process < 0 Then process = 0
-                    Dim additionalcharges As Double = process * Val(drTarrif("AdditionalAdultTariff").ToString)
+                    Dim ExtraGuests As Integer = nudAdults.Value - nudAdults.Tag
+                    If ExtraGuests < 0 Then ExtraGuests = 0
+                    Dim additionalcharges As Double = ExtraGuests * Val(drTarrif("AdditionalAdultTariff").ToString)
 
                     'Additional Child Charges
-                    process = nudChildren.Value - nudChildren.Tag
-                    If process < 0 Then process = 0
-                    additionalcharges += process * Val(drTarrif("AdditionalChildTariff").ToString)
+                    ExtraGuests = nudChildren.Value - nudChildren.Tag
+                    If ExtraGuests < 0 Then ExtraGuests = 0
+                    additionalcharges += ExtraGuests * Val(drTarrif("AdditionalChildTariff").ToString)
 
                     lblExtraTariff.Text = additionalcharges
 
