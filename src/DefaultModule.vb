@@ -196,23 +196,23 @@ Module DefaultModule
 
     Public Function GetInvoiceNumber(ByVal SerialNumber As Boolean) As String
 
-        Dim MyReservationNumber As String = Nothing
+        Dim MyInvoiceNumber As String = Nothing
 
         Try
 
             If SerialNumber Then
-                MyReservationNumber = SerialNos.GetNumber(9003, 2)
+                MyInvoiceNumber = SerialNos.GetNumber(9003, 2)
             Else
-                MyReservationNumber = Format(MyTodaysDate, "yy")
-                Dim Count As Double = DB.GetRowCount(TABLE_NAME, "InvoiceNumber LIKE '" & MyReservationNumber & "%'")
-                MyReservationNumber += Format(Count + 1, "00")
+                MyInvoiceNumber = Format(MyTodaysDate, "yy")
+                Dim Count As Double = DB.GetRowCount(TABLE_NAME, "InvoiceNumber LIKE '" & MyInvoiceNumber & "%'")
+                MyInvoiceNumber += Format(Count + 1, "00")
             End If
 
         Catch ex As Exception
             ShowError(Err())
         End Try
 
-        Return MyReservationNumber
+        Return MyInvoiceNumber
 
     End Function
 

@@ -69,13 +69,13 @@ Public Class Services
 
                 Dim strSQL As String = "SELECT TOP 1 * FROM SL_Services WHERE ServiceAutoID = '" & Replace(KeyAutoID, "'", "''") & "' AND IsDeleted=0"
 
-                Dim dtmsSQL As SqlDataReader = DB.LoadDataReader(strSQL)
+                Dim _Reader As SqlDataReader = DB.LoadDataReader(strSQL)
 
-                If dtmsSQL.Read Then
-                    Call SetValues(dtmsSQL)
-                    dtmsSQL.Close()
+                If _Reader.Read Then
+                    Call SetValues(_Reader)
+                    _Reader.Close()
                 Else
-                    dtmsSQL.Close()
+                    _Reader.Close()
                     Call ResetValues()
                 End If
             End If

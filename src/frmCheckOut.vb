@@ -438,16 +438,16 @@ Public Class frmCheckOut
             If lblPrint.Enabled = False Then
                 Exit Sub
             End If
-            ' Reprint is passed as False only when exactly one checked-out master row is found.
+            ' The invoice is an estimate unless exactly one checked-out master row is found.
             Dim Query As String = "SELECT IsCheckedOut FROM tblReservationM WHERE ReservationMAutoID='" & SqlText(_ReservationMAutoID) & "' AND IsDeleted=0 AND IsCheckedOut=1"
             Dim dtVoucher As DataTable = DB.ExecuteQuery(Query, True)
-            Dim Reprint As Boolean = True
+            Dim IsEstimate As Boolean = True
             If dtVoucher.Rows.Count = 1 Then
-                Reprint = False
+                IsEstimate = False
             End If
 
             Dim objAnalysis As New Analysis
-            objAnalysis.PrintInvoice(_ReservationMAutoID, True, Reprint)
+            objAnalysis.PrintInvoice(_ReservationMAutoID, True, IsEstimate)
         Catch ex As Exception
             Call ShowError(Err)
         End Try

@@ -478,11 +478,11 @@ Partial Public Class frmReservation
             ShowWait(objWaiting, True, "Please Wait ...")
             ' Checked-in stays print the invoice. Other reservations print the reservation report.
             If lblReservationTypeDisplay.Tag = ReservationType.DIRECT_CHECK_INN Or lblReservationTypeDisplay.Tag = ReservationType.CHECK_INN_FROM_RESERVATION Then
-                Dim MyAllowEdit As Boolean = True
-                ' A checked-out stay opens its invoice with editing disabled.
-                If _dtMasterTable.Rows(0)("IsCheckedOut") = True Then MyAllowEdit = False
+                Dim IsEstimate As Boolean = True
+                ' A checked-out stay prints its invoice; any other stay prints an estimate.
+                If _dtMasterTable.Rows(0)("IsCheckedOut") = True Then IsEstimate = False
                 Dim objAnalysis As New Analysis
-                objAnalysis.PrintInvoice(_dtMasterTable.Rows(0)("ReservationMAutoID").ToString, True, MyAllowEdit)
+                objAnalysis.PrintInvoice(_dtMasterTable.Rows(0)("ReservationMAutoID").ToString, True, IsEstimate)
             Else
                 Dim Body As String
                 Body = GetReportString(_dtMasterTable.Rows(0)("ReservationMAutoID").ToString)

@@ -195,10 +195,10 @@ Public Class frmReservationChart
             ' The placeholder takes a whole AND clause, not just the ID.
             MyFilter = MyFilter.Replace("varCategoryID", " AND tblReservationD.RoomCategoryID=" & CInt(lblCategoryTitle.Tag) & "")
             _dtTable = DB.LoadDataTable(MyFilter)
-            Dim z As Integer = 1
+            Dim SerialNumber As Integer = 1
             For Each ReservationDate In _dtReservationChart.Rows
-                ReservationDate("SerialNumber") = z
-                z += 1
+                ReservationDate("SerialNumber") = SerialNumber
+                SerialNumber += 1
                 'get price details of that date
                 If _dtTariff.Rows.Count <> 0 Then
                     ' The tariff comes from the price list that applies on each date. If no row
