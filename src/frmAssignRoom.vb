@@ -122,7 +122,7 @@ Public Class frmAssignRoom
         Dim dRow As DataRow
 
         Try
-            _Sql = LoadQuery.GetQuery(35)
+            _Sql = LoadQuery.GetQuery(AppENUMS.Query.ASSIGN_ROOM_TODAYS_RESERVATION)
             ' The shown date is put into the query as quoted text. Vacant, checked-in and
             ' dirty-for-day-checkout nights of reservations, in-house stays and departures are listed.
             _Sql = _Sql.Replace("varTodaysDate", "'" & lblDate.Text & "' ")
@@ -243,7 +243,7 @@ Public Class frmAssignRoom
             dRows = _Reservation.Select("ReservationDAutoID='" & dgvReservationList("colReservationDAutoID", dgvReservationList.CurrentRow.Index).Value & "'")
             dRows(0)("Roomtitle") = _RoomTitle
 
-            _Sql = LoadQuery.GetQuery(38)
+            _Sql = LoadQuery.GetQuery(AppENUMS.Query.ROOM_ASSIGNMENT)
             _Sql = _Sql.Replace("varRoomCategorID", _RoomCategoryID)
             _Sql = _Sql.Replace("varReservationMAutoID", _ReservationMAutoID)
             _Sql = _Sql.Replace("varReservationTypeID", CStr(AppENUMS.ReservationType.ReservationType_Reservation))

@@ -28,7 +28,7 @@ Public Class frmBillingDetails
 
         Try
 
-            Dim sCommand As String = LiveLineD20.DLLObjects.LoadQuery.GetQuery(37)
+            Dim sCommand As String = LiveLineD20.DLLObjects.LoadQuery.GetQuery(AppENUMS.Query.BILLING_DETAILS_GET_RESERVATION_ROOM)
             sCommand = sCommand.Replace("varReservationMAutoID", sReservationMAutoID)
             ' The placeholder becomes a comma-separated list of the chargeable reservation type
             ' IDs.
@@ -453,7 +453,7 @@ Public Class frmBillingDetails
             Dim dt As DataTable
 
             LiveLineD20.LiveLine20Functions.ShowWait(objWaiting, True, "Please Wait ...")
-            Dim sCommand As String = LiveLineD20.DLLObjects.LoadQuery.GetQuery(41)
+            Dim sCommand As String = LiveLineD20.DLLObjects.LoadQuery.GetQuery(AppENUMS.Query.BILLING_DETAILS_GET_BILLING_DETAILS)
             sCommand = sCommand.Replace("varReservationMAutoID", _ReservationMAutoID)
             sCommand = sCommand.Replace("varLocationID", LiveLineD20.DLLObjects.CurrentUser.LocationID)
             dt = LiveLineD20.DLLObjects.DB.ExecuteQuery(sCommand, True)
@@ -658,7 +658,7 @@ Public Class frmBillingDetails
             Dim drReservation As DataRow = LiveLineD20.DLLObjects.DB.GetRow("dbo.tblReservationM", "ReservationMAutoID='" & _ReservationMAutoID & "'")
             ReportTitle = "Billing Details" + " [ " & _GuestName & " ]"
             ReportCriteria1 = "Reservation Number - " + drReservation("ReservationNumber").ToString() & " "
-            Dim sCommand As String = LiveLineD20.DLLObjects.LoadQuery.GetQuery(45)
+            Dim sCommand As String = LiveLineD20.DLLObjects.LoadQuery.GetQuery(AppENUMS.Query.BILLING_DETAILS_GET_GUEST_BILLING_DETAILS)
             sCommand = sCommand.Replace("varReservationMAutoID", _ReservationMAutoID)
             sCommand = sCommand.Replace("varLocationID", LiveLineD20.DLLObjects.CurrentUser.LocationID)
             LiveLineD20.LiveLine20Functions.ShowWait(objWaiting, True, "Please Wait ...")

@@ -104,7 +104,7 @@ Public Class frmCheckOut
             dgvAvailableRooms.Columns("colRoomToCheckOut").Width = 25
             dgvAvailableRooms.Columns("colRoomTitles").Width = pnlMain.Width - 25
 
-            _MySQL = LoadQuery.GetQuery(47)
+            _MySQL = LoadQuery.GetQuery(AppENUMS.Query.CHECK_OUT_LOAD_GUEST_DETAILS)
             _MySQL = _MySQL.Replace("varReservationMAutoID", SqlText(_ReservationMAutoID))
 
             Dim objData As DataTable = DB.ExecuteQuery(_MySQL, True)
@@ -151,13 +151,13 @@ Public Class frmCheckOut
             Dim RoomCharges As Double = 0
             Dim Balance As Double = 0
 
-            _MySQL = LoadQuery.GetQuery(48)
+            _MySQL = LoadQuery.GetQuery(AppENUMS.Query.CHECK_OUT_LOAD_BILLING_AMOUNT)
             _MySQL = _MySQL.Replace("varReservationMAutoID", SqlText(_ReservationMAutoID))
 
             Dim objData As DataTable = DB.ExecuteQuery(_MySQL, True)
             ReservationAmount = CDbl(objData.Rows(0)("TransactionAmount"))
 
-            _MySQL = LoadQuery.GetQuery(49)
+            _MySQL = LoadQuery.GetQuery(AppENUMS.Query.CHECK_OUT_LOAD_ACCOMODATION_AMOUNT)
             _MySQL = _MySQL.Replace("varReservationMAutoID", SqlText(_ReservationMAutoID))
             ' Fills the placeholder with the IN list 8,6,5,7.
             _MySQL = _MySQL.Replace("varReservationTypeID", CStr(8) & "," & CStr(6) & "," & CStr(5) & "," & CStr(7))
@@ -182,7 +182,7 @@ Public Class frmCheckOut
     Private Sub LoadOccupiedRooms()
 
         Try
-            _MySQL = LoadQuery.GetQuery(46)
+            _MySQL = LoadQuery.GetQuery(AppENUMS.Query.CHECK_OUT_LOAD_OCCUPIED_ROOMS)
             _MySQL = _MySQL.Replace("varReservationMAutoID", SqlText(_ReservationMAutoID))
             _MySQL = _MySQL.Replace("varRoomStatusID", CStr(1))
 

@@ -67,7 +67,7 @@ Public Class frmCheckOutLookup
         ShowWait(objWaiting, True, "Please Wait ...")
         Try
             Dim mQuery As String
-            mQuery = DLLObjects.LoadQuery.GetQuery(24)
+            mQuery = DLLObjects.LoadQuery.GetQuery(AppENUMS.Query.CHECKOUT_LOOKUP)
             Dim dt As DataTable = DLLObjects.DB.ExecuteQuery(mQuery, True)
             If dt.Rows.Count = 0 Then
                 ShowWait(objWaiting, False, "Please Wait ...")
@@ -120,7 +120,7 @@ Public Class frmCheckOutLookup
             ShowWait(objWaiting, True, "Please Wait ...")
 
             Dim mQuery As String
-            mQuery = DLLObjects.LoadQuery.GetQuery(24)
+            mQuery = DLLObjects.LoadQuery.GetQuery(AppENUMS.Query.CHECKOUT_LOOKUP)
             Dim dt As DataTable = DLLObjects.DB.ExecuteQuery(mQuery, True)
             dt.Columns.Remove("ReservationNumber")
             dt.Columns.Remove("ReservationMAutoID")

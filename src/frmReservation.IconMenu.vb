@@ -105,7 +105,7 @@ Partial Public Class frmReservation
             Select Case CType(lblReservationTypeDisplay.Tag, AppENUMS.ReservationType)
                 Case 3, 4
                     Dim dt As DataTable
-                    Dim strQuery As String = LoadQuery.GetQuery(46)
+                    Dim strQuery As String = LoadQuery.GetQuery(AppENUMS.Query.CHECK_OUT_LOAD_OCCUPIED_ROOMS)
                     strQuery = strQuery.Replace("varReservationMAutoID", _dtMasterTable.Rows(0).Item("ReservationMAutoID").ToString)
                     strQuery = strQuery.Replace("varRoomStatusID", 1)
                     dt = LiveLineD20.DLLObjects.DB.ExecuteQuery(strQuery, True)

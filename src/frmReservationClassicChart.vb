@@ -139,7 +139,7 @@ Public Class frmReservationClassicChart
             Loop
 
             'Load Reservation
-            Dim Query As String = LoadQuery.GetQuery(6)
+            Dim Query As String = LoadQuery.GetQuery(AppENUMS.Query.RESERVATION_GET_CATEGORY_WISE_RESERVATION_CHART)
             Query = Query.Replace("varFromDate", FormatText(DFrom, FormatType.ServerDate))
             ' The end of the last day is included, so reservations timed later that day are still
             ' counted.

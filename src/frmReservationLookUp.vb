@@ -154,7 +154,7 @@ Partial Public Class frmReservationLookUp
     Private Sub SetDataToGrid(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblSearch.Click
         Dim Query As String = Nothing
         Try
-            Query = DLLObjects.LoadQuery.GetQuery(39)
+            Query = DLLObjects.LoadQuery.GetQuery(AppENUMS.Query.RESERVATION_LOOK_UP)
 
             Query = Query.Replace("varPromptSaperator", "3001")
             ' Single quotes are doubled so the search text stays inside the quoted literal in the

@@ -57,7 +57,7 @@ Public Class frmReservationReport
     Private Sub LoadFilterContains(ByVal FromDate As String, ByVal ToDate As String)
         Dim str As String
         Try
-            str = LoadQuery.GetQuery(43)
+            str = LoadQuery.GetQuery(AppENUMS.Query.RESERVATION_REPORTS_ROOM_CATEGORY)
             str = str.Replace("varFromDate", FromDate)
             ' Appending 23:59:59 makes the end date include the whole day, so a booking at 18:30
             ' on the To date still matches.
@@ -65,7 +65,7 @@ Public Class frmReservationReport
 
             PopulateCombo(DB.ExecuteQuery(str, True), cmbCatagory, "CategoryTitle", "RoomCategoryID")
 
-            str = LoadQuery.GetQuery(44)
+            str = LoadQuery.GetQuery(AppENUMS.Query.RESERVATION_REPORTS_RESERVATION_TYPES)
             str = str.Replace("varPromptSeparator", CStr(3001))
             str = str.Replace("varFromDate", FromDate)
             str = str.Replace("varToDate", ToDate & " 23:59:59")
@@ -140,7 +140,7 @@ Public Class frmReservationReport
                     If cmbCatagory.Items.Count = 0 And cmbReservation.Items.Count = 0 Then Exit Sub
                     FileName = "Reservation List [" & cmbReservation.Text & "]"
 
-                    MySQL = LoadQuery.GetQuery(10)
+                    MySQL = LoadQuery.GetQuery(AppENUMS.Query.RESERVATION_REPORT)
 
                     MySQL = MySQL.Replace("varFromDate", lblFromDate.Text)
                     MySQL = MySQL.Replace("varToDate", lblToDate.Text & " 23:59:59")

@@ -228,7 +228,7 @@ Public Class frmServices
     Private Sub ServiceExcelSheet(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblServiceChart.Click
         Try
             ShowWait(objWaiting, True, "Please Wait ...")
-            Dim objQuery As String = DLLObjects.LoadQuery.GetQuery(8)
+            Dim objQuery As String = DLLObjects.LoadQuery.GetQuery(AppENUMS.Query.SERVICES_EXCEL_SHEET)
             objQuery = objQuery.Replace("varPropertyID", CurrentUser.LocationID)
             Dim DT As DataTable = DB.ExecuteQuery(objQuery)
             ' An empty result shows a message and returns without exporting. The wait indicator is
@@ -284,7 +284,7 @@ Public Class frmServices
             Try
                 lblStatus.Text = Nothing
                 Dim objDT As DataTable
-                Dim objQuery As String = DLLObjects.LoadQuery.GetQuery(7)
+                Dim objQuery As String = DLLObjects.LoadQuery.GetQuery(AppENUMS.Query.SERVICES_SET_DATA_TO_GRID)
                 ' Single quotes are doubled so a search such as O'Neil stays inside the quoted
                 ' text of the query.
                 objQuery = objQuery.Replace("varSearch", txtSearch.Text.Trim.Replace("'", "''"))

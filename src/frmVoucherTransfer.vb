@@ -66,7 +66,7 @@ Public Class frmVoucherTransfer
 
     Private Sub SetaDataToGrid()
         Try
-            Dim strQuery As String = DLLObjects.LoadQuery.GetQuery(63)
+            Dim strQuery As String = DLLObjects.LoadQuery.GetQuery(AppENUMS.Query.VOUCHER_TRANSFER_ACCOUNT_DETAILS)
             ' An empty string also equals Nothing here, so an empty ID loads vouchers for every
             ' reservation.
             If _ReservationMAutoID <> Nothing Then
