@@ -237,7 +237,7 @@ Module DefaultModule
             SqlStr = SqlStr.Replace("varReferenceAutoID", ReferenceAutoID)
             Dim DTBilling As DataTable = DB.ExecuteQuery(SqlStr, True)
 
-            Dim YearID As String = GetYearID(MyTodaysDate, 4)
+            Dim YearID As String = GetYearID(MyTodaysDate, DateTypes.YearID)
 
             SqlStr = "SELECT ReferenceAutoID,SUM(ISNULL(OpeningBalance,0)) AS OpeningBalance FROM ST_AccountsM WHERE ReferenceAutoID IN (varReferenceAutoID) AND YearID='varYearID' AND IsDeleted=0 GROUP BY ReferenceAutoID"
             SqlStr = SqlStr.Replace("varReferenceAutoID", ReferenceAutoID)
@@ -488,7 +488,7 @@ Module DefaultModule
 
                 Dim ToDaysDate As Date = MyTodaysDate
                 If DTRoom.Rows.Count > 0 Then ToDaysDate = DTRoom.Rows(0)("ArrivalDateTime")
-                Dim YearID As String = GetYearID(ToDaysDate, 4)
+                Dim YearID As String = GetYearID(ToDaysDate, DateTypes.YearID)
 
                 SqlStr = "SELECT ReferenceAutoID,SUM(ISNULL(OpeningBalance,0)) AS OpeningBalance FROM ST_AccountsM WHERE ReferenceAutoID='varReferenceAutoID' AND YearID='varYearID' AND IsDeleted=0 GROUP BY ReferenceAutoID"
                 SqlStr = SqlStr.Replace("varReferenceAutoID", ReservationMAutoID.Replace("'", "''"))

@@ -160,11 +160,11 @@ Public Class frmCheckOut
             _MySQL = LoadQuery.GetQuery(AppENUMS.Query.CHECK_OUT_LOAD_ACCOMODATION_AMOUNT)
             _MySQL = _MySQL.Replace("varReservationMAutoID", SqlText(_ReservationMAutoID))
             ' Fills the placeholder with the IN list 8,6,5,7.
-            _MySQL = _MySQL.Replace("varReservationTypeID", CStr(8) & "," & CStr(6) & "," & CStr(5) & "," & CStr(7))
+            _MySQL = _MySQL.Replace("varReservationTypeID", AppENUMS.ReservationType.AUTO_EXPIRED & "," & AppENUMS.ReservationType.CANCELED & "," & AppENUMS.ReservationType.NO_SHOW & "," & AppENUMS.ReservationType.RESCHEDULED)
             objData = DB.ExecuteQuery(_MySQL, True)
             Charges = CDbl(objData.Rows(0)("NetAmount"))
 
-            Dim objAccount As New AccountsLib(_ReservationMAutoID, GetYearID(_ReservationDateTime, 4))
+            Dim objAccount As New AccountsLib(_ReservationMAutoID, GetYearID(_ReservationDateTime, LiveLine20Functions.DateTypes.YearID))
             RoomCharges = objAccount.ClosingBalance
 
             Balance = ReservationAmount + Charges - RoomCharges
@@ -184,7 +184,7 @@ Public Class frmCheckOut
         Try
             _MySQL = LoadQuery.GetQuery(AppENUMS.Query.CHECK_OUT_LOAD_OCCUPIED_ROOMS)
             _MySQL = _MySQL.Replace("varReservationMAutoID", SqlText(_ReservationMAutoID))
-            _MySQL = _MySQL.Replace("varRoomStatusID", CStr(1))
+            _MySQL = _MySQL.Replace("varRoomStatusID", CStr(AppENUMS.RoomStatusID.OCCUPIED))
 
             _AvailableRooms = DB.ExecuteQuery(_MySQL, True)
             If _OperationMode = OperationMode.CHECK_OUT Then
@@ -254,7 +254,7 @@ Public Class frmCheckOut
 
                         ' Only occupied rows of the two check-in types are closed. Rows already
                         ' moved out of OCCUPIED are left untouched.
-                        _MySQL = ";UPDATE tblReservationD SET RoomStatusID=" & CStr(5) & _
+                        _MySQL = ";UPDATE tblReservationD SET RoomStatusID=" & AppENUMS.RoomStatusID.CHECKOUT & _
                         ",CheckOutDateTime='" & FormatText(CheckOutDateTime, FormatType.FullDateTime, 0) & "'" & _
                         " WHERE IsDeleted=0 AND RoomTitle='" & SqlText(dr("RoomTitle")) & "'" & _
                         " AND RoomCategoryID=" & dr("RoomCategoryID") & _
@@ -493,7 +493,7 @@ Public Class frmCheckOut
 
         Call ShowWait(objWaiting, True, "Please Wait ...")
         Try
-            _MySQL = "SELECT * FROM tblReservationM WHERE ReservationMAutoID='varReservationMAutoID' AND IsDeleted=0 AND IsCheckedOut=1 AND ReservationTypeID IN (" & CStr(3) & "," & CStr(4) & ")"
+            _MySQL = "SELECT * FROM tblReservationM WHERE ReservationMAutoID='varReservationMAutoID' AND IsDeleted=0 AND IsCheckedOut=1 AND ReservationTypeID IN (" & AppENUMS.ReservationType.DIRECT_CHECK_INN & "," & AppENUMS.ReservationType.CHECK_INN_FROM_RESERVATION & ")"
             _MySQL = _MySQL.Replace("varReservationMAutoID", SqlText(_ReservationMAutoID))
             Dim dtM As DataTable = DB.ExecuteQuery(_MySQL, True)
             If dtM.Rows.Count = 0 Then
@@ -501,18 +501,18 @@ Public Class frmCheckOut
                 Exit Sub
             End If
 
-            _MySQL = "SELECT IsNull(SUM(NetAmount),0) AS NetAmount FROM tblReservationD WHERE ReservationMAutoID='varReservationMAutoID' AND IsDeleted=0 AND ReservationTypeID IN (" & CStr(3) & "," & CStr(4) & ")"
+            _MySQL = "SELECT IsNull(SUM(NetAmount),0) AS NetAmount FROM tblReservationD WHERE ReservationMAutoID='varReservationMAutoID' AND IsDeleted=0 AND ReservationTypeID IN (" & AppENUMS.ReservationType.DIRECT_CHECK_INN & "," & AppENUMS.ReservationType.CHECK_INN_FROM_RESERVATION & ")"
             _MySQL = _MySQL.Replace("varReservationMAutoID", SqlText(_ReservationMAutoID))
             Dim dt As DataTable = DB.ExecuteQuery(_MySQL, True)
 
             Dim MyAmount As Double = 0.0
             Select Case CInt(Val(dtM.Rows(0)("BillingInstructionID").ToString))
-                Case 1
+                Case AppENUMS.BillingInstruction.BTC_FULL
                     _MySQL = "SELECT IsNull(SUM(TransactionAmount),0) AS TransactionAmount FROM SL_BillingDetails WHERE IsDeleted=0 AND ReferenceMAutoID='varReservationMAutoID'"
                     _MySQL = _MySQL.Replace("varReservationMAutoID", SqlText(_ReservationMAutoID))
                     Dim dtD As DataTable = DB.ExecuteQuery(_MySQL, True)
                     MyAmount = Val(dtD.Rows(0)("TransactionAmount").ToString) + Val(dt.Rows(0)("NetAmount").ToString)
-                Case 2
+                Case AppENUMS.BillingInstruction.BTC_ROOM_RENT
                     MyAmount = Val(dt.Rows(0)("NetAmount").ToString)
             End Select
             If MyAmount = 0 Then
@@ -522,13 +522,13 @@ Public Class frmCheckOut
 
             ' The same amount is posted twice: a journal on the reservation's account and a sale
             ' on the contact's account. The wait box is hidden on every exit path.
-            Dim objAccount As New AccountsLib(_ReservationMAutoID, GetYearID(CDate(dtM.Rows(0)("ReservationDateTime")), 4))
+            Dim objAccount As New AccountsLib(_ReservationMAutoID, GetYearID(CDate(dtM.Rows(0)("ReservationDateTime")), LiveLine20Functions.DateTypes.YearID))
             Dim MyNarration As String = objBuffer.GetCaption(objBuffer.GetMembers, "ContactManagerAutoID", dtM.Rows(0)("ContactManagerAutoID").ToString, "ContactTitle", False)
             objAccount.AddVoucher(_ReservationMAutoID, AccountsLib.VoucherType.JOURNAL, MyTodaysDate, MyAmount, MyNarration.ToString, 0, AccountsLib.VoucherTag.NORMAL, AccountsLib.PayMode.CHEQUE, False, dtM.Rows(0)("ContactManagerAutoID").ToString)
             ' The sale narration is invoice number, reservation number.
             MyNarration = dtM.Rows(0)("InvoiceNumber").ToString & "," & dtM.Rows(0)("ReservationNumber").ToString
 
-            objAccount = New AccountsLib(dtM.Rows(0)("ContactManagerAutoID").ToString, GetYearID(CDate(dtM.Rows(0)("ReservationDateTime")), 4))
+            objAccount = New AccountsLib(dtM.Rows(0)("ContactManagerAutoID").ToString, GetYearID(CDate(dtM.Rows(0)("ReservationDateTime")), LiveLine20Functions.DateTypes.YearID))
             objAccount.AddVoucher(dtM.Rows(0)("ContactManagerAutoID").ToString, AccountsLib.VoucherType.SALE, MyTodaysDate, MyAmount, MyNarration.ToString, 0, AccountsLib.VoucherTag.NORMAL, AccountsLib.PayMode.CHEQUE, False, Nothing)
             Call ShowWait(objWaiting, False, "Please Wait ...")
 

@@ -25,7 +25,7 @@ Partial Public Class frmReservation
             Dim dt As DataTable
 
             'Get SourceAccountMAutoID
-            Query = "SELECT AccountsMAutoID FROM ST_AccountsM WHERE IsDeleted=0 AND ReferenceAutoID='" & EscapeSql(SourceAutoID) & "' AND YearID='" & GetYearID(CDate(_dtMasterTable.Rows(0).Item("ReservationDateTime")), 4) & "'"
+            Query = "SELECT AccountsMAutoID FROM ST_AccountsM WHERE IsDeleted=0 AND ReferenceAutoID='" & EscapeSql(SourceAutoID) & "' AND YearID='" & GetYearID(CDate(_dtMasterTable.Rows(0).Item("ReservationDateTime")), LiveLine20Functions.DateTypes.YearID) & "'"
             dt = LiveLineD20.DLLObjects.DB.ExecuteQuery(Query, True)
             If dt.Rows.Count > 0 Then
                 strAccountsMAutoID = dt.Rows(0).Item("AccountsMAutoID")
@@ -103,11 +103,11 @@ Partial Public Class frmReservation
             If dgvRoomInformation.RowCount = 0 Then Exit Sub
             ' Only reservation types 3 and 4 can be split. All others exit without a prompt.
             Select Case CType(lblReservationTypeDisplay.Tag, AppENUMS.ReservationType)
-                Case 3, 4
+                Case AppENUMS.ReservationType.DIRECT_CHECK_INN, AppENUMS.ReservationType.CHECK_INN_FROM_RESERVATION
                     Dim dt As DataTable
                     Dim strQuery As String = LoadQuery.GetQuery(AppENUMS.Query.CHECK_OUT_LOAD_OCCUPIED_ROOMS)
                     strQuery = strQuery.Replace("varReservationMAutoID", _dtMasterTable.Rows(0).Item("ReservationMAutoID").ToString)
-                    strQuery = strQuery.Replace("varRoomStatusID", 1)
+                    strQuery = strQuery.Replace("varRoomStatusID", CStr(AppENUMS.RoomStatusID.OCCUPIED))
                     dt = LiveLineD20.DLLObjects.DB.ExecuteQuery(strQuery, True)
                     ' A split needs at least two rows from this query. With one or none, nothing
                     ' happens.

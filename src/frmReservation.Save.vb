@@ -197,7 +197,7 @@ Partial Public Class frmReservation
 
             If lblReservationTypeDisplay.Tag = AppENUMS.ReservationType.DIRECT_CHECK_INN Or lblReservationTypeDisplay.Tag = AppENUMS.ReservationType.CHECK_INN_FROM_RESERVATION Then
                 Dim RoomTitles As String = Nothing
-                For Each drRoom As DataRow In _dtDetailTable.Select("RoomTitle<>'-' AND ReservationTypeID NOT IN (" & AppENUMS.ReservationType.CANCELED & "," & AppENUMS.ReservationType.CHECK_OUT_IN_TIME & ") AND RoomStatusID<>5")
+                For Each drRoom As DataRow In _dtDetailTable.Select("RoomTitle<>'-' AND ReservationTypeID NOT IN (" & AppENUMS.ReservationType.CANCELED & "," & AppENUMS.ReservationType.CHECK_OUT_IN_TIME & ") AND RoomStatusID<>" & AppENUMS.RoomStatusID.CHECKOUT)
                     ' Doubling single quotes keeps each title a valid SQL string literal
                     ' inside the IN list.
                     RoomTitles = RoomTitles & ",'" & drRoom("RoomTitle").ToString.Replace("'", "''") & "'"
