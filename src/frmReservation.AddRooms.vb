@@ -15,7 +15,7 @@ Partial Public Class frmReservation
             ' Stop when fewer rows are available for this category than the number of rooms
             ' requested.
             If objBuffer(cmbRoomCategory.SelectedValue, False).Rows.Count < nudRoomCount.Value Then
-                Dim MyMsgBox As New MessageBox2("Maximum Available Room Limit Reached.", "Reservation", MessageBox2.MessageIcons.Information, _BEEP, 10, Nothing, False)
+                Dim MyMsgBox As New MessageBox2("Maximum Available Room Limit Reached.", "Reservation", MessageBox2.MessageIcons.Information, _BEEP, MessegeBoxTimeOut, Nothing, False)
                 MyMsgBox.ShowDialog()
                 nudAdults.Focus()
                 Exit Sub
@@ -67,7 +67,7 @@ Partial Public Class frmReservation
                 ' an empty string mean no duplicate was found.
                 If strRowValue <> Nothing Then
 
-                    Dim MyMsgBox As New MessageBox2("Rooms not available for specified stay/nights", "Availability", MessageBox2.MessageIcons.Information, True, 10, Nothing, False)
+                    Dim MyMsgBox As New MessageBox2("Rooms not available for specified stay/nights", "Availability", MessageBox2.MessageIcons.Information, True, MessegeBoxTimeOut, Nothing, False)
                     MyMsgBox.ShowDialog()
 
                     _DefaultRoomTitle = "-"
@@ -94,7 +94,7 @@ Partial Public Class frmReservation
                                                         AppENUMS.ReservationType.RESCHEDULED & "," & _
                                                         AppENUMS.ReservationType.TENTATIVE_RESERVATION & ")")
                         If rows.Length > 0 Then
-                            Dim MyMsgBox As New MessageBox2(_DefaultRoomTitle & " Rooms not available for specified stay/nights", "Availability", MessageBox2.MessageIcons.Information, True, 10, Nothing, False)
+                            Dim MyMsgBox As New MessageBox2(_DefaultRoomTitle & " Rooms not available for specified stay/nights", "Availability", MessageBox2.MessageIcons.Information, True, MessegeBoxTimeOut, Nothing, False)
                             MyMsgBox.ShowDialog()
                             _DefaultRoomTitle = "-"
                             Exit Sub
@@ -106,7 +106,7 @@ Partial Public Class frmReservation
             End If
 
             If drRoomCategoryRow("MaxAdults") < nudAdults.Value Or drRoomCategoryRow("MaxChildren") < nudChildren.Value Then
-                Dim MyMsgBox As New MessageBox2("Permissible Adults: " & drRoomCategoryRow.Item("MaxAdults").ToString & ", Permissible Children: " & drRoomCategoryRow.Item("MaxChildren").ToString, "Room Facility", MessageBox2.MessageIcons.Information, _BEEP, 10, Nothing, False)
+                Dim MyMsgBox As New MessageBox2("Permissible Adults: " & drRoomCategoryRow.Item("MaxAdults").ToString & ", Permissible Children: " & drRoomCategoryRow.Item("MaxChildren").ToString, "Room Facility", MessageBox2.MessageIcons.Information, _BEEP, MessegeBoxTimeOut, Nothing, False)
                 MyMsgBox.ShowDialog()
                 nudAdults.Focus()
                 Exit Sub
@@ -117,7 +117,7 @@ Partial Public Class frmReservation
                     ' Both dates are reduced to date-only values, so only the calendar day must
                     ' match today. The time of day is ignored.
                     If DateDiff(DateInterval.Day, CType(FormatText(MyTodaysDate, FormatType.LongDate, 0), Date), CType(FormatText(CType(lblArrivalDate.Tag, Date), FormatType.LongDate, 0), Date)) <> 0 Then
-                        Dim MyMsgBox As New MessageBox2("Please Select valid Check-In Date", "Reservation", MessageBox2.MessageIcons.Information, _BEEP, 10, Nothing, False)
+                        Dim MyMsgBox As New MessageBox2("Please Select valid Check-In Date", "Reservation", MessageBox2.MessageIcons.Information, _BEEP, MessegeBoxTimeOut, Nothing, False)
                         MyMsgBox.ShowDialog()
                         Exit Sub
                     End If
@@ -155,7 +155,7 @@ Partial Public Class frmReservation
                     MyCheckInDateTime = CType(FormatText(CType(lblArrivalDate.Tag, Date), FormatType.LongDate, 0) & " 12:00:00", Date)
             End Select
             Dim drNewDetailRow As DataRow
-            Dim MsgBoxConDetails As MessageBox2 = New MessageBox2(nudRoomCount.Value & " " & cmbRoomCategory.Text.ToString & "(s), " & vbNewLine & nudStay.Value & " Night(s)", "Confirmation", MessageBox2.MessageIcons.Question, False, 10, Nothing, True)
+            Dim MsgBoxConDetails As MessageBox2 = New MessageBox2(nudRoomCount.Value & " " & cmbRoomCategory.Text.ToString & "(s), " & vbNewLine & nudStay.Value & " Night(s)", "Confirmation", MessageBox2.MessageIcons.Question, False, MessegeBoxTimeOut, Nothing, True)
             MsgBoxConDetails.ShowDialog()
             ' Only an explicit No cancels. Any other result goes on to add the rooms.
             If MsgBoxConDetails.GetResults = LiveLineD20.DLLObjects.MyReturnType.No Then

@@ -291,7 +291,7 @@ Partial Public Class frmReservation
             ' A day difference below zero means a date before today, so the date is reset to
             ' tomorrow. Today itself is accepted.
             If DateDiff(DateInterval.Day, MyTodaysDate, lblCurrent.Tag) < 0 Then
-                Dim MsgBox As New MessageBox2("Please Select valid Check-In Date", "Reservation", MessageBox2.MessageIcons.INFO, _BEEP, 10, Nothing, False)
+                Dim MsgBox As New MessageBox2("Please Select valid Check-In Date", "Reservation", MessageBox2.MessageIcons.INFO, _BEEP, MessegeBoxTimeOut, Nothing, False)
                 MsgBox.ShowDialog()
                 mDateDisplay = Format(MyTodaysDate.AddDays(1), "dd MMM")
                 lblCurrent.Tag = MyTodaysDate.AddDays(1)

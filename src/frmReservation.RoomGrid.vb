@@ -211,7 +211,7 @@ Partial Public Class frmReservation
                     ' If any affected night has live billing rows, the action stops here before
                     ' any row is changed.
                     If DB.GetRowCount("SL_BillingDetails", "IsDeleted=0 AND ReferenceDAutoID IN (" & ReservationDAutoIDs & ")") > 0 Then
-                        Dim msg As New MessageBox2("Billing Details Found," & vbNewLine & "Room Cannot be Canceled", "Reservation", MessageBox2.MessageIcons.Warning, _BEEP, 10, Nothing, False)
+                        Dim msg As New MessageBox2("Billing Details Found," & vbNewLine & "Room Cannot be Canceled", "Reservation", MessageBox2.MessageIcons.Warning, _BEEP, MessegeBoxTimeOut, Nothing, False)
                         msg.ShowDialog()
                         Exit Sub
                     End If
@@ -229,7 +229,7 @@ Partial Public Class frmReservation
                 Case frmCancelReservation.ReservationOperation.NO_SHOW
 
                     If DB.GetRowCount("SL_BillingDetails", "IsDeleted=0 AND ReferenceDAutoID IN (" & ReservationDAutoIDs & ")") > 0 Then
-                        Dim msg As New MessageBox2("Billing Details Found," & vbNewLine & "Room Cannot be Canceled", "Reservation", MessageBox2.MessageIcons.Warning, _BEEP, 10, Nothing, False)
+                        Dim msg As New MessageBox2("Billing Details Found," & vbNewLine & "Room Cannot be Canceled", "Reservation", MessageBox2.MessageIcons.Warning, _BEEP, MessegeBoxTimeOut, Nothing, False)
                         msg.ShowDialog()
                         Exit Sub
                     End If
@@ -243,7 +243,7 @@ Partial Public Class frmReservation
                 Case frmCancelReservation.ReservationOperation.REMOVE
 
                     If DB.GetRowCount("SL_BillingDetails", "IsDeleted=0 AND ReferenceDAutoID IN (" & ReservationDAutoIDs & ")") > 0 Then
-                        Dim msg As New MessageBox2("Billing Details Found," & vbNewLine & "Room Cannot be Canceled", "Reservation", MessageBox2.MessageIcons.Warning, _BEEP, 10, Nothing, False)
+                        Dim msg As New MessageBox2("Billing Details Found," & vbNewLine & "Room Cannot be Canceled", "Reservation", MessageBox2.MessageIcons.Warning, _BEEP, MessegeBoxTimeOut, Nothing, False)
                         msg.ShowDialog()
                         Exit Sub
                     End If
@@ -264,7 +264,7 @@ Partial Public Class frmReservation
 
 
                     If DB.GetRowCount("SL_BillingDetails", "IsDeleted=0 AND ReferenceDAutoID IN (" & ReservationDAutoIDs & ")") > 0 Then
-                        Dim msg As New MessageBox2("Billing Details Found," & vbNewLine & "Room Cannot be Canceled", "Reservation", MessageBox2.MessageIcons.Warning, _BEEP, 10, Nothing, False)
+                        Dim msg As New MessageBox2("Billing Details Found," & vbNewLine & "Room Cannot be Canceled", "Reservation", MessageBox2.MessageIcons.Warning, _BEEP, MessegeBoxTimeOut, Nothing, False)
                         msg.ShowDialog()
                         Exit Sub
                     End If

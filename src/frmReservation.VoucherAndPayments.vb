@@ -328,7 +328,7 @@ Partial Public Class frmReservation
 
             ' A second confirmation names the chosen guest in upper case before anything is
             ' merged.
-            Dim objMessage As New MessageBox2("Merge Current Reservation with " & vbCrLf & ReferenceTitle.ToUpper & "?", "Amalgamate", MessageBox2.MessageIcons.Help, _BEEP, 10, Nothing, False)
+            Dim objMessage As New MessageBox2("Merge Current Reservation with " & vbCrLf & ReferenceTitle.ToUpper & "?", "Amalgamate", MessageBox2.MessageIcons.Help, _BEEP, MessegeBoxTimeOut, Nothing, False)
             objMessage.ShowDialog()
             If objMessage.GetResults = MyReturnType.Cancel Then Exit Sub
 
@@ -336,7 +336,7 @@ Partial Public Class frmReservation
                 ' The form closes only when MergeReservation returns True; otherwise it stays
                 ' open.
                 If MergeReservation(_dtMasterTable.Rows(0)("ReservationMAutoID"), .ReturnColumnID, ReferenceTitle) Then
-                    objMessage = New MessageBox2("Reservation Merged Sucessfully.", "Amalgamate", MessageBox2.MessageIcons.Success, _BEEP, 10, Nothing, False)
+                    objMessage = New MessageBox2("Reservation Merged Sucessfully.", "Amalgamate", MessageBox2.MessageIcons.Success, _BEEP, MessegeBoxTimeOut, Nothing, False)
                     objMessage.ShowDialog()
                     Me.Close()
                 End If
