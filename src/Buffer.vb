@@ -425,7 +425,7 @@ Public Class Buffer
         ' added to the table. A column that cannot take 0 throws, and nothing here catches it.
         Dim row As DataRow = MyTable.NewRow
         For Each col As DataColumn In MyTable.Columns
-            row.Item(col) = CInt(0)
+            row.Item(col) = 0
         Next
         Return row
     End Function

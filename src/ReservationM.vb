@@ -472,7 +472,6 @@ Public Class ReservationM
     Public Sub Update(Optional ByVal NewKeyID As String = Nothing)
 
         Dim _SQL As String
-        Dim _gc As Guid
 
         Try
 
@@ -498,8 +497,7 @@ Public Class ReservationM
             If _ReservationMAutoID = Nothing Then
 
                 If NewKeyID = Nothing Then
-                    _gc = System.Guid.NewGuid()
-                    _ReservationMAutoID = _gc.ToString
+                    _ReservationMAutoID = System.Guid.NewGuid().ToString
                 Else
                     _ReservationMAutoID = NewKeyID.Replace("'", "´")
                 End If

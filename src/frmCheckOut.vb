@@ -524,12 +524,12 @@ Public Class frmCheckOut
             ' on the contact's account. The wait box is hidden on every exit path.
             Dim objAccount As New AccountsLib(_ReservationMAutoID, GetYearID(CDate(dtM.Rows(0)("ReservationDateTime")), LiveLine20Functions.DateTypes.YearID))
             Dim MyNarration As String = objBuffer.GetCaption(objBuffer.GetMembers, "ContactManagerAutoID", dtM.Rows(0)("ContactManagerAutoID").ToString, "ContactTitle", False)
-            objAccount.AddVoucher(_ReservationMAutoID, AccountsLib.VoucherType.JOURNAL, MyTodaysDate, MyAmount, MyNarration.ToString, 0, AccountsLib.VoucherTag.NORMAL, AccountsLib.PayMode.CHEQUE, False, dtM.Rows(0)("ContactManagerAutoID").ToString)
+            objAccount.AddVoucher(_ReservationMAutoID, AccountsLib.VoucherType.JOURNAL, MyTodaysDate, MyAmount, MyNarration, 0, AccountsLib.VoucherTag.NORMAL, AccountsLib.PayMode.CHEQUE, False, dtM.Rows(0)("ContactManagerAutoID").ToString)
             ' The sale narration is invoice number, reservation number.
             MyNarration = dtM.Rows(0)("InvoiceNumber").ToString & "," & dtM.Rows(0)("ReservationNumber").ToString
 
             objAccount = New AccountsLib(dtM.Rows(0)("ContactManagerAutoID").ToString, GetYearID(CDate(dtM.Rows(0)("ReservationDateTime")), LiveLine20Functions.DateTypes.YearID))
-            objAccount.AddVoucher(dtM.Rows(0)("ContactManagerAutoID").ToString, AccountsLib.VoucherType.SALE, MyTodaysDate, MyAmount, MyNarration.ToString, 0, AccountsLib.VoucherTag.NORMAL, AccountsLib.PayMode.CHEQUE, False, Nothing)
+            objAccount.AddVoucher(dtM.Rows(0)("ContactManagerAutoID").ToString, AccountsLib.VoucherType.SALE, MyTodaysDate, MyAmount, MyNarration, 0, AccountsLib.VoucherTag.NORMAL, AccountsLib.PayMode.CHEQUE, False, Nothing)
             Call ShowWait(objWaiting, False, "Please Wait ...")
 
         Catch ex As Exception

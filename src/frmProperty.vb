@@ -26,9 +26,6 @@ Public Class frmProperty
         ' for example, a 1366 pixel wide area gives a 1316 pixel panel.
         pnlMain.Width = Screen.PrimaryScreen.WorkingArea.Width - 50
         pnlMain.Left = 25
-        Dim pnlMainInnerWidth As Integer = pnlMain.Width - 10
-        Dim half As Double = pnlMainInnerWidth / 100
-        Dim leftMargin As Integer = 5
 
     End Sub
 

@@ -155,7 +155,7 @@ Partial Public Class frmReservation
                     MyCheckInDateTime = CType(FormatText(CType(lblArrivalDate.Tag, Date), FormatType.LongDate, 0) & " 12:00:00", Date)
             End Select
             Dim drNewDetailRow As DataRow
-            Dim MsgBoxConDetails As MessageBox2 = New MessageBox2(nudRoomCount.Value & " " & cmbRoomCategory.Text.ToString & "(s), " & vbNewLine & nudStay.Value & " Night(s)", "Confirmation", MessageBox2.MessageIcons.Question, False, MessegeBoxTimeOut, Nothing, True)
+            Dim MsgBoxConDetails As MessageBox2 = New MessageBox2(nudRoomCount.Value & " " & cmbRoomCategory.Text & "(s), " & vbNewLine & nudStay.Value & " Night(s)", "Confirmation", MessageBox2.MessageIcons.Question, False, MessegeBoxTimeOut, Nothing, True)
             MsgBoxConDetails.ShowDialog()
             ' Only an explicit No cancels. Any other result goes on to add the rooms.
             If MsgBoxConDetails.GetResults = LiveLineD20.DLLObjects.MyReturnType.No Then
@@ -387,11 +387,8 @@ Partial Public Class frmReservation
 
                     .Item("DiscountAmount") = 0
 
-                    Dim MyLuxaryTax As Double = 0
-                    Dim MyServiceTax As Double = 0
-
-                    .Item("LuxaryTax") = MyLuxaryTax
-                    .Item("ServiceTax") = MyServiceTax
+                    .Item("LuxaryTax") = 0
+                    .Item("ServiceTax") = 0
                     .Item("ServiceCharge") = 0
                     .Item("RoomTitle") = _DefaultRoomTitle
                     .Item("ReservationTypeID") = lblReservationTypeDisplay.Tag

@@ -70,7 +70,7 @@ Partial Public Class frmReservation
                     Case AppENUMS.ReservationTypeTransaction.HOUSE_USE
                         dtDetailr("RoomStatusID") = AppENUMS.RoomStatusID.OPEN
                 End Select
-                dtDetailr("GuestName") = txtBookingName.Text.Trim.ToString
+                dtDetailr("GuestName") = txtBookingName.Text.Trim
                 DoRowWiseTaxCalculations(dtDetailr)
             Next
             Dim varCriteria As String = "ReservationTypeID IN (" & AppENUMS.ReservationTypeTransaction.CHECKED_OUT & "," & AppENUMS.ReservationTypeTransaction.CHECKED_IN & "," & AppENUMS.ReservationTypeTransaction.CONFIRMEDWAITING & "," & AppENUMS.ReservationTypeTransaction.ADVANCE_RESERVATION & ") AND IsDeleted=0 AND RoomStatusID NOT IN (" & AppENUMS.RoomStatusID.NOT_OPEN & "," & AppENUMS.RoomStatusID.CHECKED_IN & ")"

@@ -390,7 +390,6 @@ Partial Public Class frmReservation
             Dim CurrentID As String = _dtMasterTable.Rows(0).Item("ReservationMAutoID").ToString
             Dim GuestName As String =  _
                                      _dtMasterTable.Rows(0).Item("GuestName").ToString
-            Dim CurrentDate As String = FormatText(MyTodaysDate, FormatType.FullDate, 0)
             Dim objBillingDetails As New frmBillingDetails(CurrentID, GuestName)
             objBillingDetails.ShowDialog()
             ' Payments may change in the dialog, so totals are worked out again when it closes.

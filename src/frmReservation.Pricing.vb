@@ -263,7 +263,7 @@ Partial Public Class frmReservation
                 End If
                 ' A negative entry has already been turned into 0, so it also reaches this prompt.
                 ' Cancelling leaves every room unchanged.
-                If Val(ApplicableTariff) = 0 Then
+                If ApplicableTariff = 0 Then
                     Dim objMsg As New MessageBox2("Do you want make Room as Complementory Room?", "Reservation", MessageBox2.MessageIcons.Question)
                     objMsg.ShowDialog()
                     If objMsg.GetResults = MyReturnType.CANCEL_BUTTON_PRESSED Then Exit Sub

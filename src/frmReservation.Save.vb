@@ -138,12 +138,12 @@ Partial Public Class frmReservation
 
             ' Answering No does not stop the save. It restores the type stored on the master
             ' row, so the booking is saved as that type instead of as a check-in.
-            If lblReservationTypeDisplay.Tag = AppENUMS.ReservationType.CHECK_INN_FROM_RESERVATION And CDbl(Val(_dtMasterTable.Rows(0)("ReservationTypeID").ToString)) = AppENUMS.ReservationType.TENTATIVE_RESERVATION Then
+            If lblReservationTypeDisplay.Tag = AppENUMS.ReservationType.CHECK_INN_FROM_RESERVATION And Val(_dtMasterTable.Rows(0)("ReservationTypeID").ToString) = AppENUMS.ReservationType.TENTATIVE_RESERVATION Then
                 Dim objMsgBox As New MessageBox2("Do you want to Update Reservation with Check In.", "Reservation", MessageBox2.MessageIcons.Question, _BEEP)
                 objMsgBox.ShowDialog()
                 If CType(objMsgBox.GetResults, DLLObjects.MyReturnType) = DLLObjects.MyReturnType.No_Cancel Then
-                    lblReservationTypeDisplay.Tag = CDbl(Val(_dtMasterTable.Rows(0)("ReservationTypeID").ToString))
-                    Dim drReservationType As DataRow = _dtReservationType.Select("PromptValue=" & CDbl(Val(_dtMasterTable.Rows(0)("ReservationTypeID").ToString)) & "", "")(0)
+                    lblReservationTypeDisplay.Tag = Val(_dtMasterTable.Rows(0)("ReservationTypeID").ToString)
+                    Dim drReservationType As DataRow = _dtReservationType.Select("PromptValue=" & Val(_dtMasterTable.Rows(0)("ReservationTypeID").ToString) & "", "")(0)
                     lblReservationTypeDisplay.Text = drReservationType("PromptTag").ToString
                 End If
             End If
