@@ -312,21 +312,21 @@ Public Class Analysis
             _Query = _Query.Replace("varToDate", ToDate & " 23:59:59")
             _Query = _Query.Replace("varPropertyID", CurrentUser.LocationID)
             _BillingDetailsTable = DB.ExecuteQuery(_Query)
-            Dim _RoomDataSet() As DataRow
+            Dim _RoomRows() As DataRow
             Dim _BillingDetailRow As DataRow
             Dim _ServiceRow As DataRow
             For Each _BillingDetailRow In _BillingDetailsTable.Rows
                 _ServiceRow = objBuffer.GetRow(objBuffer.GetServices, "ServiceID='" & _BillingDetailRow("ServiceID").ToString & "'")
                 If _ServiceRow("IsAccommodation") Then
-                    _RoomDataSet = _ResultTable.Select("ReservationMAutoID='" & _BillingDetailRow("ReferenceMAutoID").ToString & "'")
-                    If _RoomDataSet.Length = 1 Then
-                        _RoomDataSet(0)("Gross Tariff") = Val(_RoomDataSet(0)("Gross Tariff").ToString) + Val(_BillingDetailRow("ServiceApplicableCharges").ToString)
-                        _RoomDataSet(0)("Tariff") = Val(_RoomDataSet(0)("Tariff").ToString) + Val(_BillingDetailRow("ServiceApplicableCharges").ToString)
-                        _RoomDataSet(0)("Discount") = Val(_RoomDataSet(0)("Discount").ToString) + Val(_BillingDetailRow("Discount").ToString)
-                        _RoomDataSet(0)("Luxary Tax") = Val(_RoomDataSet(0)("Luxary Tax").ToString) + Val(_BillingDetailRow("LuxaryTax").ToString)
-                        _RoomDataSet(0)("Service Tax") = Val(_RoomDataSet(0)("Service Tax").ToString) + Val(_BillingDetailRow("ServiceTax").ToString)
-                        _RoomDataSet(0)("Service Charge") = Val(_RoomDataSet(0)("Service Charge").ToString) + Val(_BillingDetailRow("ServiceCharge").ToString)
-                        _RoomDataSet(0)("Total Amount") = Val(_RoomDataSet(0)("Total Amount").ToString) + Val(_BillingDetailRow("Total").ToString)
+                    _RoomRows = _ResultTable.Select("ReservationMAutoID='" & _BillingDetailRow("ReferenceMAutoID").ToString & "'")
+                    If _RoomRows.Length = 1 Then
+                        _RoomRows(0)("Gross Tariff") = Val(_RoomRows(0)("Gross Tariff").ToString) + Val(_BillingDetailRow("ServiceApplicableCharges").ToString)
+                        _RoomRows(0)("Tariff") = Val(_RoomRows(0)("Tariff").ToString) + Val(_BillingDetailRow("ServiceApplicableCharges").ToString)
+                        _RoomRows(0)("Discount") = Val(_RoomRows(0)("Discount").ToString) + Val(_BillingDetailRow("Discount").ToString)
+                        _RoomRows(0)("Luxary Tax") = Val(_RoomRows(0)("Luxary Tax").ToString) + Val(_BillingDetailRow("LuxaryTax").ToString)
+                        _RoomRows(0)("Service Tax") = Val(_RoomRows(0)("Service Tax").ToString) + Val(_BillingDetailRow("ServiceTax").ToString)
+                        _RoomRows(0)("Service Charge") = Val(_RoomRows(0)("Service Charge").ToString) + Val(_BillingDetailRow("ServiceCharge").ToString)
+                        _RoomRows(0)("Total Amount") = Val(_RoomRows(0)("Total Amount").ToString) + Val(_BillingDetailRow("Total").ToString)
                     End If
                 End If
             Next
@@ -1589,22 +1589,22 @@ Public Class Analysis
             _Query = DLLObjects.LoadQuery.GetQuery(QUERY.ROOM_CATEGORY_BILLING_DETAILS_GROUPED)
             _Query = _Query.Replace("varPropertyID", CurrentUser.LocationID)
             _BillingDetailsTable = DB.ExecuteQuery(_Query)
-            Dim _RoomDataSet() As DataRow
+            Dim _RoomRows() As DataRow
             Dim _BillingDetailRow As DataRow
             Dim _ServiceRow As DataRow
             For Each _BillingDetailRow In _BillingDetailsTable.Rows
                 _ServiceRow = objBuffer.GetRow(objBuffer.GetServices, "ServiceID='" & _BillingDetailRow("ServiceID").ToString & "'")
                 _CurrentService = New Services(_ServiceRow)
                 If _CurrentService.IsAccommodation Then
-                    _RoomDataSet = _ResultTable.Select("ReservationMAutoID='" & _BillingDetailRow("ReferenceMAutoID").ToString & "'")
-                    If _RoomDataSet.Length = 1 Then
-                        _RoomDataSet(0)("Gross Tariff") = Val(_RoomDataSet(0)("Gross Tariff").ToString) + Val(_BillingDetailRow("ServiceApplicableCharges").ToString)
-                        _RoomDataSet(0)("Tariff") = Val(_RoomDataSet(0)("Tariff").ToString) + Val(_BillingDetailRow("ServiceApplicableCharges").ToString)
-                        _RoomDataSet(0)("Discount") = Val(_RoomDataSet(0)("Discount").ToString) + Val(_BillingDetailRow("Discount").ToString)
-                        _RoomDataSet(0)("Luxary Tax") = Val(_RoomDataSet(0)("Luxary Tax").ToString) + Val(_BillingDetailRow("LuxaryTax").ToString)
-                        _RoomDataSet(0)("Service Tax") = Val(_RoomDataSet(0)("Service Tax").ToString) + Val(_BillingDetailRow("ServiceTax").ToString)
-                        _RoomDataSet(0)("Service Charge") = Val(_RoomDataSet(0)("Service Charge").ToString) + Val(_BillingDetailRow("ServiceCharge").ToString)
-                        _RoomDataSet(0)("Total Amount") = Val(_RoomDataSet(0)("Total Amount").ToString) + Val(_BillingDetailRow("Total").ToString)
+                    _RoomRows = _ResultTable.Select("ReservationMAutoID='" & _BillingDetailRow("ReferenceMAutoID").ToString & "'")
+                    If _RoomRows.Length = 1 Then
+                        _RoomRows(0)("Gross Tariff") = Val(_RoomRows(0)("Gross Tariff").ToString) + Val(_BillingDetailRow("ServiceApplicableCharges").ToString)
+                        _RoomRows(0)("Tariff") = Val(_RoomRows(0)("Tariff").ToString) + Val(_BillingDetailRow("ServiceApplicableCharges").ToString)
+                        _RoomRows(0)("Discount") = Val(_RoomRows(0)("Discount").ToString) + Val(_BillingDetailRow("Discount").ToString)
+                        _RoomRows(0)("Luxary Tax") = Val(_RoomRows(0)("Luxary Tax").ToString) + Val(_BillingDetailRow("LuxaryTax").ToString)
+                        _RoomRows(0)("Service Tax") = Val(_RoomRows(0)("Service Tax").ToString) + Val(_BillingDetailRow("ServiceTax").ToString)
+                        _RoomRows(0)("Service Charge") = Val(_RoomRows(0)("Service Charge").ToString) + Val(_BillingDetailRow("ServiceCharge").ToString)
+                        _RoomRows(0)("Total Amount") = Val(_RoomRows(0)("Total Amount").ToString) + Val(_BillingDetailRow("Total").ToString)
                     End If
                 End If
             Next

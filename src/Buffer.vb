@@ -233,14 +233,14 @@ Public Class Buffer
 
                         ' When several reservations arrive for the same room, only the first match
                         ' is used.
-                        Dim RoomDetails2() As DataRow = dtOccupancyDetails.Select("RoomTitle='" & roomDetails("RoomTitle") & "' AND RoomCategoryID=" & dr("RoomCategoryID") & "")
-                        If RoomDetails2.Length > 0 Then
-                            drNewRow("GuestName") = RoomDetails2(0)("GuestName")
-                            drNewRow("ReservationMAutoID") = RoomDetails2(0)("ReservationMAutoID")
-                            drNewRow("ReservationDAutoID") = RoomDetails2(0)("ReservationDAutoID")
-                            drNewRow("RoomStatusID") = RoomDetails2(0)("RoomStatusID")
-                            drNewRow("ReservationTypeID") = RoomDetails2(0)("ReservationTypeID")
-                            drNewRow("ApplicableTariff") = RoomDetails2(0)("ApplicableTariff")
+                        Dim RoomReservations() As DataRow = dtOccupancyDetails.Select("RoomTitle='" & roomDetails("RoomTitle") & "' AND RoomCategoryID=" & dr("RoomCategoryID") & "")
+                        If RoomReservations.Length > 0 Then
+                            drNewRow("GuestName") = RoomReservations(0)("GuestName")
+                            drNewRow("ReservationMAutoID") = RoomReservations(0)("ReservationMAutoID")
+                            drNewRow("ReservationDAutoID") = RoomReservations(0)("ReservationDAutoID")
+                            drNewRow("RoomStatusID") = RoomReservations(0)("RoomStatusID")
+                            drNewRow("ReservationTypeID") = RoomReservations(0)("ReservationTypeID")
+                            drNewRow("ApplicableTariff") = RoomReservations(0)("ApplicableTariff")
 
                             ' Only OPEN, OCCUPIED and DIRTY set OccupancyStatusID here. Any other
                             ' status from an arrival leaves it empty.
@@ -249,15 +249,15 @@ Public Class Buffer
                                     ' An open room that still holds an earlier guest shows that
                                     ' guest instead of the arrival. The tariff stays that of the
                                     ' arriving reservation.
-                                    RoomDetails2 = dtUncheckedOut.Select("RoomTitle='" & roomDetails("RoomTitle") & "' AND RoomCategoryID=" & dr("RoomCategoryID") & "")
-                                    If RoomDetails2.Length > 0 Then
-                                        drNewRow("GuestName") = RoomDetails2(0)("GuestName")
-                                        drNewRow("ReservationMAutoID") = RoomDetails2(0)("ReservationMAutoID")
-                                        drNewRow("ReservationDAutoID") = RoomDetails2(0)("ReservationDAutoID")
-                                        drNewRow("RoomStatusID") = RoomDetails2(0)("RoomStatusID")
-                                        drNewRow("ReservationTypeID") = RoomDetails2(0)("ReservationTypeID")
-                                        If LiveLineD20.LiveLine20Functions.FormatText(RoomDetails2(0)("CheckInDateTime"), 0, 0) <> LiveLineD20.LiveLine20Functions.FormatText(OccupancyDateTime, 0, 0) Then drNewRow("OccupancyStatusID") = AppENUMS.OccupancyStatus.CONTINUED_STAY
-                                        If LiveLineD20.LiveLine20Functions.FormatText(RoomDetails2(0)("CheckOutDateTime"), 0, 0) = LiveLineD20.LiveLine20Functions.FormatText(OccupancyDateTime, 0, 0) Then drNewRow("OccupancyStatusID") = AppENUMS.OccupancyStatus.EXPECTED_DEPARTURE
+                                    RoomReservations = dtUncheckedOut.Select("RoomTitle='" & roomDetails("RoomTitle") & "' AND RoomCategoryID=" & dr("RoomCategoryID") & "")
+                                    If RoomReservations.Length > 0 Then
+                                        drNewRow("GuestName") = RoomReservations(0)("GuestName")
+                                        drNewRow("ReservationMAutoID") = RoomReservations(0)("ReservationMAutoID")
+                                        drNewRow("ReservationDAutoID") = RoomReservations(0)("ReservationDAutoID")
+                                        drNewRow("RoomStatusID") = RoomReservations(0)("RoomStatusID")
+                                        drNewRow("ReservationTypeID") = RoomReservations(0)("ReservationTypeID")
+                                        If LiveLineD20.LiveLine20Functions.FormatText(RoomReservations(0)("CheckInDateTime"), 0, 0) <> LiveLineD20.LiveLine20Functions.FormatText(OccupancyDateTime, 0, 0) Then drNewRow("OccupancyStatusID") = AppENUMS.OccupancyStatus.CONTINUED_STAY
+                                        If LiveLineD20.LiveLine20Functions.FormatText(RoomReservations(0)("CheckOutDateTime"), 0, 0) = LiveLineD20.LiveLine20Functions.FormatText(OccupancyDateTime, 0, 0) Then drNewRow("OccupancyStatusID") = AppENUMS.OccupancyStatus.EXPECTED_DEPARTURE
 
                                     Else
                                         drNewRow("OccupancyStatusID") = AppENUMS.OccupancyStatus.EXPECTED_CHECK_IN
@@ -272,14 +272,14 @@ Public Class Buffer
                                     ' Dates are compared by their FormatText(…, 0, 0) text, while
                                     ' the check-out test below compares full DateTime values
                                     ' including time.
-                                    If LiveLineD20.LiveLine20Functions.FormatText(RoomDetails2(0)("CheckInDateTime"), 0, 0) <> LiveLineD20.LiveLine20Functions.FormatText(OccupancyDateTime, 0, 0) Then
-                                        If RoomDetails2(0)("CheckOutDateTime") <= OccupancyDateTime Then
+                                    If LiveLineD20.LiveLine20Functions.FormatText(RoomReservations(0)("CheckInDateTime"), 0, 0) <> LiveLineD20.LiveLine20Functions.FormatText(OccupancyDateTime, 0, 0) Then
+                                        If RoomReservations(0)("CheckOutDateTime") <= OccupancyDateTime Then
                                             drNewRow("OccupancyStatusID") = AppENUMS.OccupancyStatus.EXPECTED_DEPARTURE
                                         Else
                                             drNewRow("OccupancyStatusID") = AppENUMS.OccupancyStatus.CONTINUED_STAY
                                         End If
                                     End If
-                                    If LiveLineD20.LiveLine20Functions.FormatText(RoomDetails2(0)("CheckOutDateTime"), 0, 0) = LiveLineD20.LiveLine20Functions.FormatText(OccupancyDateTime, 0, 0) Then drNewRow("OccupancyStatusID") = AppENUMS.OccupancyStatus.EXPECTED_DEPARTURE
+                                    If LiveLineD20.LiveLine20Functions.FormatText(RoomReservations(0)("CheckOutDateTime"), 0, 0) = LiveLineD20.LiveLine20Functions.FormatText(OccupancyDateTime, 0, 0) Then drNewRow("OccupancyStatusID") = AppENUMS.OccupancyStatus.EXPECTED_DEPARTURE
 
 
                                 Case AppENUMS.RoomStatusID.DIRTY
@@ -289,24 +289,24 @@ Public Class Buffer
                             ' With no arrival on this date, the room counts as occupied only if an
                             ' earlier occupied stay is still in it. It is classified by the same
                             ' rules as above.
-                            RoomDetails2 = dtUncheckedOut.Select("RoomTitle='" & roomDetails("RoomTitle") & "' AND RoomCategoryID=" & dr("RoomCategoryID") & " AND RoomStatusID=" & AppENUMS.RoomStatusID.OCCUPIED & "")
-                            If RoomDetails2.Length > 0 Then
+                            RoomReservations = dtUncheckedOut.Select("RoomTitle='" & roomDetails("RoomTitle") & "' AND RoomCategoryID=" & dr("RoomCategoryID") & " AND RoomStatusID=" & AppENUMS.RoomStatusID.OCCUPIED & "")
+                            If RoomReservations.Length > 0 Then
 
-                                drNewRow("GuestName") = RoomDetails2(0)("GuestName")
-                                drNewRow("ReservationMAutoID") = RoomDetails2(0)("ReservationMAutoID")
-                                drNewRow("ReservationDAutoID") = RoomDetails2(0)("ReservationDAutoID")
-                                drNewRow("RoomStatusID") = RoomDetails2(0)("RoomStatusID")
-                                drNewRow("ReservationTypeID") = RoomDetails2(0)("ReservationTypeID")
-                                drNewRow("ApplicableTariff") = RoomDetails2(0)("ApplicableTariff")
+                                drNewRow("GuestName") = RoomReservations(0)("GuestName")
+                                drNewRow("ReservationMAutoID") = RoomReservations(0)("ReservationMAutoID")
+                                drNewRow("ReservationDAutoID") = RoomReservations(0)("ReservationDAutoID")
+                                drNewRow("RoomStatusID") = RoomReservations(0)("RoomStatusID")
+                                drNewRow("ReservationTypeID") = RoomReservations(0)("ReservationTypeID")
+                                drNewRow("ApplicableTariff") = RoomReservations(0)("ApplicableTariff")
                                 drNewRow("OccupancyStatusID") = AppENUMS.OccupancyStatus.TODAYS_CHECK_IN
-                                If LiveLineD20.LiveLine20Functions.FormatText(RoomDetails2(0)("CheckInDateTime"), 0, 0) <> LiveLineD20.LiveLine20Functions.FormatText(OccupancyDateTime, 0, 0) Then
-                                    If RoomDetails2(0)("CheckOutDateTime") <= OccupancyDateTime Then
+                                If LiveLineD20.LiveLine20Functions.FormatText(RoomReservations(0)("CheckInDateTime"), 0, 0) <> LiveLineD20.LiveLine20Functions.FormatText(OccupancyDateTime, 0, 0) Then
+                                    If RoomReservations(0)("CheckOutDateTime") <= OccupancyDateTime Then
                                         drNewRow("OccupancyStatusID") = AppENUMS.OccupancyStatus.EXPECTED_DEPARTURE
                                     Else
                                         drNewRow("OccupancyStatusID") = AppENUMS.OccupancyStatus.CONTINUED_STAY
                                     End If
                                 End If
-                                If LiveLineD20.LiveLine20Functions.FormatText(RoomDetails2(0)("CheckOutDateTime"), 0, 0) = LiveLineD20.LiveLine20Functions.FormatText(OccupancyDateTime, 0, 0) Then drNewRow("OccupancyStatusID") = AppENUMS.OccupancyStatus.EXPECTED_DEPARTURE
+                                If LiveLineD20.LiveLine20Functions.FormatText(RoomReservations(0)("CheckOutDateTime"), 0, 0) = LiveLineD20.LiveLine20Functions.FormatText(OccupancyDateTime, 0, 0) Then drNewRow("OccupancyStatusID") = AppENUMS.OccupancyStatus.EXPECTED_DEPARTURE
 
                             Else
 

@@ -565,7 +565,7 @@ Public Class frmBillingDetails
             Dim Particular As String
             Dim TransDateTime As DateTime
             Dim msg As LiveLineD20.MessageBox2
-            Dim TransDate, ReturnValue As String
+            Dim TransDate, TransactionReferenceAutoID As String
             ' Ctrl+Delete reaches this method even when the input panel is disabled, so the panel
             ' state is checked here too.
             If Not pnlInput.Enabled Then Exit Sub
@@ -575,12 +575,12 @@ Public Class frmBillingDetails
             AutoID = dgvBillingDetails.Item("colBillingDetailsAutoID", dgvBillingDetails.CurrentRow.Index).Value.ToString()
             TransDate = dgvBillingDetails.Item("colTransactionDateTime", dgvBillingDetails.CurrentRow.Index).Value
             Particular = dgvBillingDetails.Item("colParticular", dgvBillingDetails.CurrentRow.Index).Value.ToString()
-            ReturnValue = dgvBillingDetails.Item("colTransactionReferenceAutoID", dgvBillingDetails.CurrentRow.Index).Value.ToString()
+            TransactionReferenceAutoID = dgvBillingDetails.Item("colTransactionReferenceAutoID", dgvBillingDetails.CurrentRow.Index).Value.ToString()
 
             ' An entry that carries a transaction reference cannot be removed at all. An empty
             ' string compares equal to Nothing here, so a DBNull cell, which gives "", counts as
             ' no reference.
-            If ReturnValue <> Nothing Then
+            If TransactionReferenceAutoID <> Nothing Then
                 msg = New LiveLineD20.MessageBox2("'" & Particular & "' Billing Details can not be delete.", "Remove", 4, False, 10)
                 msg.ShowDialog()
                 Exit Sub

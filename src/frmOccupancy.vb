@@ -882,15 +882,15 @@ Public Class frmOccupancy
 
                 Case AppENUMS.OccupancyStatus.VACANT_CLEAN_ROOM
                     'Show Vacant Room 
-                    Dim dvBuffer As DataTable = DB.FilterDataTable(objBuffer.GetOccupancyTable, "OccupancyStatusID=" & AppENUMS.OccupancyStatus.VACANT_CLEAN_ROOM & "", "RoomTitle")
-                    Dim objSCh As New ShowChoice("Select Room", ShowChoice.FORM_MODE.Deactivated, dvBuffer, "ReservationMAutoID", "RoomTitle", True)
+                    Dim dtVacantRooms As DataTable = DB.FilterDataTable(objBuffer.GetOccupancyTable, "OccupancyStatusID=" & AppENUMS.OccupancyStatus.VACANT_CLEAN_ROOM & "", "RoomTitle")
+                    Dim objSCh As New ShowChoice("Select Room", ShowChoice.FORM_MODE.Deactivated, dtVacantRooms, "ReservationMAutoID", "RoomTitle", True)
                     objSCh.ShowDialog()
                     Dim MyResult As ShowChoice.MyResults = objSCh.GetResults
                     If MyResult.ReturnType = MyReturnType.Cancelled Then Exit Sub
 
                     ' The choice returns ReservationMAutoID, and the row is found again in the
                     ' filtered table. If there is no match, the method ends quietly.
-                    Dim drRow As DataRow = objBuffer.GetRow(dvBuffer, "ReservationMAutoID='" & objSCh.GetResults.ReturnValue & "'")
+                    Dim drRow As DataRow = objBuffer.GetRow(dtVacantRooms, "ReservationMAutoID='" & objSCh.GetResults.ReturnValue & "'")
                     If drRow Is Nothing Then
                         Exit Sub
                     End If
@@ -1116,7 +1116,7 @@ Public Class frmOccupancy
     ''' </summary>
     Private Sub OccupancyChart()
         Try
-            Dim MyQuery As String
+            Dim MyHtml As String
             Dim MyBuffer As DataTable
             Dim MyRow As DataRow
             Dim MyRows() As DataRow
@@ -1157,7 +1157,7 @@ Public Class frmOccupancy
 
             ' Generate must run before the Replace calls below, since the var placeholders are in
             ' the text it returns.
-            MyQuery = objReport1.Generate(LiveLineD20.AppConst.OCCUPANY_CHART, myDataSet.Tables, CurrentUser.OrganizationID, CurrentUser.LocationID)
+            MyHtml = objReport1.Generate(LiveLineD20.AppConst.OCCUPANY_CHART, myDataSet.Tables, CurrentUser.OrganizationID, CurrentUser.LocationID)
             MyRows = MyBuffer.Select("Arrival<>''")
             MyNewArrival = 0
             MyExpectedDeparture = 0
@@ -1184,19 +1184,19 @@ Public Class frmOccupancy
                     End If
                 Next
             End If
-            MyQuery = MyQuery.Replace("varOrganizationTitle", objProperty.PrintTitle)
-            MyQuery = MyQuery.Replace("varDate", LiveLineD20.LiveLine20Functions.FormatText(MyTodaysDate, FormatType.Date, 0))
+            MyHtml = MyHtml.Replace("varOrganizationTitle", objProperty.PrintTitle)
+            MyHtml = MyHtml.Replace("varDate", LiveLineD20.LiveLine20Functions.FormatText(MyTodaysDate, FormatType.Date, 0))
 
             ' With no room categories this SUM is DBNull and the placeholder becomes an empty
             ' string. The house count below goes through Val and becomes 0 instead.
-            MyQuery = MyQuery.Replace("varRoomCount1", MyRoomTable.Compute("SUM(OccupiedRoomCount)", "").ToString)
-            MyQuery = MyQuery.Replace("varHouseCount1", Val(MyBuffer.Compute("SUM(Adults)+SUM(Children)", "").ToString))
-            MyQuery = MyQuery.Replace("varRevenue", LiveLineD20.LiveLine20Functions.FormatText(Val(MyBuffer.Compute("SUM(tariff)", "").ToString), FormatType.Money, 0))
-            MyQuery = MyQuery.Replace("varNewArrival", MyNewArrival)
-            MyQuery = MyQuery.Replace("varExpectedDeparture", MyExpectedDeparture)
-            MyQuery = MyQuery.Replace("varContinuedGuest", MyContinueStay)
+            MyHtml = MyHtml.Replace("varRoomCount1", MyRoomTable.Compute("SUM(OccupiedRoomCount)", "").ToString)
+            MyHtml = MyHtml.Replace("varHouseCount1", Val(MyBuffer.Compute("SUM(Adults)+SUM(Children)", "").ToString))
+            MyHtml = MyHtml.Replace("varRevenue", LiveLineD20.LiveLine20Functions.FormatText(Val(MyBuffer.Compute("SUM(tariff)", "").ToString), FormatType.Money, 0))
+            MyHtml = MyHtml.Replace("varNewArrival", MyNewArrival)
+            MyHtml = MyHtml.Replace("varExpectedDeparture", MyExpectedDeparture)
+            MyHtml = MyHtml.Replace("varContinuedGuest", MyContinueStay)
 
-            MyBrowserPrint10.Print(MyQuery, True)
+            MyBrowserPrint10.Print(MyHtml, True)
         Catch ex As Exception
             ShowError(Err)
         End Try
@@ -1296,7 +1296,7 @@ Public Class frmOccupancy
             Dim MyDate As Date = MyTodaysDate
             Dim MyBuffer As DataTable
             Dim myDataSet As New DataSet
-            Dim MyQuery As String = Nothing
+            Dim MyHtml As String = Nothing
 
             MyBuffer = GetTodaysNewArrivals()
 
@@ -1306,15 +1306,15 @@ Public Class frmOccupancy
                 Exit Sub
             End If
             myDataSet.Tables.Add(MyBuffer)
-            MyQuery = MyReport.Generate(AppConst.REPORT_OCCUPANCY_NEW_ARIVALL_CHECK_IN, myDataSet.Tables, LiveLineD20.DLLObjects.CurrentUser.OrganizationID, LiveLineD20.DLLObjects.CurrentUser.LocationID)
+            MyHtml = MyReport.Generate(AppConst.REPORT_OCCUPANCY_NEW_ARIVALL_CHECK_IN, myDataSet.Tables, LiveLineD20.DLLObjects.CurrentUser.OrganizationID, LiveLineD20.DLLObjects.CurrentUser.LocationID)
 
-            MyQuery = MyQuery.Replace("varOrganizationTitle", objProperty.PropertyTitle)
-            MyQuery = MyQuery.Replace("varDate", LiveLine20Functions.FormatText(MyDate, FormatType.Date, 0))
-            MyQuery = MyQuery.Replace("varFooter", "")
+            MyHtml = MyHtml.Replace("varOrganizationTitle", objProperty.PropertyTitle)
+            MyHtml = MyHtml.Replace("varDate", LiveLine20Functions.FormatText(MyDate, FormatType.Date, 0))
+            MyHtml = MyHtml.Replace("varFooter", "")
             ' Comparing with Nothing treats it as an empty string, so an empty report is not sent
             ' to print.
-            If MyQuery <> Nothing Then
-                MyBrowserPrint10.Print(MyQuery, True)
+            If MyHtml <> Nothing Then
+                MyBrowserPrint10.Print(MyHtml, True)
             End If
         Catch ex As Exception
             ShowWait(objWaiting, False, "Please Wait ...")

@@ -119,12 +119,12 @@ Partial Public Class frmReservation
                     ' Returns before opening the split screen when authorisation comes back as
                     ' NONE.
                     If objResults.ReturnType = MyReturnType.NONE Then Exit Sub
-                    Dim objMyCheckIn As New frmCheckOut(_dtMasterTable.Rows(0).Item("ReservationMAutoID"), frmCheckOut.OperationMode.SPLIT_RESERVATION)
-                    objMyCheckIn.ShowDialog()
-                    Dim objResult As frmCheckOut.MyValue
-                    objResult = objMyCheckIn.GetResults
+                    Dim objSplit As New frmCheckOut(_dtMasterTable.Rows(0).Item("ReservationMAutoID"), frmCheckOut.OperationMode.SPLIT_RESERVATION)
+                    objSplit.ShowDialog()
+                    Dim SplitResult As frmCheckOut.MyValue
+                    SplitResult = objSplit.GetResults
                     ' This form closes only when the check-out screen reports REFRESH_CLOSE.
-                    If objResult._ReturnType = MyReturnType.REFRESH_CLOSE Then
+                    If SplitResult._ReturnType = MyReturnType.REFRESH_CLOSE Then
                         Me.Close()
                     End If
                 Case Else
