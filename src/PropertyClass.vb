@@ -188,7 +188,7 @@ Public Class PropertyClass
     ''' PropertyID is empty. NewKeyID is used only for a new row.
     ''' </summary>
     Public Sub Update(Optional ByVal NewKeyID As String = Nothing)
-        Dim blnInsert As Boolean = False
+        Dim IsInsert As Boolean = (PropertyID = Nothing)
         Try
             ' Each `<> Nothing` test is false for both Nothing and "", so only non-empty values
             ' are re-escaped. Every apostrophe becomes an acute accent, so "Sea's Edge" is stored
@@ -268,7 +268,6 @@ Public Class PropertyClass
             ' VB compares a String to Nothing as if to "", so an empty PropertyID also takes the
             ' insert branch. Any other value updates the row that already has that key.
             If (PropertyID = Nothing) Then
-                blnInsert = True
                 If (NewKeyID = Nothing) Then
                     ' Without a supplied key, a new GUID string (36 characters, e.g. "3f2a…-…")
                     ' becomes the key and is left on the object once the row is stored. Calling
@@ -290,7 +289,7 @@ Public Class PropertyClass
             End If
             DB.Execute(strSQL, True)
         Catch ex As Exception
-            If blnInsert Then PropertyID = Nothing
+            If IsInsert Then PropertyID = Nothing
             ShowError(Err())
             Throw
         End Try

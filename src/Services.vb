@@ -202,7 +202,7 @@ Public Class Services
 
     Public Sub Update(Optional ByVal NewKeyID As String = Nothing)
 
-        Dim isInsert As Boolean = False
+        Dim IsInsert As Boolean = (Me._ServiceAutoID = Nothing)
 
         Try
 
@@ -216,8 +216,6 @@ Public Class Services
             Dim strSQL As String = Nothing
 
             If Me._ServiceAutoID = Nothing Then
-
-                isInsert = True
 
                 If NewKeyID = Nothing Then
 
@@ -244,7 +242,7 @@ Public Class Services
             DB.Execute(strSQL, True)
 
         Catch ex As Exception
-            If isInsert Then Me._ServiceAutoID = Nothing
+            If IsInsert Then Me._ServiceAutoID = Nothing
             ShowError(Err)
             Throw
         End Try
