@@ -77,7 +77,6 @@ Module DefaultModule
             _Enivornment = New DravoNixEnvironment
 
         Catch ex As Exception
-            _Enivornment = Nothing
             ShowError(Err())
         End Try
 
