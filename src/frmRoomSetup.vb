@@ -763,9 +763,10 @@ Public Class frmRoomSetup
 
         Try
 
+            Dim RoomTitle As String = FormatRoomTitles(txtRoomTitle.Text)
             ' Room titles must be unique across all categories of the current property, among the
             ' rooms already saved.
-            Dim MyRows() As DataRow = _AllRooms.Select("RoomTitle='" & FormatRoomTitles(txtRoomTitle.Text) & _
+            Dim MyRows() As DataRow = _AllRooms.Select("RoomTitle='" & RoomTitle & _
             "' AND PropertyID='" & DLLObjects.CurrentUser.LocationID & "' AND RoomAutoID <> '" & sRoomAutoID & "' AND IsDeleted=0")
 
             If MyRows.Length > 0 Then
@@ -776,7 +777,7 @@ Public Class frmRoomSetup
             End If
 
             'Checking for available rooms in UI Table
-            MyRows = _RoomsTable.Select("RoomTitle='" & FormatRoomTitles(txtRoomTitle.Text) & "' AND RoomAutoID <>'" & sRoomAutoID & "' AND IsDeleted='False'")
+            MyRows = _RoomsTable.Select("RoomTitle='" & RoomTitle & "' AND RoomAutoID <>'" & sRoomAutoID & "' AND IsDeleted='False'")
 
             If MyRows.Length > 0 Then
 
@@ -790,7 +791,7 @@ Public Class frmRoomSetup
             Dim rowRoom As DataRow = _RoomsTable.NewRow()
 
             rowRoom.Item("RoomAutoID") = Guid.NewGuid().ToString()
-            rowRoom.Item("RoomTitle") = FormatRoomTitles(txtRoomTitle.Text)
+            rowRoom.Item("RoomTitle") = RoomTitle
             rowRoom.Item("IsHidden") = 0
             rowRoom.Item("IsBlocked") = 0
             ' IsUpdate 0 makes the next save INSERT this row.
