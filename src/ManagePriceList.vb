@@ -239,7 +239,7 @@ Public Class ManagePriceList
             objPriceList.Update()
             UpdateAccessLog(objPriceList.PriceListAutoID, LiveLineD20.DLLObjects.CurrentUser.UserInfoAutoID, LiveLineD20.DLLObjects.CurrentUser.LoginInfo.AuthenticationSignature)
         Catch ex As Exception
-            ShowError(Err)
+            Throw
         End Try
     End Sub
     ''' <summary>
@@ -391,19 +391,18 @@ Public Class ManagePriceList
             Dim strQuery As String
 
             strQuery = "SELECT PriceListAutoID,PriceListTitleID,PriceListTitle,ExpiryDate,IsSystemDefined " &
-            "FROM ST_PriceList WHERE PriceListTitle LIKE '%varSearch%' AND IsDeleted=0 " &
+            "FROM ST_PriceList WHERE PriceListAutoID='varPriceListAutoID' AND IsDeleted=0 " &
             "ORDER BY PriceListTitle"
 
 
-            strQuery = strQuery.Replace("varSearch", txtSearch.Text.Trim.Replace("'", "''"))
+            strQuery = strQuery.Replace("varPriceListAutoID", objPriceList.PriceListAutoID)
 
 
             dtbResult = DB.LoadDataTable(strQuery)
             If dtbResult.Rows.Count = 0 Then
                 Exit Sub
             Else
-                ' The list that keeps IsDefault is the first row, ordered by title, that matches
-                ' the current search box text.
+                ' The list that keeps IsDefault is the one just saved.
                 strPriceListAutoID = dtbResult.Rows(0).Item("PriceListAutoID").ToString
             End If
             ' This clears IsDefault on every other row of ST_PriceList, deleted rows included,

@@ -139,6 +139,11 @@ Public Class SetupTests
                                                           SelectRow(Lists.dgvSearchResult, "colPriceListTitle", "Default")
                                                           GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Lists.dgvSearchResult, {EventArgs.Empty})
                                                           DefaultLocked = Not Lists.lblUpdate.Enabled
+                                                          ' A new list saved as default takes the mark from every other list.
+                                                          Press(Lists, Keys.Control Or Keys.N)
+                                                          Lists.txtPriceListTitle.Text = "Peak 2049"
+                                                          Lists.chkIsDefault.Checked = True
+                                                          Press(Lists, Keys.Control Or Keys.S)
                                                           F.Close()
                                                       End Sub)
                                     End Sub)
@@ -151,9 +156,11 @@ Public Class SetupTests
             Assert.Equal(1, DB.GetRowCount("ST_AccessLog", "KeyID='" & List("PriceListAutoID").ToString & "'"))
             ' Back in Room Setup the new list can be given a tariff.
             Assert.Contains(CType(Screen.cmbPriceListTitle.DataSource, DataTable).Rows.Cast(Of DataRow), Function(R) R("PriceListTitle").ToString = "Monsoon 2049")
+            Assert.Equal({"Peak 2049"}, DB.Run("SELECT PriceListTitle FROM ST_PriceList WHERE IsDefault=1 AND IsDeleted=0").Rows.Cast(Of DataRow).Select(Function(R) R(0).ToString))
         Finally
             Screen.Close()
-            DB.Run("DELETE FROM ST_PriceList WHERE PriceListTitle='Monsoon 2049'")
+            DB.Run("DELETE FROM ST_PriceList WHERE PriceListTitle IN ('Monsoon 2049','Peak 2049')")
+            DB.Run("UPDATE ST_PriceList SET IsDefault=1 WHERE PriceListTitle='Default'")
             Reload()
         End Try
     End Sub
