@@ -154,7 +154,7 @@ Module DefaultModule
                             If ToDaysDate.TimeOfDay < StartTime.TimeOfDay And ToDaysDate.TimeOfDay <= EndTime.TimeOfDay Then PriceListID = Val(.Item("PriceListTitleID"))
                         End If
 
-                        Exit For
+                        If PriceListID <> UNSPECIFIED Then Exit For
                     End If
                 End With
             Next

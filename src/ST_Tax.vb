@@ -54,7 +54,8 @@ Public Class ST_Tax
             ' A row with both bounds at 0 is the flat rate for the group.
             _SQL = "SELECT TOP 1 * FROM ST_Tax WHERE TaxGroupID=" & TaxGroupID & " AND MinimumAmount=0 AND MaximumAmount=0 AND IsDeleted=0"
             Dim _Reader As SqlClient.SqlDataReader = LiveLineD20.DLLObjects.DB.LoadDataReader(_SQL)
-            If _Reader.Read() = True Then
+            Dim HasFlatRate As Boolean = _Reader.Read()
+            If HasFlatRate = True Then
                 SetValues(_Reader)
             End If
             _Reader.Close()
@@ -62,14 +63,14 @@ Public Class ST_Tax
             ' 2500. A flat row matches here only when Amount is 0.
             _SQL = "SELECT TOP 1 * FROM ST_Tax WHERE TaxGroupID=" & TaxGroupID & " AND (" & Amount.ToString(CultureInfo.InvariantCulture) & " BETWEEN MinimumAmount AND MaximumAmount) AND IsDeleted=0"
             _Reader = LiveLineD20.DLLObjects.DB.LoadDataReader(_SQL)
-            ' A matching slab overwrites the flat values. When no slab matches, all fields are
+            ' A matching slab overwrites the flat values. When neither matches, all fields are
             ' reset.
             If _Reader.Read() = True Then
                 SetValues(_Reader)
                 _Reader.Close()
             Else
                 _Reader.Close()
-                ResetValues()
+                If HasFlatRate = False Then ResetValues()
             End If
         Catch ex As Exception
             ShowError(Err)

@@ -148,14 +148,22 @@ Public Class DataTests
                                            .StartTime = ThisDay.AddHours(10), .EndTime = ThisDay.AddHours(14), .WeekDays = New String(Weekdays),
                                            .CompanyAutoID = CurrentUser.OrganizationID, .LocationAutoID = CurrentUser.LocationID}
         Quiet(Sub() Special.Update())
+        Dim Evening As PriceList = Nothing
         Try
             Quiet(Sub()
                       Assert.Equal(2, DefaultModule.GetCurrentPriceListID(ThisDay.AddHours(12)))
                       Assert.Equal(1, DefaultModule.GetCurrentPriceListID(ThisDay.AddHours(16)))
                       Assert.Equal(1, DefaultModule.GetCurrentPriceListID(ThisDay.AddDays(1).AddHours(12)))
                   End Sub)
+            ' A later list whose hours fit is taken when the first list of the day does not fit.
+            Evening = New PriceList With {.PriceListTitleID = 3, .PriceListTitle = "Evenings", .ActivationDate = ThisDay, .ExpiryDate = ThisDay.AddDays(1),
+                                          .StartTime = ThisDay.AddHours(15), .EndTime = ThisDay.AddHours(20), .WeekDays = "1111111",
+                                          .CompanyAutoID = CurrentUser.OrganizationID, .LocationAutoID = CurrentUser.LocationID}
+            Quiet(Sub() Evening.Update())
+            Quiet(Sub() Assert.Equal(3, DefaultModule.GetCurrentPriceListID(ThisDay.AddHours(16))))
         Finally
             Special.Delete(Special.PriceListAutoID)
+            If Evening IsNot Nothing Then Evening.Delete(Evening.PriceListAutoID)
         End Try
     End Sub
 
@@ -286,6 +294,8 @@ Public Class DataTests
                           Assert.Equal(5.0, .TaxValue)
                       End With
                       Assert.Equal(200.0, DefaultModule.GetTaxAmount(2000, AppENUMS.TaxGroupID.LT))
+                      ' The group's flat rate holds for an amount that no slab covers.
+                      Assert.Equal(10.0, New ST_Tax(AppENUMS.TaxGroupID.LT, 2000).TaxValue)
                   Finally
                       Hotel.Delete(Hotel.PropertyID)
                       Service.Delete(Service.ServiceAutoID)
