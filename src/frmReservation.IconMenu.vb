@@ -24,8 +24,8 @@ Partial Public Class frmReservation
             Dim strAccountsMAutoID As String = Nothing
             Dim dt As DataTable
 
-            'Get SourceAccountMAutoID
-            Query = "SELECT AccountsMAutoID FROM ST_AccountsM WHERE IsDeleted=0 AND ReferenceAutoID='" & EscapeSql(SourceAutoID) & "' AND YearID='" & GetYearID(CDate(_dtMasterTable.Rows(0).Item("ReservationDateTime")), LiveLine20Functions.DateTypes.YearID) & "'"
+            'Get DestinationAccountMAutoID
+            Query = "SELECT AccountsMAutoID FROM ST_AccountsM WHERE IsDeleted=0 AND ReferenceAutoID='" & EscapeSql(DestinationAutoID) & "' AND YearID='" & GetYearID(CDate(_dtMasterTable.Rows(0).Item("ReservationDateTime")), LiveLine20Functions.DateTypes.YearID) & "'"
             dt = LiveLineD20.DLLObjects.DB.ExecuteQuery(Query, True)
             If dt.Rows.Count > 0 Then
                 strAccountsMAutoID = dt.Rows(0).Item("AccountsMAutoID")
@@ -45,15 +45,18 @@ Partial Public Class frmReservation
 
             'If Accounts is Effected
             If strAccountsMAutoID <> Nothing Then
-                ' Only added when the source had an account master for that year.
+                ' The source's vouchers join the destination's account master for that year.
                 Query += ";UPDATE ST_AccountsM SET IsDeleted=1 WHERE ReferenceAutoID='" & EscapeSql(SourceAutoID) & "'"
                 Query += ";UPDATE ST_AccountsD SET ReferenceKeyID='" & EscapeSql(DestinationAutoID) & "',AccountsMAutoID='" & EscapeSql(strAccountsMAutoID) & "' WHERE ReferenceKeyID='" & EscapeSql(SourceAutoID) & "'"
+            Else
+                ' Without one, the source's account master passes to the destination with its vouchers.
+                Query += ";UPDATE ST_AccountsM SET ReferenceAutoID=@p0 WHERE ReferenceAutoID=@p1;UPDATE ST_AccountsD SET ReferenceKeyID=@p0 WHERE ReferenceKeyID=@p1"
             End If
 
             ' Every statement is joined with ";" and sent in one call. An exception anywhere goes
             ' to the Catch block, so True is returned only when this call completes without
             ' throwing.
-            LiveLineD20.DLLObjects.DB.ExecuteQuery(Query, True)
+            LiveLineD20.DLLObjects.DB.Run(Query, DestinationAutoID, SourceAutoID)
 
             Return True
         Catch ex As Exception

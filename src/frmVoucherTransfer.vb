@@ -141,9 +141,9 @@ Public Class frmVoucherTransfer
                 ' If the search is cancelled, no voucher is changed.
                 If .ReturnType = DLLObjects.MyReturnType.Cancel Then Exit Sub
                 Dim strID As String = ObjSearchReservation.GetResults.ReturnColumnID
-                ' Only the ticked rows' ReferenceKeyID values are marked deleted in ST_AccountsD.
-                ' This runs only after a reservation has been picked.
-                strQuery = "UPDATE ST_AccountsD SET IsDeleted=1 WHERE ReferenceKeyID IN (" & strVoucherTransfer & ")"
+                ' The vouchers of the ticked rows' ReferenceKeyID values move to the picked
+                ' reservation, under its account master for the voucher's year when it has one.
+                strQuery = "UPDATE ST_AccountsD SET ReferenceKeyID='" & strID.Replace("'", "''") & "',AccountsMAutoID=ISNULL((SELECT AccountsMAutoID FROM ST_AccountsM WHERE ReferenceAutoID='" & strID.Replace("'", "''") & "' AND YearID=ST_AccountsD.YearID AND IsDeleted=0),AccountsMAutoID) WHERE ReferenceKeyID IN (" & strVoucherTransfer & ")"
                 DLLObjects.DB.ExecuteQuery(strQuery, True)
                 Dim mbShowMessage As New MessageBox2("Voucher Transfered Successfully.", "Voucher Transfer", MessageBox2.MessageIcons.Information, False)
                 mbShowMessage.ShowDialog()

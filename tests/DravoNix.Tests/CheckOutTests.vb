@@ -1,6 +1,6 @@
 Imports System.IO
 
-''' <summary>Extra charges, accounts, guests' IDs, check-out, split and merge of stays, and the check-out lookup (J12, J25-J29, J31, J32, J39-J41).</summary>
+''' <summary>Extra charges, accounts, guests' IDs, check-out, split and merge of stays, and the check-out lookup (J12, J25-J29, J31-J33, J39-J41).</summary>
 <Collection("Server")>
 Public Class CheckOutTests
 
@@ -320,14 +320,14 @@ Public Class CheckOutTests
         End Try
     End Sub
 
-    <Fact>
-    Public Sub J32_MergingMovesTheStayItsChargesAndPaymentsIntoAnother()
+    <Theory, InlineData(True), InlineData(False)>
+    Public Sub J32_MergingMovesTheStayItsChargesAndPaymentsIntoAnother(ByVal TargetHasPaid As Boolean)
         Dim CheckIn As Date = ServerDay.AddDays(-1).AddHours(14)
         Dim Source As String = AddStay("Merge Source", CheckIn, 2, False, "302 STE")
         Dim Target As String = AddStay("Merge Target", CheckIn, 2, False, "304 STE")
         Dim Bill As String = AddBill(Source, Nights(Source)(0)("ReservationDAutoID"), 80, "Taxi", CheckIn)
         Dim Guest As String = AddGuest(Source, "302 STE", "Sam Merge")
-        For Each Payment In {New With {.Stay = Source, .Amount = 500.0}, New With {.Stay = Target, .Amount = 1000.0}}
+        For Each Payment In {New With {.Stay = Source, .Amount = 500.0}, New With {.Stay = Target, .Amount = 1000.0}}.Take(If(TargetHasPaid, 2, 1))
             Call New AccountsLib(Payment.Stay, GetYearID(CheckIn, 4)).AddVoucher(Payment.Stay, AccountsLib.VoucherType.Reservation, CheckIn, Payment.Amount, "Advance", 0, AccountsLib.VoucherTag.ADVANCE, AccountsLib.PayMode.CASH, False, Nothing)
         Next
         ' The board the stay is opened from holds today's occupancy.
@@ -344,11 +344,39 @@ Public Class CheckOutTests
             Assert.All(Nights(Target), Sub(N) Assert.Equal("Merge Target", N("GuestName").ToString))
             Assert.Equal(Target, Field("SELECT ReferenceMAutoID FROM SL_BillingDetails WHERE BillingDetailsAutoID=@p0", Bill).ToString)
             Assert.Equal(Target, Field("SELECT ReservationMAutoID FROM tblGuestDetails WHERE GuestDetailsAutoID=@p0", Guest).ToString)
-            Assert.True(CBool(Field("SELECT IsDeleted FROM ST_AccountsM WHERE ReferenceAutoID=@p0", Source)))
-            ' The source's advance now counts for the stay it was merged into.
-            Assert.Equal(1500.0, CDbl(Field("SELECT SUM(VoucherValue) FROM ST_AccountsD WHERE ReferenceKeyID=@p0 AND IsDeleted=0", Target)))
+            Assert.Equal(0, DB.GetRowCount("ST_AccountsM", "ReferenceAutoID='" & Source & "' AND IsDeleted=0"))
+            ' The source's advance now counts for the stay it was merged into, and is listed on its invoice.
+            Dim Paid As Double = If(TargetHasPaid, 1500.0, 500.0)
+            Assert.Equal(Paid, CDbl(Field("SELECT SUM(VoucherValue) FROM ST_AccountsD WHERE ReferenceKeyID=@p0 AND IsDeleted=0", Target)))
+            Assert.Equal(Paid, CDbl(DB.ExecuteQuery(LoadQuery.GetQuery(AppENUMS.Query.PAYMENT_DETAILS_PRINT_ROOMWISE).Replace("varReferenceAutoID", "ReferenceAutoID='" & Target & "'")).Compute("SUM(Credit)", "")))
         Finally
             Form.Close()
+            Remove(Source, Target)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub J33_TickedVouchersMoveToThePickedReservation()
+        Dim CheckIn As Date = ServerDay.AddDays(-1).AddHours(14)
+        Dim Source As String = AddStay("Voucher Source", CheckIn, 2, False, "203 DLX")
+        Dim Target As String = AddStay("Voucher Target", CheckIn, 2, False, "204 DLX")
+        For Each Payment In {New With {.Stay = Source, .Amount = 500.0}, New With {.Stay = Target, .Amount = 1000.0}}
+            Call New AccountsLib(Payment.Stay, GetYearID(CheckIn, 4)).AddVoucher(Payment.Stay, AccountsLib.VoucherType.Reservation, CheckIn, Payment.Amount, "Advance", 0, AccountsLib.VoucherTag.ADVANCE, AccountsLib.PayMode.CASH, False, Nothing)
+        Next
+        Dim Transfer As New frmVoucherTransfer(Source)
+        Try
+            Assert.Empty(WhileShowing(Sub() Transfer.Show()))
+            Transfer.dgvVoucherTransfer.Rows(0).Cells("colCheck").Value = True
+            Dim Seen = WhileShowing(Sub() ClickOn(Transfer.lblTransfer),
+                                    Sub(F)
+                                        If TypeOf F Is ShowSearch Then TypeInto(F, "Voucher Target") : Dialogs.Click(F, "OK") Else F.Close()
+                                    End Sub)
+            Assert.Contains(Seen, Function(S) S.Contains("Voucher Transfered Successfully."))
+            ' Both payments count for the picked stay and are listed on its invoice.
+            Assert.Equal(1500.0, CDbl(Field("SELECT SUM(VoucherValue) FROM ST_AccountsD WHERE ReferenceKeyID=@p0 AND IsDeleted=0", Target)))
+            Assert.Equal(1500.0, CDbl(DB.ExecuteQuery(LoadQuery.GetQuery(AppENUMS.Query.PAYMENT_DETAILS_PRINT_ROOMWISE).Replace("varReferenceAutoID", "ReferenceAutoID='" & Target & "'")).Compute("SUM(Credit)", "")))
+        Finally
+            Transfer.Close()
             Remove(Source, Target)
         End Try
     End Sub
