@@ -455,6 +455,8 @@ Public Class frmAnalysis
             ' Select() with no filter returns the rows as an array. That lets each row's values be
             ' set inside the loop.
             For Each oDR In oDt.Select
+                ' The number of days the period's rooms could be sold on.
+                Dim Days As Integer = 1
                 Select Case oDR.Item("PARTICULARSID")
                     Case YTD_Particulars.TODAY
                         ' Start again from the template on every pass. strQuery still holds the
@@ -478,14 +480,17 @@ Public Class frmAnalysis
                     Case YTD_Particulars.MONTH_TO_DATE
                         strSQLQUery = strQuery
                         strSQLQUery = strSQLQUery.Replace("varCheckInDateTime", "DATEDIFF(MONTH,CheckInDateTime,GETDATE())=0")
+                        Days = MyTodaysDate.Day
                     Case YTD_Particulars.YEAR_TO_DATE
                         strSQLQUery = strQuery
                         ' Same calendar year as the server date, GETDATE() in the database, not
                         ' the local clock.
                         strSQLQUery = strSQLQUery.Replace("varCheckInDateTime", "DATEDIFF(YEAR,CheckInDateTime,GETDATE())=0 AND DATEDIFF(MONTH,CheckInDateTime,GETDATE())<=DATEPART(MM,GETDATE()) ")
+                        Days = MyTodaysDate.DayOfYear
                     Case YTD_Particulars.PREVIOUS_MONTH
                         strSQLQUery = strQuery
                         strSQLQUery = strSQLQUery.Replace("varCheckInDateTime", "DATEDIFF(MONTH,CheckInDateTime,GETDATE())=1")
+                        Days = Date.DaysInMonth(MyTodaysDate.AddMonths(-1).Year, MyTodaysDate.AddMonths(-1).Month)
                 End Select
                 dtYTD = DLLObjects.DB.ExecuteQuery(strSQLQUery)
                 ' An empty period keeps its zero values and the loop moves on.
@@ -495,9 +500,9 @@ Public Class frmAnalysis
                 oDR("COUNT") = Val(dtYTD.Compute("SUM(COUNT)", ""))
                 oDR("ADULTS") = Val(dtYTD.Compute("SUM(Adults)", ""))
                 oDR("CHILDREN") = Val(dtYTD.Compute("SUM(Children)", ""))
-                ' Occupancy is the summed count as a share of all rooms in the buffer. For
-                ' example, 30 counted against 120 rooms gives 25.00%.
-                oDR("OCCUPANCY%") = LiveLine20Functions.FormatText((Val(dtYTD.Compute("SUM(COUNT)", ""))) * 100 / objBuffer.GetAllRooms.Rows.Count, LiveLine20Functions.FormatType.PercentageComplete, 2) & "%"
+                ' Occupancy is the summed count as a share of all rooms in the buffer on each day of
+                ' the period. For example, 30 counted against 120 rooms on one day gives 25.00%.
+                oDR("OCCUPANCY%") = LiveLine20Functions.FormatText((Val(dtYTD.Compute("SUM(COUNT)", ""))) * 100 / (objBuffer.GetAllRooms.Rows.Count * Days), LiveLine20Functions.FormatType.PercentageComplete, 2) & "%"
                 oDR("REVENUE") = LiveLine20Functions.FormatText(Val(dtYTD.Compute("SUM(REVENUE)", "")), LiveLine20Functions.FormatType.PercentageComplete, 2)
                 oDR("ARPP") = LiveLine20Functions.FormatText(Val(dtYTD.Compute("SUM(ARPP)", "")), LiveLine20Functions.FormatType.PercentageComplete, 2)
                 oDR("APP") = LiveLine20Functions.FormatText(Val(dtYTD.Compute("SUM(APP)", "")), LiveLine20Functions.FormatType.PercentageComplete, 2)

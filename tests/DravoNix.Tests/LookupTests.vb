@@ -311,6 +311,7 @@ Public Class LookupTests
         DB.Run("INSERT INTO SL_Services (ServiceAutoID, ServiceID, PropertyID, ServiceTitle, ServicePrintTitle, ServiceUnitPrice, VATPercentage, ServiceTaxPercentage, ServiceChargePercentage, LuxaryTaxPercentage, TransactionModeID) VALUES ('dsr-probe', 590, @p0, 'DSR Probe', 'DSR PROBE', 0, 0, 0, 0, 0, 0)", CurrentUser.LocationID)
         DB.Run("INSERT INTO SL_BillingDetails (BillingDetailsAutoID, TransactionDateTime, ReferenceMAutoID, ServiceID, ServiceApplicableCharges, VAT, ServiceTax, ServiceCharge, LuxaryTax, DiscountAmount, TransactionAmount, CompanyAutoID, LocationAutoID) VALUES ('dsr-probe', @p0, 'dsr-probe', 590, 123.45, 0, 6.17, 0, 0, 0, 129.62, @p1, @p2)", Today, CurrentUser.OrganizationID, CurrentUser.LocationID)
         Dim Reports = OpenAnalysis(New Date(2046, 3, 1), New Date(2046, 3, 31))
+        Dim Corporate As String = Nothing
         Try
             Dim Lines = Exported("Occupancy Summary.CSV", Sub() Reports.cmdOccupancySummary.PerformClick())
             Assert.Equal("""Date"",""Room Category"",""Total Room"",""Guest Count"",""Budgeted"",""Effective"",""Occupied Room"",""New Check IN"",""Continued Room"",""Vacant Room"",""Occupancy%"",""Revenue"",""ARPP"",""ARR""", Lines(2))
@@ -333,7 +334,13 @@ Public Class LookupTests
             Assert.Equal("""PARTICULARS"",""COUNT"",""ADULTS"",""CHILDREN"",""OCCUPANCY%"",""REVENUE"",""ARPP"",""APP""", Lines(2))
             Assert.Equal({"Today", "Same Day Previous Year", "Same Day Previous Month", "Month To Date", "Year To Date", "Previous Month"}, Lines.Skip(3).Select(Function(L) L.Split(","c)(0).Trim(""""c)))
             Assert.Equal("""Today"",""0"",""0"",""0"",""0.00%"",""0.00"",""0.00"",""0.00""", Lines(3))
+            ' A period's occupancy counts its room nights against its rooms on each of its days.
+            Dim LastMonth As Date = New Date(Today.Year, Today.Month, 1).AddMonths(-1)
+            Corporate = AddBooking("Ytd Corporate", AppENUMS.ReservationType.CORPORATE, 1, "102 STD", LastMonth, 2, AppENUMS.RoomStatus.CHECKED_OUT)
+            Lines = Exported("YTD Analysis.csv", Sub() Reports.cmdYTDReports.PerformClick())
+            Assert.StartsWith("""Previous Month"",""2"",""4"",""0"",""" & FormatText(200 / (objBuffer.GetAllRooms.Rows.Count * Date.DaysInMonth(LastMonth.Year, LastMonth.Month)), FormatType.PercentageComplete, 2) & "%""", Lines(8))
         Finally
+            DB.Run("UPDATE tblReservationD SET IsDeleted=1 WHERE ReservationMAutoID=@p0", Corporate)
             Reports.Close()
             DB.Run("DELETE FROM SL_Services WHERE ServiceAutoID='dsr-probe'")
             DB.Run("DELETE FROM SL_BillingDetails WHERE BillingDetailsAutoID='dsr-probe'")
