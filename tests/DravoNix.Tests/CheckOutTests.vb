@@ -78,6 +78,17 @@ Public Class CheckOutTests
         Next
     End Sub
 
+    ''' <summary>An advance paid in cash on the stay.</summary>
+    Private Shared Sub PayAdvance(ByVal MAutoID As String, ByVal Day As Date, ByVal Amount As Double)
+        Call New AccountsLib(MAutoID, GetYearID(Day, 4)).AddVoucher(MAutoID, AccountsLib.VoucherType.Reservation, Day, Amount, "Advance", 0, AccountsLib.VoucherTag.ADVANCE, AccountsLib.PayMode.CASH, False, Nothing)
+    End Sub
+
+    ''' <summary>The stay's payments count for it and are all listed on its invoice (query 19, through its account master).</summary>
+    Private Shared Sub AssertPaid(ByVal MAutoID As String, ByVal Amount As Double)
+        Assert.Equal(Amount, CDbl(Field("SELECT SUM(VoucherValue) FROM ST_AccountsD WHERE ReferenceKeyID=@p0 AND IsDeleted=0", MAutoID)))
+        Assert.Equal(Amount, CDbl(DB.ExecuteQuery(LoadQuery.GetQuery(AppENUMS.Query.PAYMENT_DETAILS_PRINT_ROOMWISE).Replace("varReferenceAutoID", "ReferenceAutoID='" & MAutoID & "'")).Compute("SUM(Credit)", "")))
+    End Sub
+
     ''' <summary>The stay as the board opens an occupied room, shown modeless.</summary>
     Private Shared Function OpenStay(ByVal MAutoID As String, ByVal Room As String) As frmReservation
         Dim Stay As New frmReservation(MAutoID, False, ApplicationEssential.MyTodaysDate, CInt(Room.Substring(0, 1)), Room, 1, AppENUMS.ReservationType.DIRECT_CHECK_INN)
@@ -327,9 +338,8 @@ Public Class CheckOutTests
         Dim Target As String = AddStay("Merge Target", CheckIn, 2, False, "304 STE")
         Dim Bill As String = AddBill(Source, Nights(Source)(0)("ReservationDAutoID"), 80, "Taxi", CheckIn)
         Dim Guest As String = AddGuest(Source, "302 STE", "Sam Merge")
-        For Each Payment In {New With {.Stay = Source, .Amount = 500.0}, New With {.Stay = Target, .Amount = 1000.0}}.Take(If(TargetHasPaid, 2, 1))
-            Call New AccountsLib(Payment.Stay, GetYearID(CheckIn, 4)).AddVoucher(Payment.Stay, AccountsLib.VoucherType.Reservation, CheckIn, Payment.Amount, "Advance", 0, AccountsLib.VoucherTag.ADVANCE, AccountsLib.PayMode.CASH, False, Nothing)
-        Next
+        PayAdvance(Source, CheckIn, 500)
+        If TargetHasPaid Then PayAdvance(Target, CheckIn, 1000)
         ' The board the stay is opened from holds today's occupancy.
         objBuffer.LoadOccupancyTable(DB.GetDateTime)
         Dim Form = OpenStay(Source, "302 STE")
@@ -346,9 +356,7 @@ Public Class CheckOutTests
             Assert.Equal(Target, Field("SELECT ReservationMAutoID FROM tblGuestDetails WHERE GuestDetailsAutoID=@p0", Guest).ToString)
             Assert.Equal(0, DB.GetRowCount("ST_AccountsM", "ReferenceAutoID='" & Source & "' AND IsDeleted=0"))
             ' The source's advance now counts for the stay it was merged into, and is listed on its invoice.
-            Dim Paid As Double = If(TargetHasPaid, 1500.0, 500.0)
-            Assert.Equal(Paid, CDbl(Field("SELECT SUM(VoucherValue) FROM ST_AccountsD WHERE ReferenceKeyID=@p0 AND IsDeleted=0", Target)))
-            Assert.Equal(Paid, CDbl(DB.ExecuteQuery(LoadQuery.GetQuery(AppENUMS.Query.PAYMENT_DETAILS_PRINT_ROOMWISE).Replace("varReferenceAutoID", "ReferenceAutoID='" & Target & "'")).Compute("SUM(Credit)", "")))
+            AssertPaid(Target, If(TargetHasPaid, 1500.0, 500.0))
         Finally
             Form.Close()
             Remove(Source, Target)
@@ -360,9 +368,8 @@ Public Class CheckOutTests
         Dim CheckIn As Date = ServerDay.AddDays(-1).AddHours(14)
         Dim Source As String = AddStay("Voucher Source", CheckIn, 2, False, "203 DLX")
         Dim Target As String = AddStay("Voucher Target", CheckIn, 2, False, "204 DLX")
-        For Each Payment In {New With {.Stay = Source, .Amount = 500.0}, New With {.Stay = Target, .Amount = 1000.0}}
-            Call New AccountsLib(Payment.Stay, GetYearID(CheckIn, 4)).AddVoucher(Payment.Stay, AccountsLib.VoucherType.Reservation, CheckIn, Payment.Amount, "Advance", 0, AccountsLib.VoucherTag.ADVANCE, AccountsLib.PayMode.CASH, False, Nothing)
-        Next
+        PayAdvance(Source, CheckIn, 500)
+        PayAdvance(Target, CheckIn, 1000)
         Dim Transfer As New frmVoucherTransfer(Source)
         Try
             Assert.Empty(WhileShowing(Sub() Transfer.Show()))
@@ -373,8 +380,7 @@ Public Class CheckOutTests
                                     End Sub)
             Assert.Contains(Seen, Function(S) S.Contains("Voucher Transfered Successfully."))
             ' Both payments count for the picked stay and are listed on its invoice.
-            Assert.Equal(1500.0, CDbl(Field("SELECT SUM(VoucherValue) FROM ST_AccountsD WHERE ReferenceKeyID=@p0 AND IsDeleted=0", Target)))
-            Assert.Equal(1500.0, CDbl(DB.ExecuteQuery(LoadQuery.GetQuery(AppENUMS.Query.PAYMENT_DETAILS_PRINT_ROOMWISE).Replace("varReferenceAutoID", "ReferenceAutoID='" & Target & "'")).Compute("SUM(Credit)", "")))
+            AssertPaid(Target, 1500)
         Finally
             Transfer.Close()
             Remove(Source, Target)
